@@ -1,0 +1,22 @@
+Public Class frmScanOptions
+
+    Private mCanceled As Boolean = False
+    ''' <summary>
+    ''' Returns True when canceled. The flag is reset each call so the form can be shown again.
+    ''' </summary>
+    Public Function showDialog() As Boolean
+        mCanceled = False
+        MyBase.ShowDialog()
+        Return mCanceled
+    End Function
+
+    Private Sub cmdCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
+        mCanceled = True
+        Me.Hide()
+    End Sub
+
+    Private Sub cmdOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdOK.Click
+        Me.Hide()
+    End Sub
+
+End Class
