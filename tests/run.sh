@@ -5,18 +5,18 @@ cd "$(dirname "$0")/.."
 dotnet build tests/tests.vbproj -nologo -v q
 export MONO_IOMAP=all
 if [ -f stubs/mimedb.sh ]; then bash stubs/mimedb.sh; fi
-Xvfb :97 -screen 0 1280x1024x24 -nolisten tcp >/dev/null 2>&1 &
+Xvfb :${TEST_DISPLAY:-97} -screen 0 1280x1024x24 -nolisten tcp >/dev/null 2>&1 &
 xvfb=$!
 trap 'kill $xvfb 2>/dev/null || true' EXIT
-export DISPLAY=:97
+export DISPLAY=:${TEST_DISPLAY:-97}
 sleep 1
 cd tests/bin/Debug/net48
 set +e
-mono xunit.console.exe tests.dll -parallel none | tee /tmp/webdoctor-tests.log
+mono xunit.console.exe tests.dll -parallel none | tee /tmp/webdoctor-tests-${TEST_DISPLAY:-97}.log
 rc=${PIPESTATUS[0]}
 set -e
 # The runner's summary line: "tests  Total: N, Errors: E, Failed: F, Skipped: S, ..."
-summary=$(grep -E 'Total: [0-9]+' /tmp/webdoctor-tests.log | tail -1)
+summary=$(grep -E 'Total: [0-9]+' /tmp/webdoctor-tests-${TEST_DISPLAY:-97}.log | tail -1)
 total=$(echo "$summary" | sed -E 's/.*Total: ([0-9]+).*/\1/')
 errors=$(echo "$summary" | sed -E 's/.*Errors: ([0-9]+).*/\1/')
 failed=$(echo "$summary" | sed -E 's/.*Failed: ([0-9]+).*/\1/')
