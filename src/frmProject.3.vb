@@ -13,7 +13,7 @@ Partial Public Class frmProject
     ''' While playing or scanning, only the frame or window recorded as the navigation target can
     ''' mark the document complete. Loads in other frames are ignored.
     ''' </summary>
-    Private Sub mIE_DocumentComplete(ByVal pDisp As Object, ByRef URL As Object)
+    Private Sub mIE_DocumentComplete(ByVal pDisp As Object, ByRef URL As Object) Handles mIE.DocumentComplete
         Select Case Me.state
             Case ProjectState.Playing, ProjectState.Scanning
                 If pDisp Is mPDispTarget Then
@@ -50,7 +50,7 @@ Partial Public Class frmProject
                                     ByRef TargetFrameName As Object, _
                                     ByRef PostData As Object, _
                                     ByRef Headers As Object, _
-                                    ByRef Cancel As Boolean)
+                                    ByRef Cancel As Boolean) Handles mIE.BeforeNavigate2
 
         Dim slide As Project.Slide
 
@@ -86,7 +86,7 @@ Partial Public Class frmProject
     ''' If the target opens in a new window, both completion flags are raised at once, so anything
     ''' waiting on them does not stall.
     ''' </summary>
-    Private Sub mIE_NewWindow2(ByRef ppDisp As Object, ByRef Cancel As Boolean)
+    Private Sub mIE_NewWindow2(ByRef ppDisp As Object, ByRef Cancel As Boolean) Handles mIE.NewWindow2
         Select Case Me.state
             Case ProjectState.Playing, ProjectState.Scanning
                 If ppDisp Is mPDispTarget Then
@@ -100,19 +100,19 @@ Partial Public Class frmProject
         End Select
     End Sub
 
-    Private Sub mIE_OnQuit()
+    Private Sub mIE_OnQuit() Handles mIE.OnQuit
         ' The reference is cleared before stopping, so later "mIE Is Nothing" checks see the
         ' browser as gone.
         mIE = Nothing
         [stop]()
     End Sub
 
-    Private Sub lvReport_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lvReport_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvReport.DoubleClick
 
     End Sub
 
 #Region "Main Menu"
-    Private Sub mnuSelectAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuSelectAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSelectAll.Click
         ' Tab 0 holds the slides and tab 2 the report. Tab 1 has nothing to select.
         Select Case TabControl1.SelectedIndex
             Case 1
@@ -128,7 +128,7 @@ Partial Public Class frmProject
 
     End Sub
 
-    Private Sub mnuAddSlide_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuAddSlide_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAddSlide.Click
         Dim slide As Project.Slide
         Dim frm As frmSlide
 
@@ -149,7 +149,7 @@ Partial Public Class frmProject
     ''' Opens one dialog per selected slide, with a caption such as "2/5". Cancelling skips the
     ''' remaining slides.
     ''' </summary>
-    Private Sub mnuEditSlides_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuEditSlides_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuEditSlides.Click
         Dim nbSelected As Integer
         Dim slide As Project.Slide
         Dim frm As frmSlide
@@ -202,27 +202,27 @@ Partial Public Class frmProject
         lvSlides.Refresh()
     End Sub
 
-    Private Sub ctxSelectAllSlides_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ctxSelectAllSlides_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxSelectAllSlides.Click
         mnuSelectAll_Click(Nothing, Nothing)
     End Sub
 
-    Private Sub ctxNewSlide_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ctxNewSlide_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxNewSlide.Click
         mnuAddSlide_Click(Nothing, Nothing)
     End Sub
 
-    Private Sub ctxEditSlides_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ctxEditSlides_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxEditSlides.Click
         mnuEditSlides_Click(Nothing, Nothing)
     End Sub
 
-    Private Sub mnuPlay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuPlay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPlay.Click
         startPlayThread(False)
     End Sub
 
-    Private Sub mnuRecord_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuRecord_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRecord.Click
         record()
     End Sub
 
-    Private Sub mnuStop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuStop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuStop.Click
         [stop]()
     End Sub
 
@@ -284,26 +284,26 @@ Partial Public Class frmProject
 #End Region
 
 #Region "Play & Stop"
-    Private Sub ctxPlay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ctxPlay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxPlay.Click
         mnuPlay_Click(Nothing, Nothing)
     End Sub
 
-    Private Sub ctxRecord_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ctxRecord_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxRecord.Click
         mnuRecord_Click(Nothing, Nothing)
     End Sub
 
-    Private Sub ctxStop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ctxStop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxStop.Click
         mnuStop_Click(Nothing, Nothing)
     End Sub
 
 #End Region
 
 #Region "Open & Save"
-    Private Sub mnuNewSlideshow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuNewSlideshow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuNewSlideshow.Click
         newSlideshow()
     End Sub
 
-    Private Sub mnuOpenSlideshow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuOpenSlideshow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuOpenSlideshow.Click
         Dim res As System.Windows.Forms.DialogResult
         With OpenFileDialog1
             .Multiselect = False
@@ -320,7 +320,7 @@ Partial Public Class frmProject
         End If
     End Sub
 
-    Private Sub mnuSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSave.Click
         ' In VB, a string equals Nothing when it is empty as well, so an empty name also goes
         ' through Save As.
         If mFilename = Nothing Then
@@ -330,7 +330,7 @@ Partial Public Class frmProject
         End If
     End Sub
 
-    Private Sub mnuSaveAs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuSaveAs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSaveAs.Click
         Dim res As System.Windows.Forms.DialogResult
         With SaveFileDialog1
             .CheckPathExists = True
@@ -345,7 +345,7 @@ Partial Public Class frmProject
         End If
     End Sub
 
-    Private Sub mnuRemoveSlides_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuRemoveSlides_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRemoveSlides.Click
         For Each lvi As System.Windows.Forms.ListViewItem In lvSlides.SelectedItems
             ' Clearing Tag detaches the slide from the item before the item is removed.
             lvi.Tag = Nothing
@@ -353,11 +353,11 @@ Partial Public Class frmProject
         Next
     End Sub
 
-    Private Sub ctxRemoveSlides_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ctxRemoveSlides_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxRemoveSlides.Click
         mnuRemoveSlides_Click(Nothing, Nothing)
     End Sub
 
-    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         ' Counts down once per tick from the slideshow delay. With Delay 5, the text shows 5, 4,
         ' 3, 2, 1 and is cleared from the sixth tick on.
         If mSlideshow.Delay - mTicks > 0 Then
@@ -373,7 +373,7 @@ Partial Public Class frmProject
         Me.state = ProjectState.Stopped
     End Sub
 
-    Private Sub mnuArrangeWindows_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuArrangeWindows_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuArrangeWindows.Click
         If mIE IsNot Nothing Then
             WindowsManager.arrangeWindowsVertically(Me.Handle.ToInt32, _
                                                mIE.HWND, _
@@ -381,11 +381,11 @@ Partial Public Class frmProject
         End If
     End Sub
 
-    Private Sub mnuPlaySelectedSlides_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuPlaySelectedSlides_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuPlaySelectedSlides.Click
         startPlayThread(True)
     End Sub
 
-    Private Sub ctxPlaySelectedSlides_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ctxPlaySelectedSlides_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxPlaySelectedSlides.Click
         mnuPlaySelectedSlides_Click(Nothing, Nothing)
     End Sub
 
@@ -402,7 +402,7 @@ Partial Public Class frmProject
         End Select
     End Sub
 
-    Private Sub mnuSlidesSetActionBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuSlidesSetActionBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSlidesSetActionBrowse.Click
         Dim slide As Project.Slide
         For Each lvi As System.Windows.Forms.ListViewItem In lvSlides.SelectedItems
             slide = lvi.Tag
@@ -411,7 +411,7 @@ Partial Public Class frmProject
         refreshItems()
     End Sub
 
-    Private Sub mnuSlidesSetActionDownload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuSlidesSetActionDownload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSlidesSetActionDownload.Click
         Dim slide As Project.Slide
         For Each lvi As System.Windows.Forms.ListViewItem In lvSlides.SelectedItems
             slide = lvi.Tag
@@ -420,7 +420,7 @@ Partial Public Class frmProject
         refreshItems()
     End Sub
 
-    Private Sub mnuSlidesSetActionRequest_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuSlidesSetActionRequest_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSlidesSetActionRequest.Click
         Dim slide As Project.Slide
         For Each lvi As System.Windows.Forms.ListViewItem In lvSlides.SelectedItems
             slide = lvi.Tag
@@ -429,15 +429,15 @@ Partial Public Class frmProject
         refreshItems()
     End Sub
 
-    Private Sub ctxSetSlidesActionBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ctxSetSlidesActionBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxSetSlidesActionBrowse.Click
         mnuSlidesSetActionBrowse_Click(Nothing, Nothing)
     End Sub
 
-    Private Sub ctxSetSlidesActionDownload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ctxSetSlidesActionDownload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxSetSlidesActionDownload.Click
         mnuSlidesSetActionDownload_Click(Nothing, Nothing)
     End Sub
 
-    Private Sub ctxSetSlidesActionRequest_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ctxSetSlidesActionRequest_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxSetSlidesActionRequest.Click
         mnuSlidesSetActionRequest_Click(Nothing, Nothing)
     End Sub
 #End Region
@@ -608,7 +608,7 @@ Partial Public Class frmProject
     End Sub
 
 #Region "Scan Menu"
-    Private Sub mnuScan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuScan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuScan.Click
         ' The options form is kept between scans, so the filters and the last URL carry over.
         If mScanOptions Is Nothing Then
             mScanOptions = New frmScanOptions()
@@ -637,11 +637,11 @@ Partial Public Class frmProject
     End Function
 #End Region
 
-    Private Sub ctxScanFromSlide_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ctxScanFromSlide_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxScanFromSlide.Click
         mnuScanFromSlide_Click(Nothing, Nothing)
     End Sub
 
-    Private Sub mnuScanFromSlide_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuScanFromSlide_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuScanFromSlide.Click
         If lvSlides.SelectedItems.Count = 0 Then Return
 
         Dim lvi As System.Windows.Forms.ListViewItem
@@ -709,7 +709,7 @@ Partial Public Class frmProject
 
     End Sub
 
-    Private Sub mnuAttachBrowser_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuAttachBrowser_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAttachBrowser.Click
         Dim selector As frmBrowserSelector
         selector = New frmBrowserSelector()
         Dim ie As InternetExplorer
@@ -724,14 +724,14 @@ Partial Public Class frmProject
         End If
     End Sub
 
-    Private Sub mnuEditDocument_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuEditDocument_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuEditDocument.Click
         If mIE Is Nothing Then Return
         Dim frm As frmHtmlDocument
         frm = New frmHtmlDocument()
         frm.show(mIE)
     End Sub
 
-    Private Sub mnuEditHTML_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuEditHTML_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuEditHTML.Click
         If mIE Is Nothing Then Return
 
         Dim frm As frmHtmlElement

@@ -13,7 +13,7 @@ Partial Public Class frmProject
     ''' Does nothing when no browser is attached; any failure is shown as an information message
     ''' instead of being raised.
     ''' </summary>
-    Private Sub mnuEditBrowserProperties_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub mnuEditBrowserProperties_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuEditBrowserProperties.Click
         If mIE IsNot Nothing Then
             Try
                 Dim ieprops As New frmInternetExplorer()
@@ -25,7 +25,7 @@ Partial Public Class frmProject
     End Sub
 
 
-    Private Sub mnuEditLocation_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub mnuEditLocation_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuEditLocation.Click
         If mIE IsNot Nothing Then
             Try
                 ' A missing document or one that is not an HTMLDocument throws here and lands in
@@ -40,7 +40,7 @@ Partial Public Class frmProject
         End If
     End Sub
 
-    Private Sub mnuPaste_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub mnuPaste_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuPaste.Click
         Dim tab As Object
         ' The tab's Tag decides the target, so copy and paste act only on the Slides tab and do
         ' nothing elsewhere.
@@ -59,7 +59,7 @@ Partial Public Class frmProject
         End If
     End Sub
 
-    Private Sub mnuCopy_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub mnuCopy_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuCopy.Click
         Dim tab As Object
         tab = TabControl1.SelectedTab.Tag
         If tab = "Slides" Then
@@ -70,15 +70,15 @@ Partial Public Class frmProject
     ''' <summary>
     ''' Sender and event args are unused by the menu handler, so Nothing is passed.
     ''' </summary>
-    Private Sub ctxCopySlides_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ctxCopySlides_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxCopySlides.Click
         mnuCopy_Click(Nothing, Nothing)
     End Sub
 
-    Private Sub ctxPasteSlides_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ctxPasteSlides_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxPasteSlides.Click
         mnuPaste_Click(Nothing, Nothing)
     End Sub
 
-    Private Sub lvReport_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub lvReport_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lvReport.SelectedIndexChanged
 
     End Sub
 

@@ -142,14 +142,14 @@ Partial Public Class frmShells
         ShellsManager.refresh()
     End Sub
 
-    Private Sub lvShells_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub lvShells_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lvShells.DoubleClick
         mnuShowSelectedBrowsers_Click(Nothing, Nothing)
     End Sub
 
     ''' <summary>
     ''' One inspector opens per selected browser. Each row's Tag must be a ShellListener.
     ''' </summary>
-    Private Sub mnuEditBrowser_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuEditBrowser_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuEditBrowser.Click
         Dim lvItem As ListViewItem
         For Each lvItem In Me.lvShells.SelectedItems
             Dim listener As ShellListener = lvItem.Tag
@@ -207,7 +207,7 @@ Partial Public Class frmShells
     ''' <summary>
     ''' Each listed window is closed before the application exits. Every row's Tag must be a Form.
     ''' </summary>
-    Private Sub mnuExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuExit.Click
         Try
 
             ' close all windows
@@ -223,14 +223,14 @@ Partial Public Class frmShells
         End Try
     End Sub
 
-    Private Sub mnuNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuNew.Click
         ShellsManager.newShell()
     End Sub
 
     ''' <summary>
     ''' The menu check is the source here, and the form's TopMost and the toolbar button follow it.
     ''' </summary>
-    Private Sub mnuTopMost_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuTopMost_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuTopMost.Click
         Me.mnuTopMost.Checked = Not Me.mnuTopMost.Checked
         Me.TopMost = Me.mnuTopMost.Checked
         Me.tbbTopmost.Pushed = Me.mnuTopMost.Checked
@@ -240,7 +240,7 @@ Partial Public Class frmShells
     ''' The status text in place before the refresh is put back afterwards. Shells refresh first,
     ''' then window captions, then popup states.
     ''' </summary>
-    Private Sub mnuRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRefresh.Click
         Dim statusText As String = Me.StatusBar1.Text
         Me.StatusBar1.Text = "Refreshing..."
         ShellsManager.refresh()
@@ -252,7 +252,7 @@ Partial Public Class frmShells
     ''' <summary>
     ''' Each selected row's Tag must be a ShellListener, and quit is called on each one.
     ''' </summary>
-    Private Sub mnuCloseSelectedBrowsers_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuCloseSelectedBrowsers_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCloseSelectedBrowsers.Click
         Dim lvItem As ListViewItem
         For Each lvItem In Me.lvShells.SelectedItems
             Dim listener As ShellListener = lvItem.Tag
@@ -260,7 +260,7 @@ Partial Public Class frmShells
         Next
     End Sub
 
-    Private Sub mnuSelectAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuSelectAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSelectAll.Click
         Dim lvItem As ListViewItem
         ' Tab 0 is shells, 1 windows and 2 popups. Any other tab selects nothing.
         Select Case Me.TabControl1.SelectedIndex
@@ -281,7 +281,7 @@ Partial Public Class frmShells
 
     End Sub
 
-    Private Sub mnuCloseAllBrowsers_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuCloseAllBrowsers_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCloseAllBrowsers.Click
         Dim lvItem As ListViewItem
         For Each lvItem In Me.lvShells.Items
             Dim listener As ShellListener = lvItem.Tag
@@ -293,7 +293,7 @@ Partial Public Class frmShells
     ''' Errors are caught per row, so a browser whose window can no longer be shown does not stop
     ''' the others.
     ''' </summary>
-    Private Sub mnuShowSelectedBrowsers_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuShowSelectedBrowsers_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuShowSelectedBrowsers.Click
         Dim lvItem As ListViewItem
         For Each lvItem In Me.lvShells.SelectedItems
             Try
@@ -305,27 +305,27 @@ Partial Public Class frmShells
         Next
     End Sub
 
-    Private Sub ctxRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ctxRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxRefresh.Click
         mnuRefresh_Click(Nothing, Nothing)
     End Sub
 
-    Private Sub ctxCloseSelectedWindows_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ctxCloseSelectedWindows_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxCloseSelectedBrowsers.Click
         mnuCloseSelectedBrowsers_Click(Nothing, Nothing)
     End Sub
 
-    Private Sub ctxCloseAllBrowsers_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ctxCloseAllBrowsers_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxCloseAllBrowsers.Click
         mnuCloseAllBrowsers_Click(Nothing, Nothing)
     End Sub
 
-    Private Sub ctx_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ctx_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxEditBrowser.Click
         mnuEditBrowser_Click(Nothing, Nothing)
     End Sub
 
-    Private Sub ctxSelectAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ctxSelectAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxSelectAll.Click
         mnuSelectAll_Click(Nothing, Nothing)
     End Sub
 
-    Private Sub ctxShowSelectedBrowsers_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ctxShowSelectedBrowsers_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxShowSelectedBrowsers.Click
         mnuShowSelectedBrowsers_Click(Nothing, Nothing)
     End Sub
 
@@ -333,19 +333,19 @@ Partial Public Class frmShells
     ''' Each target is arranged together with this form's own handle. Tabs other than shells and
     ''' windows do nothing.
     ''' </summary>
-    Private Sub mnuArrangeSelectedWindows_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuArrangeSelectedWindows_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuArrangeSelectedWindows.Click
         Dim item As ListViewItem
 
         Select Case TabControl1.SelectedIndex
             Case 0 ' shell tab : we arrange its documents
                 For Each item In Me.lvShells.SelectedItems
                     Dim listener As ShellListener = item.Tag
-                    WindowsManager.arrangeWindowsVertically(Me.Handle.ToInt32, listener.ie.HWND)
+                    WindowsManager.arrangeWindowsVertically(Me.Handle.ToInt32, listener.ie.HWND, 0.4)
                 Next
             Case 1 ' window tab : we arrange its windows
                 For Each item In Me.lvWindows.SelectedItems
                     Dim frm As Form = item.Tag
-                    WindowsManager.arrangeWindowsVertically(Me.Handle.ToInt32, frm.Handle.ToInt32)
+                    WindowsManager.arrangeWindowsVertically(Me.Handle.ToInt32, frm.Handle.ToInt32, 0.4)
                 Next
         End Select
 
@@ -374,7 +374,7 @@ Partial Public Class frmShells
     ''' <summary>
     ''' Each selected popup is opened through its Popup object in Tag.
     ''' </summary>
-    Private Sub lvPopups_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub lvPopups_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lvPopups.DoubleClick
         Dim item As ListViewItem
         For Each item In Me.lvPopups.SelectedItems
             Dim pop As Popup = item.Tag
@@ -382,7 +382,7 @@ Partial Public Class frmShells
         Next
     End Sub
 
-    Private Sub lvWindows_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub lvWindows_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lvWindows.DoubleClick
         Dim item As ListViewItem
         For Each item In Me.lvWindows.SelectedItems
             Dim frm As Form = item.Tag
@@ -391,19 +391,19 @@ Partial Public Class frmShells
         Next
     End Sub
 
-    Private Sub mnuNotifyShowWebdoctor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuNotifyShowWebdoctor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuNotifyShowWebdoctor.Click
         WindowsManager.showMainWindow()
     End Sub
 
-    Private Sub mnuNotifyStopPopups_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuNotifyStopPopups_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuNotifyStopPopups.Click
         mnuPopups_Click(Nothing, Nothing)
     End Sub
 
-    Private Sub mnuNotifyCloseAllBrowsers_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuNotifyCloseAllBrowsers_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuNotifyCloseAllBrowsers.Click
         mnuCloseAllBrowsers_Click(Nothing, Nothing)
     End Sub
 
-    Private Sub mnuCloseAllWindows_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuCloseAllWindows_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCloseAllWindows.Click
 
         For Each lvItem As ListViewItem In Me.lvWindows.Items
             Dim frm As Form = lvItem.Tag
@@ -411,11 +411,11 @@ Partial Public Class frmShells
         Next
     End Sub
 
-    Private Sub mnuNotifyCloseAllWindows_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuNotifyCloseAllWindows_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuNotifyCloseAllWindows.Click
         mnuCloseAllWindows_Click(Nothing, Nothing)
     End Sub
 
-    Private Sub mnuNotifyExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuNotifyExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuNotifyExit.Click
         mnuExit_Click(Nothing, Nothing)
     End Sub
 
@@ -432,7 +432,7 @@ Partial Public Class frmShells
     ''' <summary>
     ''' The menu check is copied from the form property, so the two cannot drift apart.
     ''' </summary>
-    Private Sub mnuShowInTaskBar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuShowInTaskBar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuShowInTaskBar.Click
         Me.ShowInTaskbar = Not Me.ShowInTaskbar
         Me.mnuShowInTaskBar.Checked = Me.ShowInTaskbar
     End Sub
@@ -444,14 +444,14 @@ Partial Public Class frmShells
         Opacity = 1
     End Sub
 
-    Private Sub lvShells_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub lvShells_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lvShells.SelectedIndexChanged
 
     End Sub
 
     ''' <summary>
     ''' Each row has its own Try, so one failing browser shows a message and the loop goes on.
     ''' </summary>
-    Private Sub mnuEditDocuments_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuEditDocuments_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuEditDocument.Click
         Dim lvItem As ListViewItem
         For Each lvItem In Me.lvShells.SelectedItems
             Try
@@ -464,7 +464,7 @@ Partial Public Class frmShells
         Next
     End Sub
 
-    Private Sub mnuEditLocations_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuEditLocations_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuEditLocation.Click
         Dim lvItem As ListViewItem
         For Each lvItem In Me.lvShells.SelectedItems
             Try
@@ -481,7 +481,7 @@ Partial Public Class frmShells
         Next
     End Sub
 
-    Private Sub mnuEditHTML_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuEditHTML_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuEditHTML.Click
         Dim lvItem As ListViewItem
         For Each lvItem In Me.lvShells.SelectedItems
             Try
@@ -503,7 +503,7 @@ Partial Public Class frmShells
     ''' No process found gives one message and moves on to the next row. An exception gives a
     ''' different message that includes the error text.
     ''' </summary>
-    Private Sub mnuEditProcesses_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuEditProcesses_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuEditProcess.Click
         Dim lvItem As ListViewItem
         For Each lvItem In Me.lvShells.SelectedItems
             Try
@@ -525,19 +525,19 @@ Partial Public Class frmShells
     End Sub
 
 
-    Private Sub ctxEditProcess_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ctxEditProcess_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxEditProcess.Click
         mnuEditProcesses_Click(Nothing, Nothing)
     End Sub
 
-    Private Sub ctxEditDocument_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ctxEditDocument_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxEditDocument.Click
         mnuEditDocuments_Click(Nothing, Nothing)
     End Sub
 
-    Private Sub ctxEditHTML_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ctxEditHTML_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxEditHTML.Click
         mnuEditHTML_Click(Nothing, Nothing)
     End Sub
 
-    Private Sub ctxEditLocation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ctxEditLocation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxEditLocation.Click
         mnuEditLocations_Click(Nothing, Nothing)
     End Sub
 
@@ -545,7 +545,7 @@ Partial Public Class frmShells
     ''' Each properties window opens at the default location and not on top, with its menu and
     ''' button unchecked to match.
     ''' </summary>
-    Private Sub mnuEditPopups_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuEditPopups_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuEditPopups.Click
         Dim item As ListViewItem
         For Each item In Me.lvPopups.SelectedItems
             Dim frmPopup As frmPopupProperties = New frmPopupProperties
@@ -557,11 +557,11 @@ Partial Public Class frmShells
         Next
     End Sub
 
-    Private Sub lvWindows_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub lvWindows_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lvWindows.SelectedIndexChanged
 
     End Sub
 
-    Private Sub mnuShowSelectedWindows_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuShowSelectedWindows_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuShowSelectedWindows.Click
         Dim item As ListViewItem
         For Each item In Me.lvWindows.SelectedItems
             Dim frm As Form = item.Tag
@@ -570,7 +570,7 @@ Partial Public Class frmShells
         Next
     End Sub
 
-    Private Sub mnuCloseSelectedWindows_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuCloseSelectedWindows_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCloseSelectedWindows.Click
         Dim item As ListViewItem
         For Each item In Me.lvWindows.SelectedItems
             Dim frm As Form = item.Tag
@@ -578,30 +578,30 @@ Partial Public Class frmShells
         Next
     End Sub
 
-    Private Sub ctxSelectAllWindows_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ctxSelectAllWindows_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxSelectAllWindows.Click
         mnuSelectAll_Click(Nothing, Nothing)
     End Sub
 
-    Private Sub ctxWindowsRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ctxWindowsRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxWindowsRefresh.Click
         mnuRefresh_Click(Nothing, Nothing)
     End Sub
 
-    Private Sub ctxShowSelectedWindows_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ctxShowSelectedWindows_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxShowSelectedWindows.Click
         mnuShowSelectedWindows_Click(Nothing, Nothing)
     End Sub
 
-    Private Sub ctxCloseSelectedWindows_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ctxCloseSelectedWindows_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxCloseSelectedWindows.Click
         mnuCloseSelectedWindows_Click(Nothing, Nothing)
     End Sub
 
-    Private Sub ctxCloseAllWindows_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ctxCloseAllWindows_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxCloseAllWindows.Click
         mnuCloseAllWindows_Click(Nothing, Nothing)
     End Sub
 
     ''' <summary>
     ''' The Tag is cleared so the removed row no longer refers to the Popup.
     ''' </summary>
-    Private Sub mnuCloseSelectedPopups_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuCloseSelectedPopups_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCloseSelectedPopups.Click
         Dim item As ListViewItem
         For Each item In Me.lvPopups.SelectedItems
             item.Tag = Nothing
@@ -609,7 +609,7 @@ Partial Public Class frmShells
         Next
     End Sub
 
-    Private Sub mnuCloseAllPopups_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuCloseAllPopups_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCloseAllPopups.Click
         Dim item As ListViewItem
         For Each item In Me.lvPopups.Items
             item.Tag = Nothing
@@ -617,35 +617,35 @@ Partial Public Class frmShells
         Next
     End Sub
 
-    Private Sub ctxSelectAllPopups_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ctxSelectAllPopups_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxSelectAllPopups.Click
         mnuSelectAll_Click(Nothing, Nothing)
     End Sub
 
-    Private Sub ctxRefreshPopups_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ctxRefreshPopups_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxRefreshPopups.Click
         mnuRefresh_Click(Nothing, Nothing)
     End Sub
 
-    Private Sub ctxViewPopupsPropeties_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ctxViewPopupsPropeties_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxViewPopupsPropeties.Click
         mnuEditPopups_Click(Nothing, Nothing)
     End Sub
 
-    Private Sub ctxCloseSelectedPopups_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ctxCloseSelectedPopups_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxCloseSelectedPopups.Click
         mnuCloseSelectedPopups_Click(Nothing, Nothing)
     End Sub
 
-    Private Sub ctxCloseAllPopups_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ctxCloseAllPopups_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxCloseAllPopups.Click
         mnuCloseAllPopups_Click(Nothing, Nothing)
     End Sub
 
-    Private Sub ctxArrangeSelectedWindows_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ctxArrangeSelectedWindows_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxArrangeSelectedWindows.Click
         mnuArrangeSelectedWindows_Click(Nothing, Nothing)
     End Sub
 
-    Private Sub ctxArrangeSelectedBrowsers_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ctxArrangeSelectedBrowsers_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxArrangeSelectedBrowsers.Click
         mnuArrangeSelectedWindows_Click(Nothing, Nothing)
     End Sub
 
-    Private Sub mnuMinimizeSelectedWindows_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuMinimizeSelectedWindows_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuMinimizeSelectedWindows.Click
         Dim item As ListViewItem
         For Each item In Me.lvWindows.SelectedItems
             Dim frm As Form = item.Tag

@@ -49,7 +49,7 @@ Partial Public Class frmShells
         Information
         Webspy
     End Enum
-    Private Sub mnuMinimizeAllWindows_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuMinimizeAllWindows_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuMinimizeAllWindows.Click
         Dim frm As Form
         Dim lvi As ListViewItem
         For Each lvi In lvWindows.Items
@@ -59,29 +59,29 @@ Partial Public Class frmShells
         Next
     End Sub
 
-    Private Sub ctxMinimizeSelectedWindows_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ctxMinimizeSelectedWindows_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ctxMinimizeSelectedWindows.Click
         ' Forwards with Nothing for sender and e, so the target handler must not rely on either.
         mnuMinimizeSelectedWindows_Click(Nothing, Nothing)
     End Sub
 
-    Private Sub ctxMinimizeAllWindows_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ctxMinimizeAllWindows_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ctxMinimizeAllWindows.Click
         mnuMinimizeAllWindows_Click(Nothing, Nothing)
     End Sub
 
-    Private Sub mnuEditSettings_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuEditSettings_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuEditSettings.Click
         Dim frm As New frmOptions()
         frm.showDialog(Me, frmOptions.OptionTabs.DefaultTab)
     End Sub
 
-    Private Sub mnuNewHTTPRequest_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuNewHTTPRequest_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuNewHTTPRequest.Click
         'create new HTTP request
         WindowsManager.newRequest("http://")
     End Sub
 
-    Private Sub ctxEditHTTPRequest_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ctxEditHTTPRequest_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ctxEditHTTPRequest.Click
         mnuEditHTTPRequest_Click(Nothing, Nothing)
     End Sub
-    Private Sub mnuEditHTTPRequest_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuEditHTTPRequest_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuEditHTTPRequest.Click
         Dim lvi As ListViewItem
         ' Each selected item's Tag must hold a ShellListener; a failure on one item is shown and
         ' the loop moves on to the next.
@@ -95,7 +95,7 @@ Partial Public Class frmShells
             End Try
         Next
     End Sub
-    Private Sub mnuNewWebSlide_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuNewWebSlide_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuNewWebSlide.Click
         WindowsManager.newProject()
     End Sub
 
@@ -112,18 +112,18 @@ Partial Public Class frmShells
             Me.WindowState = FormWindowState.Minimized
         End If
     End Sub
-    Private Sub NotifyIcon1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub NotifyIcon1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles NotifyIcon1.DoubleClick
         WindowsManager.showMainWindow()
     End Sub
-    Private Sub mnuAbout_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuAbout_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuAbout.Click
         Dim frmA As New frmAbout
         frmA.ShowDialog()
     End Sub
-    Private Sub mnuCurrentProcess_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuCurrentProcess_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuCurrentProcess.Click
         Dim frm As New frmProcess
         frm.show(Process.GetCurrentProcess)
     End Sub
-    Private Sub mnuEditHTMLWindow_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuEditHTMLWindow_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuEditHTMLWindow.Click
         Dim lvi As ListViewItem
         For Each lvi In lvShells.SelectedItems
             Try
@@ -138,10 +138,10 @@ Partial Public Class frmShells
             End Try
         Next
     End Sub
-    Private Sub ctxEditHTMLWindow_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ctxEditHTMLWindow_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ctxEditHTMLWindow.Click
         mnuEditHTMLWindow_Click(Nothing, Nothing)
     End Sub
-    Private Sub mnuToggleWebspy_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuToggleWebspy_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuToggleWebspy.Click
         Dim lvi As ListViewItem
         For Each lvi In lvShells.SelectedItems
             ' No Try wraps this loop, so an exception on one browser ends it for the remaining
@@ -152,10 +152,10 @@ Partial Public Class frmShells
             browser.display()
         Next
     End Sub
-    Private Sub ctxToggleWebspy_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ctxToggleWebspy_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ctxToggleWebspy.Click
         mnuToggleWebspy_Click(Nothing, Nothing)
     End Sub
-    Private Sub mnuDonate_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuDonate_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuDonate.Click
         Dim x As String = "https://www.paypal.com/cgi-bin/webscr?cmd=_xclick&business=owner%40mail%2eexample&item_name=WebDoctor%2eNet&no_shipping=0&no_note=1&tax=0&currency_code=EUR&charset=UTF%2d8&charset=UTF%2d8"
         ' Opens in Internet Explorer by name rather than the default browser.
         System.Diagnostics.Process.Start("iexplore.exe", x)

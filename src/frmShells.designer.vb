@@ -186,6 +186,7 @@ Partial Class frmShells
 
     Private Const WM_ENDSESSION As Integer = &H16
     Private Const WM_QUERYENDSESSION As Integer = &H11
+    Private isSessionEnding As Boolean = False
 
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
