@@ -98,13 +98,6 @@ Partial Public Class frmShells
     Private Sub mnuNewWebSlide_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuNewWebSlide.Click
         WindowsManager.newProject()
     End Sub
-    Private Sub mnuOpenProject_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuOpenProject.Click
-        Dim dlg As New OpenFileDialog
-        dlg.Filter = "WebDoctor projects (*.wdp)|*.wdp"
-        If dlg.ShowDialog(Me) = DialogResult.OK Then
-            WindowsManager.openProject(dlg.FileName)
-        End If
-    End Sub
 
     ''' <summary>
     ''' Only when isSessionEnding is set is the close allowed and the whole application exited;
