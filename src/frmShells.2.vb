@@ -216,7 +216,9 @@ Partial Public Class frmShells
                 frm.Close()
             Next
 
-            Application.Exit()
+            ' Application.Exit would raise the main window's Closing, which cancels it; ending this
+            ' thread's message loop ends the program once the other windows are closed.
+            Application.ExitThread()
 
         Catch ex As Exception
 

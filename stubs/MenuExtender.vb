@@ -174,6 +174,8 @@ Namespace MenuExtender
 
         Private Sub item_DrawItem(ByVal sender As Object, ByVal e As DrawItemEventArgs)
             Dim item As MenuItem = CType(sender, MenuItem)
+            ' Mono still draws a hidden item, over its neighbours.
+            If Not item.Visible Then Return
             Dim g As Graphics = e.Graphics
             Dim r As Rectangle = e.Bounds
             Dim selected As Boolean = (e.State And (DrawItemState.Selected Or DrawItemState.HotLight)) <> 0
