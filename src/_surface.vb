@@ -71,28 +71,6 @@ Public Class frmHtmlElement
 End Class
 ' ==== end placeholder: frmHtmlElement ====
 
-' ==== placeholder: frmProcess, frmAbout, frmOptions, proxyManager (issues 9 and 5) ====
-Public Class frmProcess
-    Inherits Form
-    Public Overloads Sub show(ByVal p As System.Diagnostics.Process)
-    End Sub
-End Class
-Public Class frmAbout
-    Inherits Form
-End Class
-Public Class frmOptions
-    Inherits Form
-    Public Enum OptionTabs
-        DefaultTab
-    End Enum
-    Public Overloads Function showDialog(ByVal owner As IWin32Window, ByVal tab As OptionTabs) As DialogResult
-    End Function
-End Class
-Public Class proxyManager
-    Public Shared proxy As System.Net.IWebProxy
-End Class
-' ==== end placeholder: frmProcess, frmAbout, frmOptions, proxyManager ====
-
 ' ==== placeholder: frmWebRequest (issue 10) ====
 Public Class frmWebRequest
     Inherits Form
