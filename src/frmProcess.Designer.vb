@@ -283,7 +283,6 @@ Partial Public Class frmProcess
         Me.lvEnvironment.Location = New System.Drawing.Point(0, 0)
         Me.lvEnvironment.Name = "lvEnvironment"
         Me.lvEnvironment.Size = New System.Drawing.Size(464, 376)
-        Me.lvEnvironment.Sorting = System.Windows.Forms.SortOrder.Ascending
         Me.lvEnvironment.TabIndex = 0
         Me.lvEnvironment.View = System.Windows.Forms.View.Details
         '
