@@ -89,12 +89,15 @@ Namespace SHDocVw
 
         ' The browsers with a window that have not quit, as ShellWindows lists them.
         Private Shared mOpen As New List(Of InternetExplorerClass)
+        Private Shared mWindows As Integer
 
         Private mSinks As New EventSinks
         ' The browser that raises the events: Me, or for a frame the browser holding the page.
         Private mEvents As InternetExplorerClass
         Private mParent As InternetExplorerClass
         Private mFrameName As String = ""
+        ' For a frame: its FRAME or IFRAME element, whose ContentDocument is the frame's page.
+        Private mFrameElement As mshtml.HTMLFrameBaseClass
         Private mFrames As New List(Of InternetExplorerClass)
         Private mHost As Control
         Private mWindow As BrowserWindow
@@ -133,6 +136,10 @@ Namespace SHDocVw
         ''' </summary>
         Public Sub New()
             mEvents = Me
+            ' New windows open cascaded, as IE's do.
+            Dim cascade As Integer = 24 * (Interlocked.Increment(mWindows) Mod 10)
+            mLeft += cascade
+            mTop += cascade
             Dim ready As New ManualResetEvent(False)
             Dim t As New Thread(Sub()
                                     mWindow = New BrowserWindow(Me)
@@ -159,12 +166,13 @@ Namespace SHDocVw
         End Sub
 
         ''' <summary>
-        ''' A frame of the page that parent holds.
+        ''' The frame that element makes on the page that parent holds.
         ''' </summary>
-        Private Sub New(ByVal parent As InternetExplorerClass, ByVal frameName As String)
+        Private Sub New(ByVal parent As InternetExplorerClass, ByVal frameName As String, ByVal element As mshtml.HTMLFrameBaseClass)
             mEvents = parent.mEvents
             mParent = parent
             mFrameName = frameName
+            mFrameElement = element
             mCookies = parent.mCookies
         End Sub
 
@@ -383,11 +391,9 @@ Namespace SHDocVw
             RaiseEvent NavigateComplete2(browser, finalUrl)
 
             Dim doc As New mshtml.HTMLDocumentClass(browser, finalUrl, html)
-            Try
-                doc.cookie = documentCookie(finalUrl)
-            Catch ex As Exception
-            End Try
+            setDocumentCookies(doc, finalUrl)
             browser.mDocument = doc
+            If browser.mFrameElement IsNot Nothing Then browser.mFrameElement.ContentDocument = doc
             browser.mTitle = "" & CType(doc, mshtml.IHTMLDocument2).title
             browser.mFrames = New List(Of InternetExplorerClass)
             browser.mReadyState = tagREADYSTATE.READYSTATE_INTERACTIVE
@@ -398,12 +404,11 @@ Namespace SHDocVw
                 For Each frame As mshtml.HTMLFrameBaseClass In frameElements(doc)
                     Dim frameBase As mshtml.IHTMLFrameBase = TryCast(frame, mshtml.IHTMLFrameBase)
                     If frameBase Is Nothing Then Continue For
-                    Dim child As New InternetExplorerClass(browser, "" & frameBase.name)
+                    Dim child As New InternetExplorerClass(browser, "" & frameBase.name, frame)
                     browser.mFrames.Add(child)
                     Dim src As String = ("" & frameBase.src).Trim()
                     If src = "" Then src = "about:blank"
                     load(child, absoluteUrl(finalUrl, src), Nothing, child.mFrameName, Nothing, "", child.mNavigation, depth + 1)
-                    If child.mDocument IsNot Nothing Then frame.ContentDocument = child.mDocument
                     If browser.mNavigation <> number OrElse mQuit Then Return
                 Next
             End If
@@ -435,18 +440,17 @@ Namespace SHDocVw
         End Function
 
         ''' <summary>
-        ''' The page's cookies as document.cookie gives them (name=value pairs, not HttpOnly ones).
+        ''' The page's cookies (this browser's for its address, not HttpOnly ones) go into
+        ''' document.cookie, one at a time.
         ''' </summary>
-        Private Function documentCookie(ByVal address As String) As String
-            Dim pairs As New List(Of String)
+        Private Sub setDocumentCookies(ByVal doc As mshtml.HTMLDocumentClass, ByVal address As String)
             Try
                 For Each c As Cookie In mCookies.GetCookies(New Uri(address))
-                    If Not c.HttpOnly Then pairs.Add(c.Name & "=" & c.Value)
+                    If Not c.HttpOnly Then doc.cookie = c.Name & "=" & c.Value
                 Next
             Catch ex As Exception
             End Try
-            Return String.Join("; ", pairs.ToArray())
-        End Function
+        End Sub
 
         ''' <summary>
         ''' Fetches the page: GET, or POST when post bytes are given, with the header lines and this
@@ -629,7 +633,7 @@ Namespace SHDocVw
             If doc.links Is Nothing Then Return
             Try
                 For Each link As mshtml.IHTMLElement In doc.links
-                    Dim anchor As mshtml.IHTMLAnchorElement = TryCast(link, mshtml.IHTMLAnchorElement)
+                    Dim anchor As mshtml.HTMLAnchorElement = TryCast(link, mshtml.HTMLAnchorElement)
                     If anchor IsNot Nothing Then
                         Dim target As String = "" & anchor.target
                         If target = "" Then target = browser.mFrameName
