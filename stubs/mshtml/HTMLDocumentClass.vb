@@ -396,19 +396,23 @@ Namespace mshtml
         End Property
 
         ''' <summary>
-        ''' Reads as "a=1; b=2". Setting takes one cookie ("a=1", attributes after ';' are
-        ''' dropped) and adds it or replaces the one of that name; the browser sets each
-        ''' Set-Cookie of the page this way.
+        ''' Reads as "a=1; b=2". Setting adds each name=value of the text, or replaces the cookie of
+        ''' that name; the attributes of a cookie (path, expires, ...) are dropped. So both
+        ''' "a=1; path=/" and the browser's "a=1; b=2" set their cookies.
         ''' </summary>
         Public Property cookie() As String Implements DispHTMLDocument.cookie, IHTMLDocument2.cookie
             Get
                 Return String.Join("; ", mCookies.ToArray())
             End Get
             Set(ByVal value As String)
-                Dim c As String = value.Split(";"c)(0).Trim()
-                Dim name As String = c.Split("="c)(0)
-                mCookies.RemoveAll(Function(x) x.Split("="c)(0) = name)
-                mCookies.Add(c)
+                Dim attributes() As String = {"path", "domain", "expires", "max-age", "secure", "httponly", "samesite"}
+                For Each c As String In value.Split(";"c)
+                    Dim name As String = c.Split("="c)(0).Trim()
+                    If c.Contains("=") AndAlso Array.IndexOf(attributes, name.ToLower()) < 0 Then
+                        mCookies.RemoveAll(Function(x) x.Split("="c)(0) = name)
+                        mCookies.Add(c.Trim())
+                    End If
+                Next
             End Set
         End Property
 

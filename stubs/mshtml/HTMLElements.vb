@@ -9,7 +9,7 @@ Namespace mshtml
 
     Public Class HTMLAnchorElementClass
         Inherits HTMLElementBase
-        Implements HTMLAnchorElement
+        Implements HTMLAnchorElement, IHTMLAnchorElement
 
         Friend Sub New(ByVal doc As HTMLDocumentClass, ByVal node As HtmlNode)
             MyBase.New(doc, node)
@@ -35,7 +35,7 @@ Namespace mshtml
             End Set
         End Property
 
-        Private Property accessKey_() As String Implements DispHTMLAnchorElement.accessKey
+        Private Property accessKey_() As String Implements DispHTMLAnchorElement.accessKey, IHTMLAnchorElement.accessKey
             Get
                 Return accessKey
             End Get
@@ -44,7 +44,7 @@ Namespace mshtml
             End Set
         End Property
 
-        Private Property tabIndex_() As Short Implements DispHTMLAnchorElement.tabIndex
+        Private Property tabIndex_() As Short Implements DispHTMLAnchorElement.tabIndex, IHTMLAnchorElement.tabIndex
             Get
                 Return tabIndex
             End Get
@@ -53,15 +53,15 @@ Namespace mshtml
             End Set
         End Property
 
-        Private Sub focus_() Implements DispHTMLAnchorElement.focus
+        Private Sub focus_() Implements DispHTMLAnchorElement.focus, IHTMLAnchorElement.focus
             focus()
         End Sub
 
-        Private Sub blur_() Implements DispHTMLAnchorElement.blur
+        Private Sub blur_() Implements DispHTMLAnchorElement.blur, IHTMLAnchorElement.blur
             blur()
         End Sub
 
-        Public Property href() As String Implements DispHTMLAnchorElement.href
+        Public Property href() As String Implements DispHTMLAnchorElement.href, IHTMLAnchorElement.href
             Get
                 Return absUrl("href")
             End Get
@@ -70,7 +70,7 @@ Namespace mshtml
             End Set
         End Property
 
-        Public Property target() As String Implements DispHTMLAnchorElement.target
+        Public Property target() As String Implements DispHTMLAnchorElement.target, IHTMLAnchorElement.target
             Get
                 Return str("target")
             End Get
@@ -79,7 +79,7 @@ Namespace mshtml
             End Set
         End Property
 
-        Public Property rel() As String Implements DispHTMLAnchorElement.rel
+        Public Property rel() As String Implements DispHTMLAnchorElement.rel, IHTMLAnchorElement.rel
             Get
                 Return str("rel")
             End Get
@@ -88,7 +88,7 @@ Namespace mshtml
             End Set
         End Property
 
-        Public Property rev() As String Implements DispHTMLAnchorElement.rev
+        Public Property rev() As String Implements DispHTMLAnchorElement.rev, IHTMLAnchorElement.rev
             Get
                 Return str("rev")
             End Get
@@ -97,7 +97,7 @@ Namespace mshtml
             End Set
         End Property
 
-        Public Property urn() As String Implements DispHTMLAnchorElement.urn
+        Public Property urn() As String Implements DispHTMLAnchorElement.urn, IHTMLAnchorElement.urn
             Get
                 Return str("urn")
             End Get
@@ -106,7 +106,7 @@ Namespace mshtml
             End Set
         End Property
 
-        Public Property Methods() As String Implements DispHTMLAnchorElement.Methods
+        Public Property Methods() As String Implements DispHTMLAnchorElement.Methods, IHTMLAnchorElement.Methods
             Get
                 Return str("methods")
             End Get
@@ -115,7 +115,7 @@ Namespace mshtml
             End Set
         End Property
 
-        Public Property name() As String Implements DispHTMLAnchorElement.name
+        Public Property name() As String Implements DispHTMLAnchorElement.name, IHTMLAnchorElement.name
             Get
                 Return str("name")
             End Get
@@ -169,7 +169,7 @@ Namespace mshtml
             End Set
         End Property
 
-        Public Property host() As String Implements DispHTMLAnchorElement.host
+        Public Property host() As String Implements DispHTMLAnchorElement.host, IHTMLAnchorElement.host
             Get
                 Return UrlParts.part(href, "host")
             End Get
@@ -178,7 +178,7 @@ Namespace mshtml
             End Set
         End Property
 
-        Public Property hostname() As String Implements DispHTMLAnchorElement.hostname
+        Public Property hostname() As String Implements DispHTMLAnchorElement.hostname, IHTMLAnchorElement.hostname
             Get
                 Return UrlParts.part(href, "hostname")
             End Get
@@ -187,7 +187,7 @@ Namespace mshtml
             End Set
         End Property
 
-        Public Property pathname() As String Implements DispHTMLAnchorElement.pathname
+        Public Property pathname() As String Implements DispHTMLAnchorElement.pathname, IHTMLAnchorElement.pathname
             Get
                 Return UrlParts.part(href, "pathname")
             End Get
@@ -196,7 +196,7 @@ Namespace mshtml
             End Set
         End Property
 
-        Public Property port() As String Implements DispHTMLAnchorElement.port
+        Public Property port() As String Implements DispHTMLAnchorElement.port, IHTMLAnchorElement.port
             Get
                 Return UrlParts.part(href, "port")
             End Get
@@ -205,7 +205,7 @@ Namespace mshtml
             End Set
         End Property
 
-        Public Property protocol() As String Implements DispHTMLAnchorElement.protocol
+        Public Property protocol() As String Implements DispHTMLAnchorElement.protocol, IHTMLAnchorElement.protocol
             Get
                 Return UrlParts.part(href, "protocol")
             End Get
@@ -214,7 +214,7 @@ Namespace mshtml
             End Set
         End Property
 
-        Public Property search() As String Implements DispHTMLAnchorElement.search
+        Public Property search() As String Implements DispHTMLAnchorElement.search, IHTMLAnchorElement.search
             Get
                 Return UrlParts.part(href, "search")
             End Get
@@ -223,7 +223,7 @@ Namespace mshtml
             End Set
         End Property
 
-        Public Property hash() As String Implements DispHTMLAnchorElement.hash
+        Public Property hash() As String Implements DispHTMLAnchorElement.hash, IHTMLAnchorElement.hash
             Get
                 Return UrlParts.part(href, "hash")
             End Get
@@ -232,7 +232,7 @@ Namespace mshtml
             End Set
         End Property
 
-        Public ReadOnly Property protocolLong() As String Implements DispHTMLAnchorElement.protocolLong
+        Public ReadOnly Property protocolLong() As String Implements DispHTMLAnchorElement.protocolLong, IHTMLAnchorElement.protocolLong
             Get
                 Return UrlParts.protocolName(href)
             End Get
@@ -241,13 +241,13 @@ Namespace mshtml
         ''' <summary>
         ''' The type of the linked file is not known without loading it: "".
         ''' </summary>
-        Public ReadOnly Property mimeType() As String Implements DispHTMLAnchorElement.mimeType
+        Public ReadOnly Property mimeType() As String Implements DispHTMLAnchorElement.mimeType, IHTMLAnchorElement.mimeType
             Get
                 Return ""
             End Get
         End Property
 
-        Public ReadOnly Property nameProp() As String Implements DispHTMLAnchorElement.nameProp
+        Public ReadOnly Property nameProp() As String Implements DispHTMLAnchorElement.nameProp, IHTMLAnchorElement.nameProp
             Get
                 Return UrlParts.fileName(href)
             End Get

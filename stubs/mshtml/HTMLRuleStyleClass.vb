@@ -73,6 +73,16 @@ Namespace mshtml
             Return "auto"
         End Function
 
+        ''' <summary>
+        ''' Read late-bound from a current style, as IE's IHTMLCurrentStyle3 has it: without a
+        ''' renderer no element has layout.
+        ''' </summary>
+        Public ReadOnly Property hasLayout() As Boolean
+            Get
+                Return False
+            End Get
+        End Property
+
         Public Property cssText() As String Implements IHTMLRuleStyle.cssText
             Get
                 Return mDecl.ToString()

@@ -113,6 +113,30 @@ Namespace mshtml
         Sub [select]()
     End Interface
 
+    Public Interface IHTMLAnchorElement
+        Property href() As String
+        Property target() As String
+        Property rel() As String
+        Property rev() As String
+        Property urn() As String
+        Property Methods() As String
+        Property name() As String
+        Property host() As String
+        Property hostname() As String
+        Property pathname() As String
+        Property port() As String
+        Property protocol() As String
+        Property search() As String
+        Property hash() As String
+        Property accessKey() As String
+        ReadOnly Property protocolLong() As String
+        ReadOnly Property mimeType() As String
+        ReadOnly Property nameProp() As String
+        Property tabIndex() As Short
+        Sub focus()
+        Sub blur()
+    End Interface
+
     Public Interface DispHTMLAnchorElement
         Property innerText() As String
         Sub click()
