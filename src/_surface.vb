@@ -1,45 +1,6 @@
 ' Compile surface: placeholders that let the whole program build until each part is written.
 ' Each block is deleted when its real class lands; the file goes when it is empty.
 
-' ==== placeholder: Browsers (issue 6) ====
-Namespace Browsers
-    Public Class ShellsManager
-        Public Shared lvShells As ListView
-        Public Shared popupHandler As AxSHDocVw.AxWebBrowser
-        Public Shared stopPopups As Boolean
-        Public Shared Sub refresh()
-        End Sub
-        Public Shared Sub newShell()
-        End Sub
-        Public Shared Sub newShell(ByVal url As String)
-        End Sub
-    End Class
-    Public Class ShellListener
-        Public ie As SHDocVw.InternetExplorer
-        Public Sub quit()
-        End Sub
-        Public Sub toggleWebSpyMode()
-        End Sub
-        Public Sub display()
-        End Sub
-    End Class
-    Public Class Popup
-        Public Enum eStates
-            stopped
-            opened
-        End Enum
-        Public timestamp As Date
-        Public URL As String
-        Public id As Integer
-        Public state As eStates
-        Public stateText As String
-        Public stateChanged As Boolean
-        Public Sub open()
-        End Sub
-    End Class
-End Namespace
-' ==== end placeholder: Browsers ====
-
 ' ==== placeholder: inspectors (issue 7) ====
 Public Class frmInternetExplorer
     Inherits Form
