@@ -1,4 +1,3 @@
-Imports System.Net
 Imports webdoctor
 Imports webdoctor.Browsers
 
@@ -8,42 +7,17 @@ Imports webdoctor.Browsers
 Public Class BrowsersTests
     Implements IDisposable
 
-    Private mServer As HttpListener
+    Private mServer As TestServer
     Private mBase As String
     Private mMain As frmShells
 
     Public Sub New()
-        ' A free port: bind a TcpListener to port 0, read it, free it.
-        Dim t As New Sockets.TcpListener(IPAddress.Loopback, 0)
-        t.Start()
-        Dim port As Integer = CType(t.LocalEndpoint, IPEndPoint).Port
-        t.Stop()
-        mBase = "http://127.0.0.1:" & port & "/"
-        mServer = New HttpListener
-        mServer.Prefixes.Add(mBase)
-        mServer.Start()
-        mServer.BeginGetContext(AddressOf serve, Nothing)
-
+        mServer = New TestServer(Function(path, request) TestServer.Page("<html><head><title>" & path & "</title></head><body><a href=""/pop"" target=""_blank"">pop</a></body></html>"))
+        mBase = mServer.BaseUrl
         mMain = New frmShells
         WindowsManager.mainWindow = mMain
         mMain.Show()
         Application.DoEvents()
-    End Sub
-
-    Private Sub serve(ByVal ar As IAsyncResult)
-        Dim ctx As HttpListenerContext
-        Try
-            ctx = mServer.EndGetContext(ar)
-            mServer.BeginGetContext(AddressOf serve, Nothing)
-        Catch ex As Exception
-            Return
-        End Try
-        Dim html As String = "<html><head><title>" & ctx.Request.Url.AbsolutePath & "</title></head><body>" & _
-                             "<a href=""/pop"" target=""_blank"">pop</a></body></html>"
-        Dim b As Byte() = Text.Encoding.UTF8.GetBytes(html)
-        ctx.Response.ContentType = "text/html; charset=utf-8"
-        ctx.Response.OutputStream.Write(b, 0, b.Length)
-        ctx.Response.Close()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -53,10 +27,10 @@ Public Class BrowsersTests
             Catch ex As Exception
             End Try
         Next
-        pump(Function() False, 300)
+        TestServer.WaitFor(Function() False, 1)
         ShellsManager.stopPopups = False
         mMain.Dispose()
-        mServer.Close()
+        mServer.Dispose()
     End Sub
 
     Private Function list(ByVal name As String) As ListView
@@ -65,17 +39,6 @@ Public Class BrowsersTests
 
     Private Function rows(ByVal name As String) As ListViewItem()
         Return list(name).Items.Cast(Of ListViewItem).ToArray()
-    End Function
-
-    ''' <summary>Pumps the main window's messages until done or the time is up.</summary>
-    Private Function pump(ByVal done As Func(Of Boolean), Optional ByVal ms As Integer = 10000) As Boolean
-        Dim until As Date = Now.AddMilliseconds(ms)
-        While Now < until
-            Application.DoEvents()
-            If done() Then Return True
-            Threading.Thread.Sleep(20)
-        End While
-        Return done()
     End Function
 
     Private Function menu(ByVal m As Menu, ByVal text As String) As MenuItem
@@ -90,7 +53,7 @@ Public Class BrowsersTests
     ''' <summary>A new browser of the program, listed and loaded on the address.</summary>
     Private Function openShell(ByVal url As String) As ShellListener
         ShellsManager.newShell(url)
-        Assert.True(pump(Function() rows("lvShells").Any(Function(r) r.SubItems(1).Text = url)))
+        Assert.True(TestServer.WaitFor(Function() rows("lvShells").Any(Function(r) r.SubItems(1).Text = url)))
         Return rows("lvShells").First(Function(r) r.SubItems(1).Text = url).Tag
     End Function
 
@@ -99,14 +62,14 @@ Public Class BrowsersTests
         Dim url As String = mBase & "one"
         Dim ie As New SHDocVw.InternetExplorerClass
         ie.Navigate2(url)
-        pump(Function() ie.LocationURL = url AndAlso Not ie.Busy)
+        TestServer.WaitFor(Function() ie.LocationURL = url AndAlso Not ie.Busy)
 
         ShellsManager.refresh()
         Dim row As ListViewItem = rows("lvShells").Single(Function(r) CType(r.Tag, ShellListener).ie Is ie)
         Assert.Equal(url, row.SubItems(1).Text)
 
         CType(row.Tag, ShellListener).quit()
-        Assert.True(pump(Function() row.ListView Is Nothing))
+        Assert.True(TestServer.WaitFor(Function() row.ListView Is Nothing))
         ShellsManager.refresh()
         Assert.DoesNotContain(rows("lvShells"), Function(r) CType(r.Tag, ShellListener).ie Is ie)
     End Sub
@@ -119,8 +82,8 @@ Public Class BrowsersTests
         Assert.True(ShellsManager.stopPopups)
 
         listener.ie.Navigate2(mBase & "pop", Nothing, "_blank")
-        Assert.True(pump(Function() rows("lvPopups").Length > 0))
-        pump(Function() False, 500)
+        Assert.True(TestServer.WaitFor(Function() rows("lvPopups").Length > 0))
+        TestServer.WaitFor(Function() False, 1)
         Dim row As ListViewItem = rows("lvPopups").Single()
         Dim pop As Popup = row.Tag
         Assert.Equal(mBase & "pop", row.SubItems(1).Text)
@@ -128,7 +91,7 @@ Public Class BrowsersTests
         Assert.Equal(browsers, New SHDocVw.ShellWindowsClass().Count)
 
         pop.open()
-        Assert.True(pump(Function() rows("lvShells").Any(Function(r) r.SubItems(1).Text = mBase & "pop")))
+        Assert.True(TestServer.WaitFor(Function() rows("lvShells").Any(Function(r) r.SubItems(1).Text = mBase & "pop")))
         menu(mMain.Menu, "Refresh").PerformClick()
         Assert.Equal("opened", row.SubItems(2).Text)
     End Sub
@@ -141,7 +104,7 @@ Public Class BrowsersTests
         Assert.Equal(CInt(frmShells.IconIndex.Webspy), rows("lvShells").Single(Function(r) r.Tag Is listener).ImageIndex)
 
         listener.ie.Navigate2(mBase & "next", Nothing, "_self")
-        Assert.True(pump(Function() rows("lvRedirections").Any(Function(r) r.SubItems(1).Text = mBase & "next")))
+        Assert.True(TestServer.WaitFor(Function() rows("lvRedirections").Any(Function(r) r.SubItems(1).Text = mBase & "next")))
         Assert.Equal("_self", rows("lvRedirections").First(Function(r) r.SubItems(1).Text = mBase & "next").SubItems(2).Text)
     End Sub
 
