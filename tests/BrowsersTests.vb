@@ -64,6 +64,8 @@ Public Class BrowsersTests
         ie.Navigate2(url)
         TestServer.WaitFor(Function() ie.LocationURL = url AndAlso Not ie.Busy)
 
+        ' A second refresh keeps the one row (and listener) of a listed browser.
+        ShellsManager.refresh()
         ShellsManager.refresh()
         Dim row As ListViewItem = rows("lvShells").Single(Function(r) CType(r.Tag, ShellListener).ie Is ie)
         Assert.Equal(url, row.SubItems(1).Text)
