@@ -64,11 +64,12 @@ Public Class BrowsersTests
         ie.Navigate2(url)
         TestServer.WaitFor(Function() ie.LocationURL = url AndAlso Not ie.Busy)
 
-        ' A second refresh keeps the one row (and listener) of a listed browser.
-        ShellsManager.refresh()
         ShellsManager.refresh()
         Dim row As ListViewItem = rows("lvShells").Single(Function(r) CType(r.Tag, ShellListener).ie Is ie)
         Assert.Equal(url, row.SubItems(1).Text)
+        ' A listed browser keeps its row and listener.
+        ShellsManager.refresh()
+        Assert.Same(row, rows("lvShells").Single(Function(r) CType(r.Tag, ShellListener).ie Is ie))
 
         CType(row.Tag, ShellListener).quit()
         Assert.True(TestServer.WaitFor(Function() row.ListView Is Nothing))
