@@ -40,29 +40,6 @@ Namespace Browsers
 End Namespace
 ' ==== end placeholder: Browsers ====
 
-' ==== placeholder: inspectors (issue 7) ====
-Public Class frmInternetExplorer
-    Inherits Form
-    Public Overloads Sub show(ByVal ie As SHDocVw.InternetExplorer)
-    End Sub
-End Class
-Public Class frmHtmlDocument
-    Inherits Form
-    Public Overloads Sub show(ByVal ie As SHDocVw.InternetExplorer)
-    End Sub
-End Class
-Public Class frmHtmlWindow
-    Inherits Form
-    Public Overloads Sub show(ByVal ie As SHDocVw.InternetExplorer, ByVal w As mshtml.HTMLWindow2)
-    End Sub
-End Class
-Public Class frmHtmlLocation
-    Inherits Form
-    Public Overloads Sub show(ByVal ie As SHDocVw.InternetExplorer, ByVal l As mshtml.HTMLLocation)
-    End Sub
-End Class
-' ==== end placeholder: inspectors ====
-
 ' ==== placeholder: frmHtmlElement (issue 8) ====
 Public Class frmHtmlElement
     Inherits Form

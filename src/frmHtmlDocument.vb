@@ -1,0 +1,96 @@
+Imports webdoctor.wrappers
+Imports SHDocVw
+Imports mshtml
+
+Partial Public Class frmHtmlDocument
+    Inherits System.Windows.Forms.Form
+
+    Dim mIe As InternetExplorer
+    Dim mDoc As HTMLDocument
+    Dim mProps As HtmlDocumentProperties
+
+    Private Sub setCaption()
+        ' The time in the caption shows when the values were last read.
+        Me.Text = "HTML document " & Now.ToLongTimeString
+    End Sub
+
+    Public Overloads Sub show(ByVal ie As InternetExplorer)
+        mIe = ie
+        mDoc = ie.Document
+        mProps = New HtmlDocumentProperties(mDoc)
+        Me.setCaption()
+
+        MyBase.Show()
+        ' Me.Refresh repaints so this text shows while the grid binds.
+        StatusBar1.Text = "Binding properties..."
+        Me.Refresh()
+        PropertyGrid1.SelectedObject = mProps
+        StatusBar1.Text = "Ready."
+        Me.Refresh()
+    End Sub
+
+    '--------------------------------------------------------------------------
+    ' main window menu handlers
+    '--------------------------------------------------------------------------
+    Private Sub mnuTopMost_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuTopMost.Click
+        ' The menu check holds the state; the toolbar toggle follows it so both stay in step.
+        mnuTopMost.Checked = Not (mnuTopMost.Checked)
+        Me.TopMost = mnuTopMost.Checked
+        tbbTopmost.Pushed = mnuTopMost.Checked
+    End Sub
+
+    Private Sub mnuRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuRefresh.Click
+        Try
+            StatusBar1.Text = "Refreshing properties..."
+            PropertyGrid1.Refresh()
+            Me.setCaption()
+            Me.Refresh()
+
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Information)
+        End Try
+        StatusBar1.Text = "Ready."
+    End Sub
+
+    Private Sub mnuExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuExit.Click
+        Me.Close()
+    End Sub
+
+    Private Sub ToolBar1_ButtonClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles ToolBar1.ButtonClick
+        ' Tags are compared as strings; the separator has no Tag and matches nothing. The menu
+        ' handlers get Nothing for sender and e, so they must not use them.
+        Select Case e.Button.Tag
+            Case "Refresh" : mnuRefresh_Click(Nothing, Nothing)
+            Case "TopMost" : mnuTopMost_Click(Nothing, Nothing)
+            Case "WebDoctor" : mnuWebDoctor_Click(Nothing, Nothing)
+            Case "Arrange" : mnuArrangeWindows_Click(Nothing, Nothing)
+        End Select
+    End Sub
+
+    Private Sub mnuWebDoctor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuWebDoctor.Click
+        WindowsManager.showMainWindow()
+    End Sub
+
+    Private Sub frmHtmlDocument_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Paired with removeWindow in the Closed handler.
+        WindowsManager.mainWindow.addWindow(Me, frmShells.IconIndex.Document)
+    End Sub
+
+    Private Sub mnuViewHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuViewHelp.Click
+        PropertyGrid1.HelpVisible = Not PropertyGrid1.HelpVisible
+        mnuViewHelp.Checked = PropertyGrid1.HelpVisible
+    End Sub
+
+    Private Sub frmHtmlDocument_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
+        WindowsManager.mainWindow.removeWindow(Me)
+    End Sub
+
+    Private Sub mnuArrangeWindows_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuArrangeWindows.Click
+        ' Any error is ignored and the windows stay where they were.
+        Try
+            WindowsManager.arrangeWindowsVertically(Me.Handle.ToInt32(), mIe.HWND, 0.4)
+            Me.Activate()
+        Catch ex As Exception
+        End Try
+    End Sub
+End Class
