@@ -1,12 +1,10 @@
 Imports webdoctor.wrappers
 Imports SHDocVw
-Imports mshtml
 
 Partial Public Class frmHtmlDocument
     Inherits System.Windows.Forms.Form
 
     Dim mIe As InternetExplorer
-    Dim mDoc As HTMLDocument
     Dim mProps As HtmlDocumentProperties
 
     Private Sub setCaption()
@@ -16,8 +14,7 @@ Partial Public Class frmHtmlDocument
 
     Public Overloads Sub show(ByVal ie As InternetExplorer)
         mIe = ie
-        mDoc = ie.Document
-        mProps = New HtmlDocumentProperties(mDoc)
+        mProps = New HtmlDocumentProperties(ie.Document)
         Me.setCaption()
 
         MyBase.Show()

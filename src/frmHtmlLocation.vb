@@ -6,7 +6,6 @@ Partial Public Class frmHtmlLocation
     Inherits System.Windows.Forms.Form
 
     Dim mIe As InternetExplorer
-    Dim mLocation As HTMLLocation
     Dim mProps As HtmlLocationProperties
 
     Private Sub setCaption()
@@ -16,7 +15,6 @@ Partial Public Class frmHtmlLocation
 
     Public Overloads Sub show(ByVal ie As InternetExplorer, ByVal l As HTMLLocation)
         mIe = ie
-        mLocation = l
         mProps = New HtmlLocationProperties(l)
         Me.setCaption()
 

@@ -6,7 +6,6 @@ Partial Public Class frmHtmlWindow
     Inherits System.Windows.Forms.Form
 
     Dim mIe As InternetExplorer
-    Dim mWindow As HTMLWindow2
     Dim mProps As htmlWindowProperties
 
     Private Sub setCaption()
@@ -16,7 +15,6 @@ Partial Public Class frmHtmlWindow
 
     Public Overloads Sub show(ByVal ie As InternetExplorer, ByVal w As HTMLWindow2)
         mIe = ie
-        mWindow = w
         mProps = New htmlWindowProperties(w)
         Me.setCaption()
 
