@@ -146,7 +146,7 @@ Namespace SHDocVw
                                     mWindow.Bounds = New Rectangle(mLeft, mTop, mWidth, mHeight)
                                     mHwnd = mWindow.Handle.ToInt32()
                                     ready.Set()
-                                    System.Windows.Forms.Application.Run()
+                                    System.Windows.Forms.Application.Run(mWindow.Context)
                                 End Sub)
             t.SetApartmentState(ApartmentState.STA)
             t.IsBackground = True
@@ -1018,6 +1018,9 @@ Namespace SHDocVw
         Private WithEvents lvLinks As New ListView
         Friend sbStatus As New StatusBar
         Private mClosed As Boolean
+        ' Ends this window's own message loop: Mono posts the quit message to the context's main form,
+        ' and without one to the main thread (as Application.ExitThread does).
+        Friend Context As New ApplicationContext
 
         Public Sub New(ByVal browser As InternetExplorerClass)
             mBrowser = browser
@@ -1106,14 +1109,19 @@ Namespace SHDocVw
         ''' </summary>
         Friend Sub closeWindow()
             If Not mClosed Then Close()
-            System.Windows.Forms.Application.ExitThread()
+            endThread()
         End Sub
 
         Protected Overrides Sub OnFormClosed(ByVal e As FormClosedEventArgs)
             mClosed = True
             MyBase.OnFormClosed(e)
             mBrowser.windowClosed()
-            System.Windows.Forms.Application.ExitThread()
+            endThread()
+        End Sub
+
+        Private Sub endThread()
+            If Context.MainForm Is Nothing AndAlso IsHandleCreated Then Context.MainForm = Me
+            Context.ExitThread()
         End Sub
 
     End Class
