@@ -211,7 +211,8 @@ Partial Public Class frmShells
         Try
 
             ' close all windows
-            For Each lvItem As ListViewItem In Me.lvWindows.Items
+            ' Each close removes its row: the loop runs over a copy, as Mono's list does not copy.
+            For Each lvItem As ListViewItem In New ArrayList(Me.lvWindows.Items)
                 Dim frm As Form = lvItem.Tag
                 frm.Close()
             Next
@@ -407,7 +408,7 @@ Partial Public Class frmShells
 
     Private Sub mnuCloseAllWindows_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCloseAllWindows.Click
 
-        For Each lvItem As ListViewItem In Me.lvWindows.Items
+        For Each lvItem As ListViewItem In New ArrayList(Me.lvWindows.Items)
             Dim frm As Form = lvItem.Tag
             frm.Close()
         Next
@@ -574,7 +575,7 @@ Partial Public Class frmShells
 
     Private Sub mnuCloseSelectedWindows_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCloseSelectedWindows.Click
         Dim item As ListViewItem
-        For Each item In Me.lvWindows.SelectedItems
+        For Each item In New ArrayList(Me.lvWindows.SelectedItems)
             Dim frm As Form = item.Tag
             frm.Close()
         Next
@@ -605,7 +606,7 @@ Partial Public Class frmShells
     ''' </summary>
     Private Sub mnuCloseSelectedPopups_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCloseSelectedPopups.Click
         Dim item As ListViewItem
-        For Each item In Me.lvPopups.SelectedItems
+        For Each item In New ArrayList(Me.lvPopups.SelectedItems)
             item.Tag = Nothing
             item.Remove()
         Next
@@ -613,7 +614,7 @@ Partial Public Class frmShells
 
     Private Sub mnuCloseAllPopups_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCloseAllPopups.Click
         Dim item As ListViewItem
-        For Each item In Me.lvPopups.Items
+        For Each item In New ArrayList(Me.lvPopups.Items)
             item.Tag = Nothing
             item.Remove()
         Next

@@ -12,11 +12,12 @@ export DISPLAY=:${TEST_DISPLAY:-97}
 sleep 1
 cd tests/bin/Debug/net48
 set +e
-mono xunit.console.exe tests.dll -parallel none | tee /tmp/webdoctor-tests-${TEST_DISPLAY:-97}.log
+mono xunit.console.exe tests.dll -parallel none -noappdomain | tee /tmp/webdoctor-tests-${TEST_DISPLAY:-97}.log
 rc=${PIPESTATUS[0]}
 set -e
 # The runner's summary line: "tests  Total: N, Errors: E, Failed: F, Skipped: S, ..."
 summary=$(grep -E 'Total: [0-9]+' /tmp/webdoctor-tests-${TEST_DISPLAY:-97}.log | tail -1)
+if [ -z "$summary" ]; then echo "no test summary"; exit 1; fi
 total=$(echo "$summary" | sed -E 's/.*Total: ([0-9]+).*/\1/')
 errors=$(echo "$summary" | sed -E 's/.*Errors: ([0-9]+).*/\1/')
 failed=$(echo "$summary" | sed -E 's/.*Failed: ([0-9]+).*/\1/')
