@@ -8,38 +8,10 @@ Imports System.Threading
 ''' </summary>
 Public Class BrowserStandInTests
 
-    ''' <summary>
-    ''' Serves one page on a free loopback port and returns its address.
-    ''' </summary>
-    Private Shared Function servePage(ByVal listener As HttpListener, ByVal html As String) As String
-        Dim probe As New Sockets.TcpListener(IPAddress.Loopback, 0)
-        probe.Start()
-        Dim port As Integer = CType(probe.LocalEndpoint, IPEndPoint).Port
-        probe.Stop()
-        Dim prefix As String = "http://127.0.0.1:" & port & "/"
-        listener.Prefixes.Add(prefix)
-        listener.Start()
-        Dim t As New Thread(Sub()
-                                Try
-                                    While listener.IsListening
-                                        Dim context As HttpListenerContext = listener.GetContext()
-                                        Dim body As Byte() = Text.Encoding.UTF8.GetBytes(html)
-                                        context.Response.ContentType = "text/html; charset=utf-8"
-                                        context.Response.OutputStream.Write(body, 0, body.Length)
-                                        context.Response.Close()
-                                    End While
-                                Catch ex As Exception
-                                End Try
-                            End Sub)
-        t.IsBackground = True
-        t.Start()
-        Return prefix & "page.html"
-    End Function
-
     <Fact>
     Public Sub IEPropertiesReadsTheNavigatedPage()
-        Dim listener As New HttpListener
-        Dim url As String = servePage(listener, "<html><head><title>Stand-in page</title></head><body><a href='next.html'>next</a></body></html>")
+        Dim server As New TestServer(Function(path, req) TestServer.Page("<html><head><title>Stand-in page</title></head><body><a href='next.html'>next</a></body></html>"))
+        Dim url As String = server.BaseUrl & "page.html"
         Dim ie As New SHDocVw.InternetExplorerClass
         Try
             Dim complete As New ManualResetEvent(False)
@@ -56,7 +28,7 @@ Public Class BrowserStandInTests
             Assert.False(props.Busy)
         Finally
             ie.Quit()
-            listener.Close()
+            server.Dispose()
         End Try
     End Sub
 

@@ -8,32 +8,10 @@ Imports System.Threading
 Public Class IEStandInTests
 
     ''' <summary>
-    ''' Serves the pages (path to HTML) on a free loopback port; returns the server's address.
+    ''' Serves the pages (path to HTML) on a free loopback port.
     ''' </summary>
-    Private Shared Function serve(ByVal listener As HttpListener, ByVal pages As Dictionary(Of String, String)) As String
-        Dim probe As New Sockets.TcpListener(IPAddress.Loopback, 0)
-        probe.Start()
-        Dim prefix As String = "http://127.0.0.1:" & CType(probe.LocalEndpoint, IPEndPoint).Port & "/"
-        probe.Stop()
-        listener.Prefixes.Add(prefix)
-        listener.Start()
-        Dim t As New Thread(Sub()
-                                Try
-                                    While listener.IsListening
-                                        Dim context As HttpListenerContext = listener.GetContext()
-                                        Dim html As String = ""
-                                        pages.TryGetValue(context.Request.Url.AbsolutePath, html)
-                                        Dim body As Byte() = Text.Encoding.UTF8.GetBytes(html)
-                                        context.Response.ContentType = "text/html; charset=utf-8"
-                                        context.Response.OutputStream.Write(body, 0, body.Length)
-                                        context.Response.Close()
-                                    End While
-                                Catch ex As Exception
-                                End Try
-                            End Sub)
-        t.IsBackground = True
-        t.Start()
-        Return prefix
+    Private Shared Function serve(ByVal pages As Dictionary(Of String, String)) As TestServer
+        Return New TestServer(Function(path, req) TestServer.Page(If(pages.ContainsKey(req.Url.AbsolutePath), pages(req.Url.AbsolutePath), "")))
     End Function
 
     ''' <summary>
@@ -58,12 +36,12 @@ Public Class IEStandInTests
 
     <Fact>
     Public Sub WrappersAndToolsReadElementsOfTheNavigatedPage()
-        Dim listener As New HttpListener
         Dim pages As New Dictionary(Of String, String)
         pages("/dir/page.html") = "<html><head><title>T</title></head><body>" &
             "<p id='intro' class='c'>Hi</p><a href='../index.html?q=1#top' target='_blank'>Home</a>" &
             "<img src='img/logo.gif'></body></html>"
-        Dim root As String = serve(listener, pages)
+        Dim server As TestServer = serve(pages)
+        Dim root As String = server.BaseUrl
         Dim ie As New SHDocVw.InternetExplorerClass
         Try
             Dim doc As mshtml.HTMLDocument = open(ie, root & "dir/page.html")
@@ -83,7 +61,7 @@ Public Class IEStandInTests
             Assert.Equal("Element A selected.", webdoctor.Tools.HTML.selectElement(firstOfTag(doc, "A")))
         Finally
             ie.Quit()
-            listener.Close()
+            server.Dispose()
         End Try
     End Sub
 
@@ -93,12 +71,12 @@ Public Class IEStandInTests
     ''' </summary>
     <Fact>
     Public Sub FrameWrapperReachesTheFramePageAndFramesetsHaveNoTextRange()
-        Dim listener As New HttpListener
         Dim pages As New Dictionary(Of String, String)
         pages("/frames.html") = "<html><frameset cols='30%,*'><frame name='menu' src='menu.html'><frame name='main' src='main.html'></frameset></html>"
         pages("/menu.html") = "<html><body>menu</body></html>"
         pages("/main.html") = "<html><body>main</body></html>"
-        Dim root As String = serve(listener, pages)
+        Dim server As TestServer = serve(pages)
+        Dim root As String = server.BaseUrl
         Dim ie As New SHDocVw.InternetExplorerClass
         Try
             Dim doc As mshtml.HTMLDocument = open(ie, root & "frames.html")
@@ -110,7 +88,7 @@ Public Class IEStandInTests
             Assert.Equal("No text range for element FRAME.", webdoctor.Tools.HTML.selectElement(frame))
         Finally
             ie.Quit()
-            listener.Close()
+            server.Dispose()
         End Try
     End Sub
 
@@ -119,10 +97,10 @@ Public Class IEStandInTests
     ''' </summary>
     <Fact>
     Public Sub StylesheetRuleWrapperReadsAndWritesTheRule()
-        Dim listener As New HttpListener
         Dim pages As New Dictionary(Of String, String)
         pages("/style.html") = "<html><head><style>/* c */ @import url(x.css); h1, p { background-color: #fff; text-decoration: underline }</style></head><body></body></html>"
-        Dim root As String = serve(listener, pages)
+        Dim server As TestServer = serve(pages)
+        Dim root As String = server.BaseUrl
         Dim ie As New SHDocVw.InternetExplorerClass
         Try
             Dim doc As mshtml.HTMLDocument = open(ie, root & "style.html")
@@ -137,7 +115,7 @@ Public Class IEStandInTests
             Assert.Contains("p { background-color: #fff; text-decoration: underline; color: red }", firstOfTag(doc, "STYLE").innerHTML)
         Finally
             ie.Quit()
-            listener.Close()
+            server.Dispose()
         End Try
     End Sub
 
