@@ -107,14 +107,16 @@ Public Class frmBrowserSelector
 
   Private Sub cmdNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNew.Click
     mSelectedBrowser = New InternetExplorerClass
-    Me.Hide()
+    ' A result, not just Hide, ends the modal ShowDialog: under Mono a dialog only hidden leaves
+    ' the windows it disabled (this project window among them) disabled.
+    Me.DialogResult = DialogResult.OK
   End Sub
 
   Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click
     If lvBrowsers.SelectedItems.Count > 0 Then
       mSelectedBrowser = CType(lvBrowsers.SelectedItems(0).Tag, InternetExplorer)
     End If
-    Me.Hide()
+    Me.DialogResult = DialogResult.OK
   End Sub
 
   Private Sub lvBrowsers_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lvBrowsers.DoubleClick

@@ -16,7 +16,9 @@ Public Class frmScanOptions
     End Sub
 
     Private Sub cmdOK_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdOK.Click
-        Me.Hide()
+        ' A result, not just Hide, ends the modal ShowDialog: under Mono a dialog only hidden leaves
+        ' the windows it disabled (the project window among them) disabled.
+        Me.DialogResult = DialogResult.OK
     End Sub
 
 End Class

@@ -388,8 +388,6 @@ Namespace SHDocVw
             End If
 
             browser.mUrl = finalUrl
-            RaiseEvent NavigateComplete2(browser, finalUrl)
-
             Dim doc As New mshtml.HTMLDocumentClass(browser, finalUrl, html)
             setDocumentCookies(doc, finalUrl)
             browser.mDocument = doc
@@ -397,6 +395,9 @@ Namespace SHDocVw
             browser.mTitle = "" & CType(doc, mshtml.IHTMLDocument2).title
             browser.mFrames = New List(Of InternetExplorerClass)
             browser.mReadyState = tagREADYSTATE.READYSTATE_INTERACTIVE
+            ' As IE's, Document is already the new page when NavigateComplete2 comes (what waits on it
+            ' reads the page's links next).
+            RaiseEvent NavigateComplete2(browser, finalUrl)
             If browser Is Me Then RaiseEvent TitleChange(LocationName)
 
             ' Frames of frames load too, down to a few levels, so a page that frames itself ends.

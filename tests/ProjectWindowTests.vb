@@ -1,0 +1,151 @@
+Imports System.Reflection
+Imports webdoctor
+Imports webdoctor.project
+
+''' <summary>
+''' The project window as the program starts it (WindowsManager.openProject / newProject: a
+''' frmProject on its own thread), with pages served on 127.0.0.1 and the stand-in browser.
+''' </summary>
+Public Class ProjectWindowTests
+
+    Public Sub New()
+        If WindowsManager.mainWindow Is Nothing Then WindowsManager.mainWindow = New frmShells
+    End Sub
+
+    Private Shared Function newSlide(ByVal url As String, ByVal action As Slide.SlideAction) As Slide
+        newSlide = New Slide(url, 0, "", Nothing, "")
+        newSlide.Action = action
+    End Function
+
+    Private Shared Function column(ByVal frm As frmProject, ByVal lv As ListView, ByVal index As Integer) As String()
+        Return CType(frm.Invoke(Function() lv.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(index).Text).ToArray()), String())
+    End Function
+
+    ''' <summary>
+    ''' Closes the window (its thread ends) and the stand-in browsers left open.
+    ''' </summary>
+    Private Shared Sub closeAll(ByVal frm As frmProject)
+        If frm IsNot Nothing Then frm.Invoke(New MethodInvoker(AddressOf frm.Close))
+        For Each ie As SHDocVw.InternetExplorer In New SHDocVw.ShellWindowsClass
+            ie.Quit()
+        Next
+        ' Their threads end before the runner unloads the tests.
+        TestServer.WaitFor(Function() (frm Is Nothing OrElse frm.IsDisposed) AndAlso New SHDocVw.ShellWindowsClass().Count = 0)
+        TestServer.WaitFor(Function() False, 1)
+    End Sub
+
+    <Fact>
+    Public Sub OpeningAProjectPlaysItsSlides()
+        Using server As New TestServer(Function(path, req)
+                                           Select Case path
+                                               Case "/page.html" : Return TestServer.Page("<html><body>page</body></html>")
+                                               Case "/notes.txt" : Return Tuple.Create(200, "text/plain", "some notes")
+                                               Case Else : Return Tuple.Create(404, "text/html", "<html><body>none</body></html>")
+                                           End Select
+                                       End Function)
+            Dim p As New Project
+            p.Slides = New Slide() {newSlide(server.BaseUrl & "page.html", Slide.SlideAction.Browse), _
+                                    newSlide(server.BaseUrl & "missing.html", Slide.SlideAction.Request), _
+                                    newSlide(server.BaseUrl & "notes.txt", Slide.SlideAction.Download)}
+            p.Delay = 0
+            p.DownloadDirectory = IO.Path.Combine(IO.Path.GetTempPath(), "wdp" & Guid.NewGuid().ToString("N"))
+            Dim file As String = p.DownloadDirectory & ".wdp"
+            Assert.True(p.save(file))
+            Dim frm As frmProject = Nothing
+            Try
+                ' Returns once the window has loaded, which for a project file is after playing it.
+                frm = WindowsManager.openProject(file)
+                Assert.Equal(New String() {"200", "404", "200"}, column(frm, frm.lvReport, 1))
+                Assert.Equal(p.Slides.Select(Function(s) s.URL).ToArray(), column(frm, frm.lvReport, 3))
+                Dim saved() As String = IO.Directory.GetFiles(IO.Path.Combine(p.DownloadDirectory, "127.0.0.1"))
+                Assert.Single(saved)
+                Assert.Matches("notes\.txt\.\d{9}\.txt$", saved(0))
+                Assert.Equal("some notes", IO.File.ReadAllText(saved(0)))
+            Finally
+                closeAll(frm)
+                IO.File.Delete(file)
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RecordingAddsEachNavigationOfTheAttachedBrowser()
+        Using server As New TestServer(Function(path, req) TestServer.Page("<html><body><a href='a.html'>a</a> <a href='b.html?x=1'>b</a></body></html>"))
+            Dim ie As New SHDocVw.InternetExplorerClass
+            Dim frm As frmProject = Nothing
+            Try
+                ie.Navigate2(server.BaseUrl & "start.html")
+                Assert.True(TestServer.WaitFor(Function() ie.ReadyState = SHDocVw.tagREADYSTATE.READYSTATE_COMPLETE))
+                frm = WindowsManager.newProject()
+
+                ' Record asks for a browser first: the selector lists the open ones.
+                frm.BeginInvoke(New MethodInvoker(AddressOf frm.record))
+                Dim selector As frmBrowserSelector = Nothing
+                Assert.True(TestServer.WaitFor(Function()
+                                                   selector = Application.OpenForms.OfType(Of frmBrowserSelector).FirstOrDefault(Function(f) f.Visible)
+                                                   Return selector IsNot Nothing
+                                               End Function))
+                selector.Invoke(New MethodInvoker(Sub()
+                                                      For Each item As ListViewItem In selector.lvBrowsers.Items
+                                                          item.Selected = item.Tag Is ie
+                                                      Next
+                                                      selector.cmdOK.PerformClick()
+                                                  End Sub))
+                Assert.True(TestServer.WaitFor(Function() frm.state = frmProject.ProjectState.Recording))
+                ' The selector's end gives the window back its input.
+                Assert.True(CBool(frm.Invoke(Function() frm.Enabled)))
+
+                Dim links As New List(Of String)
+                For Each link As Object In CType(ie.Document, mshtml.IHTMLDocument2).links
+                    links.Add(link.href)
+                Next
+                For Each href As String In links
+                    ie.Navigate2(href)
+                    Assert.True(TestServer.WaitFor(Function() ie.LocationURL = href AndAlso ie.ReadyState = SHDocVw.tagREADYSTATE.READYSTATE_COMPLETE))
+                Next
+                Assert.Equal(New String() {server.BaseUrl & "a.html", server.BaseUrl & "b.html?x=1"}, links.ToArray())
+                Assert.Equal(links.ToArray(), column(frm, frm.lvSlides, 0))
+            Finally
+                closeAll(frm)
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ScanListsTheOnDomainPagesOnce()
+        Dim requested As New List(Of String)
+        Dim offDomain As String = Nothing
+        Using server As New TestServer(Function(path, req)
+                                           SyncLock requested
+                                               requested.Add(path)
+                                           End SyncLock
+                                           If path = "/a.html" Then Return TestServer.Page("<html><body><a href='start.html'>back</a> <a href='a.html'>self</a></body></html>")
+                                           Return TestServer.Page("<html><body><a href='a.html'>a</a> <a href='" & offDomain & "'>off</a></body></html>")
+                                       End Function)
+            ' The same server under another host name is another domain.
+            offDomain = server.BaseUrl.Replace("127.0.0.1", "localhost") & "c.html"
+            Dim frm As frmProject = Nothing
+            Try
+                frm = WindowsManager.newProject()
+                Dim options As New frmScanOptions
+                Assert.True(options.chkDomain.Checked)
+                GetType(frmProject).GetField("mScanOptions", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(frm, options)
+
+                ' As the scan thread runs it, without its closing message box.
+                Dim scan As New Threading.Thread(Sub()
+                                                     frm.state = frmProject.ProjectState.Scanning
+                                                     GetType(frmProject).GetMethod("scan", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, New Object() {server.BaseUrl & "start.html", 0})
+                                                     frm.state = frmProject.ProjectState.Stopped
+                                                 End Sub)
+                scan.Start()
+                Assert.True(TestServer.WaitFor(Function() Not scan.IsAlive, 20))
+
+                Assert.Equal(New String() {server.BaseUrl & "start.html", server.BaseUrl & "a.html"}, column(frm, frm.lvSlides, 0))
+                Assert.DoesNotContain("/c.html", requested)
+            Finally
+                closeAll(frm)
+            End Try
+        End Using
+    End Sub
+
+End Class
