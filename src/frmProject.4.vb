@@ -103,7 +103,10 @@ Partial Public Class frmProject
         End Function
 
         Private Sub run()
-            mForm.play(mSelectedItems)
+            ' Under Mono a form's controls may be used from its own thread only (drawing them from
+            ' another corrupts memory), so the play runs there; it pumps messages while it waits, as
+            ' it does when a project file opens.
+            mForm.Invoke(New MethodInvoker(Sub() mForm.play(mSelectedItems)))
             mForm.mWorkThread = Nothing
         End Sub
     End Class
@@ -124,11 +127,14 @@ Partial Public Class frmProject
         End Function
 
         Private Sub run()
-            ' The state reads Scanning for the whole scan and Stopped once it returns.
-            mForm.state = frmProject.ProjectState.Scanning
-            mForm.scan(mStartURL, 0)
-            mForm.mWorkThread = Nothing
-            mForm.state = frmProject.ProjectState.Stopped
+            ' The state reads Scanning for the whole scan and Stopped once it returns. The scan runs
+            ' on the form's thread, as the play does.
+            mForm.Invoke(New MethodInvoker(Sub()
+                                               mForm.state = frmProject.ProjectState.Scanning
+                                               mForm.scan(mStartURL, 0)
+                                               mForm.mWorkThread = Nothing
+                                               mForm.state = frmProject.ProjectState.Stopped
+                                           End Sub))
             MsgBox("Scan complete", MsgBoxStyle.OkOnly)
         End Sub
     End Class

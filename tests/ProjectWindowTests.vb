@@ -69,6 +69,34 @@ Public Class ProjectWindowTests
     End Sub
 
     <Fact>
+    Public Sub PlayLoopsUntilStop()
+        Using server As New TestServer(Function(path, req) TestServer.Page("<html><body>page</body></html>"))
+            Dim p As New Project
+            p.Slides = New Slide() {newSlide(server.BaseUrl & "page.html", Slide.SlideAction.Request)}
+            p.Delay = 0
+            p.Loop = True
+            Dim file As String = IO.Path.GetTempFileName()
+            Assert.True(p.save(file))
+            Dim frm As frmProject = Nothing
+            Try
+                frm = WindowsManager.newProject()
+                frm.Invoke(New MethodInvoker(Sub() GetType(frmProject).GetMethod("openSlideshow", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, New Object() {file})))
+                ' Play and Stop as their menu items do.
+                frm.BeginInvoke(New MethodInvoker(Sub() frm.mnuPlay.PerformClick()))
+                Assert.True(TestServer.WaitFor(Function() CInt(frm.Invoke(Function() frm.lvReport.Items.Count)) >= 3))
+                frm.Invoke(New MethodInvoker(Sub() frm.mnuStop.PerformClick()))
+                Assert.True(TestServer.WaitFor(Function() frm.state = frmProject.ProjectState.Stopped))
+                Dim rows As Integer = CInt(frm.Invoke(Function() frm.lvReport.Items.Count))
+                TestServer.WaitFor(Function() False, 1)
+                Assert.Equal(rows, CInt(frm.Invoke(Function() frm.lvReport.Items.Count)))
+            Finally
+                closeAll(frm)
+                IO.File.Delete(file)
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub RecordingAddsEachNavigationOfTheAttachedBrowser()
         Using server As New TestServer(Function(path, req) TestServer.Page("<html><body><a href='a.html'>a</a> <a href='b.html?x=1'>b</a></body></html>"))
             Dim ie As New SHDocVw.InternetExplorerClass
@@ -131,14 +159,12 @@ Public Class ProjectWindowTests
                 Assert.True(options.chkDomain.Checked)
                 GetType(frmProject).GetField("mScanOptions", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(frm, options)
 
-                ' As the scan thread runs it, without its closing message box.
-                Dim scan As New Threading.Thread(Sub()
-                                                     frm.state = frmProject.ProjectState.Scanning
-                                                     GetType(frmProject).GetMethod("scan", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, New Object() {server.BaseUrl & "start.html", 0})
-                                                     frm.state = frmProject.ProjectState.Stopped
-                                                 End Sub)
-                scan.Start()
-                Assert.True(TestServer.WaitFor(Function() Not scan.IsAlive, 20))
+                ' As the scan thread has the form run it, without its closing message box.
+                frm.Invoke(New MethodInvoker(Sub()
+                                                 frm.state = frmProject.ProjectState.Scanning
+                                                 GetType(frmProject).GetMethod("scan", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, New Object() {server.BaseUrl & "start.html", 0})
+                                                 frm.state = frmProject.ProjectState.Stopped
+                                             End Sub))
 
                 Assert.Equal(New String() {server.BaseUrl & "start.html", server.BaseUrl & "a.html"}, column(frm, frm.lvSlides, 0))
                 Assert.DoesNotContain("/c.html", requested)
