@@ -92,12 +92,3 @@ Public Class proxyManager
     Public Shared proxy As System.Net.IWebProxy
 End Class
 ' ==== end placeholder: frmProcess, frmAbout, frmOptions, proxyManager ====
-
-' ==== placeholder: frmWebRequest (issue 10) ====
-Public Class frmWebRequest
-    Inherits Form
-    Friend txtURL As New TextBox
-    Public Overloads Sub show(ByVal url As String)
-    End Sub
-End Class
-' ==== end placeholder: frmWebRequest ====
