@@ -28,8 +28,9 @@ Partial Public Class frmProjectSelector
             mMainForm = Nothing
             mSelectedForm = WindowsManager.newProject()
         Else
-            ' The buttons call Hide rather than Close, which ends this modal call but keeps the
-            ' form for reuse.
+            ' Ok and New set DialogResult rather than Close, which ends this modal call but keeps
+            ' the form for reuse; Mono gives the windows the dialog disabled back only then, not on
+            ' a plain Hide.
             MyBase.ShowDialog()
         End If
 
@@ -47,7 +48,7 @@ Partial Public Class frmProjectSelector
             ' stays Nothing.
             mSelectedForm = lvWindows.SelectedItems(0).Tag
         End If
-        Me.Hide()
+        Me.DialogResult = DialogResult.OK
     End Sub
 
     Private Sub mnuTopMost_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuTopMost.Click
@@ -120,7 +121,7 @@ Partial Public Class frmProjectSelector
         mMainForm = Nothing
         mSelectedForm = WindowsManager.newProject()
         Application.DoEvents()
-        Me.Hide()
+        Me.DialogResult = DialogResult.OK
     End Sub
 
     Private Sub mMainForm_windowAdded(ByVal frm As System.Windows.Forms.Form, ByVal timestamp As String) Handles mMainForm.windowAdded
