@@ -64,6 +64,9 @@ Public Class TestServer
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        ' Under Mono, Close alone leaves IsListening True and Serve spinning on the closed
+        ' listener, a thread that makes mono abort when the runner ends; Stop clears it.
+        mListener.Stop()
         mListener.Close()
     End Sub
 End Class
