@@ -9,7 +9,7 @@ Xvfb :${TEST_DISPLAY:-97} -screen 0 1280x1024x24 -nolisten tcp >/dev/null 2>&1 &
 xvfb=$!
 trap 'kill $xvfb 2>/dev/null || true' EXIT
 export DISPLAY=:${TEST_DISPLAY:-97}
-sleep 1
+for i in $(seq 50); do [ -e /tmp/.X11-unix/X${TEST_DISPLAY:-97} ] && break; sleep 0.2; done
 cd tests/bin/Debug/net48
 set +e
 mono xunit.console.exe tests.dll -parallel none -noappdomain | tee /tmp/webdoctor-tests-${TEST_DISPLAY:-97}.log
