@@ -9,11 +9,3 @@ Public Class frmHtmlElement
 End Class
 ' ==== end placeholder: frmHtmlElement ====
 
-' ==== placeholder: frmWebRequest (issue 10) ====
-Public Class frmWebRequest
-    Inherits Form
-    Friend txtURL As New TextBox
-    Public Overloads Sub show(ByVal url As String)
-    End Sub
-End Class
-' ==== end placeholder: frmWebRequest ====
