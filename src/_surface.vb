@@ -63,14 +63,6 @@ Public Class frmHtmlLocation
 End Class
 ' ==== end placeholder: inspectors ====
 
-' ==== placeholder: frmHtmlElement (issue 8) ====
-Public Class frmHtmlElement
-    Inherits Form
-    Public Overloads Sub show(ByVal ie As SHDocVw.InternetExplorer, ByVal e As mshtml.IHTMLElement)
-    End Sub
-End Class
-' ==== end placeholder: frmHtmlElement ====
-
 ' ==== placeholder: frmProcess, frmAbout, frmOptions, proxyManager (issues 9 and 5) ====
 Public Class frmProcess
     Inherits Form
