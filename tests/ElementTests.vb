@@ -1,0 +1,141 @@
+Imports System.Net
+Imports webdoctor
+
+''' <summary>
+''' The HTML element window opened on a served page's documentElement, as the main window's Edit HTML
+''' element opens it, and the element editors reached from it.
+''' </summary>
+Public Class ElementTests
+    Implements IDisposable
+
+    Const PAGE As String = "<html><head><title>t</title>" &
+        "<style id=""st"">.warn { color: red } #home { font-weight: bold }</style>" &
+        "<script>var x = 1;</script></head><body>" &
+        "<a id=""home"" href=""sub/page.html"">link</a><img name=""pic"" src=""pic.gif"">" &
+        "<form name=""f"" action=""/go""><input name=""q"" value=""v""><select name=""s""><option>one</option></select></form>" &
+        "<iframe src=""frame.html""></iframe><embed src=""movie.swf""></body></html>"
+
+    Private listener As New HttpListener
+    Private prefix As String
+    Private ie As SHDocVw.InternetExplorer
+    Private frm As frmHtmlElement
+
+    Public Sub New()
+        Dim l As New Sockets.TcpListener(IPAddress.Loopback, 0)
+        l.Start()
+        prefix = "http://127.0.0.1:" & CType(l.LocalEndpoint, IPEndPoint).Port & "/"
+        l.Stop()
+        listener.Prefixes.Add(prefix)
+        listener.Start()
+        Dim t As New Threading.Thread(AddressOf serve)
+        t.IsBackground = True
+        t.Start()
+
+        WindowsManager.mainWindow = New frmShells
+        ie = New SHDocVw.InternetExplorerClass
+        Dim done As Boolean = False
+        AddHandler ie.DocumentComplete, Sub(pDisp As Object, ByRef URL As Object)
+                                            If pDisp Is ie Then done = True
+                                        End Sub
+        ie.Navigate2(prefix)
+        Dim until As Date = Now.AddSeconds(10)
+        While Not done AndAlso Now < until
+            Application.DoEvents()
+        End While
+        Assert.True(done, "page not loaded")
+
+        frm = New frmHtmlElement
+        frm.show(ie, CType(ie.Document, mshtml.HTMLDocument).documentElement)
+        Application.DoEvents()
+    End Sub
+
+    Private Sub serve()
+        Try
+            While True
+                Dim ctx As HttpListenerContext = listener.GetContext()
+                Dim body As Byte() = Text.Encoding.ASCII.GetBytes(If(ctx.Request.Url.AbsolutePath = "/", PAGE, "<html><body>x</body></html>"))
+                ctx.Response.ContentType = "text/html"
+                ctx.Response.OutputStream.Write(body, 0, body.Length)
+                ctx.Response.Close()
+            End While
+        Catch ex As Exception
+            ' the listener stopped
+        End Try
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+            f.Close()
+        Next
+        Try
+            ie.Quit()
+        Catch ex As Exception
+        End Try
+        listener.Stop()
+    End Sub
+
+    Private ReadOnly Property tree As TreeView
+        Get
+            Return frm.Controls.OfType(Of TreeView).Single()
+        End Get
+    End Property
+
+    ''' <summary>The element nodes (not the style rules' nodes) in tree order.</summary>
+    Private Function elementNodes(ByVal nodes As TreeNodeCollection) As List(Of TreeNode)
+        Dim all As New List(Of TreeNode)
+        For Each n As TreeNode In nodes
+            If TypeOf n.Tag Is mshtml.IHTMLElement Then all.Add(n)
+            all.AddRange(elementNodes(n.Nodes))
+        Next
+        Return all
+    End Function
+
+    Private Function node(ByVal tag As String) As TreeNode
+        Return elementNodes(tree.Nodes).First(Function(n) n.Text.Split(" "c)(0) = tag)
+    End Function
+
+    Private Function menuItem(ByVal text As String) As MenuItem
+        Return frm.Menu.MenuItems.Cast(Of MenuItem).SelectMany(Function(m) m.MenuItems.Cast(Of MenuItem)).Single(Function(m) m.Text = text)
+    End Function
+
+    <Fact>
+    Public Sub TreeHoldsThePageTagsInDocumentOrder()
+        Dim tags = elementNodes(tree.Nodes).Select(Function(n) n.Text.Split(" "c)(0)).ToArray()
+        Assert.Equal(New String() {"HTML", "HEAD", "TITLE", "STYLE", "SCRIPT", "BODY", "A", "IMG", "FORM", "INPUT", "SELECT", "OPTION", "IFRAME", "EMBED"}, tags)
+        Assert.Equal("A (home)", node("A").Text)
+        Assert.Equal("IMG (pic)", node("IMG").Text)
+        Assert.StartsWith("HTML element (HTML) ", frm.Text)
+    End Sub
+
+    <Fact>
+    Public Sub AnchorNodeOpensTheAnchorEditorOnItsAbsoluteHref()
+        tree.SelectedNode = node("A")
+        Assert.IsType(Of wrappers.HtmlElementProperties)(frm.Controls.OfType(Of PropertyGrid).Single().SelectedObject)
+        menuItem("Open in its editor...").PerformClick()
+        Dim anchor As frmHtmlAnchor = Application.OpenForms.OfType(Of frmHtmlAnchor).Single()
+        Assert.Equal(prefix & "sub/page.html", anchor.Controls.OfType(Of LinkLabel).Single().Text)
+    End Sub
+
+    <Fact>
+    Public Sub StyleNodeHoldsItsSheetAndOneNodePerRule()
+        Dim style As TreeNode = node("STYLE")
+        Assert.Equal(New String() {".warn", "#home"}, style.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray())
+        Dim grid As PropertyGrid = frm.Controls.OfType(Of PropertyGrid).Single()
+        tree.SelectedNode = style
+        Assert.IsType(Of wrappers.HtmlStylesheetProperties)(grid.SelectedObject)
+        tree.SelectedNode = style.Nodes(1)
+        Assert.Equal("#home", CType(grid.SelectedObject, wrappers.HtmlStylesheetRuleProperties).selectorText)
+    End Sub
+
+    <Fact>
+    Public Sub FormNodeHasItsWrapperAndNoTagEditor()
+        tree.SelectedNode = node("FORM")
+        Assert.IsType(Of wrappers.htmlFormProperties)(frm.Controls.OfType(Of PropertyGrid).Single().SelectedObject)
+        Dim edit As MenuItem = menuItem("Open in its editor...")
+        Assert.False(edit.Enabled)
+        Dim before As Integer = Application.OpenForms.Count
+        edit.PerformClick()
+        Assert.Equal(before, Application.OpenForms.Count)
+    End Sub
+
+End Class
