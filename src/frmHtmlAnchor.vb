@@ -31,7 +31,7 @@ Public Class frmHtmlAnchor
         mAnchor = anchor
         mProps = New webdoctor.wrappers.HtmlAnchorProperties(anchor)
         setCaption()
-        Me.Show()
+        MyBase.Show()
         StatusBar1.Text = "Binding properties..."
         Me.Refresh()
         ' Binding can take a while, so the status text is set and painted first; without the

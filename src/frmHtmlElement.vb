@@ -61,12 +61,15 @@ Partial Public Class frmHtmlElement
 	End Function
 
 	''' <summary>
-	''' The style sheet of a STYLE element or of a LINK element that loads one; Nothing otherwise.
+	''' The style sheet of a STYLE element or of a LINK element that loads one, found among the
+	''' document's sheets by its owning element; Nothing otherwise.
 	''' </summary>
 	Private Function styleSheetOf(ByVal el As mshtml.IHTMLElement) As mshtml.IHTMLStyleSheet
 		Select Case el.tagName.ToUpper
-			Case "STYLE" : Return CType(el, mshtml.IHTMLStyleElement).styleSheet
-			Case "LINK" : Return CType(el, mshtml.IHTMLLinkElement).styleSheet
+			Case "STYLE", "LINK"
+				For Each sheet As mshtml.IHTMLStyleSheet In CType(el.document, mshtml.IHTMLDocument2).styleSheets
+					If sheet.owningElement Is el Then Return sheet
+				Next
 		End Select
 		Return Nothing
 	End Function

@@ -1,4 +1,3 @@
-Imports System.Net
 Imports webdoctor
 
 ''' <summary>
@@ -15,63 +14,30 @@ Public Class ElementTests
         "<form name=""f"" action=""/go""><input name=""q"" value=""v""><select name=""s""><option>one</option></select></form>" &
         "<iframe src=""frame.html""></iframe><embed src=""movie.swf""></body></html>"
 
-    Private listener As New HttpListener
-    Private prefix As String
+    Private server As New TestServer(Function(path, request) TestServer.Page(If(path = "/", PAGE, "<html><body>x</body></html>")))
     Private ie As SHDocVw.InternetExplorer
     Private frm As frmHtmlElement
 
     Public Sub New()
-        Dim l As New Sockets.TcpListener(IPAddress.Loopback, 0)
-        l.Start()
-        prefix = "http://127.0.0.1:" & CType(l.LocalEndpoint, IPEndPoint).Port & "/"
-        l.Stop()
-        listener.Prefixes.Add(prefix)
-        listener.Start()
-        Dim t As New Threading.Thread(AddressOf serve)
-        t.IsBackground = True
-        t.Start()
-
         WindowsManager.mainWindow = New frmShells
         ie = New SHDocVw.InternetExplorerClass
         Dim done As Boolean = False
         AddHandler ie.DocumentComplete, Sub(pDisp As Object, ByRef URL As Object)
                                             If pDisp Is ie Then done = True
                                         End Sub
-        ie.Navigate2(prefix)
-        Dim until As Date = Now.AddSeconds(10)
-        While Not done AndAlso Now < until
-            Application.DoEvents()
-        End While
-        Assert.True(done, "page not loaded")
-
+        ie.Navigate2(server.BaseUrl)
+        Assert.True(TestServer.WaitFor(Function() done), "page not loaded")
         frm = New frmHtmlElement
         frm.show(ie, CType(ie.Document, mshtml.HTMLDocument).documentElement)
         Application.DoEvents()
-    End Sub
-
-    Private Sub serve()
-        Try
-            While True
-                Dim ctx As HttpListenerContext = listener.GetContext()
-                Dim body As Byte() = Text.Encoding.ASCII.GetBytes(If(ctx.Request.Url.AbsolutePath = "/", PAGE, "<html><body>x</body></html>"))
-                ctx.Response.ContentType = "text/html"
-                ctx.Response.OutputStream.Write(body, 0, body.Length)
-                ctx.Response.Close()
-            End While
-        Catch ex As Exception
-            ' the listener stopped
-        End Try
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
             f.Close()
         Next
-        Try
-            ie.Quit()
-        Catch ex As Exception
-        End Try
-        listener.Stop()
+        ie.Quit()
+        server.Dispose()
     End Sub
 
     Private ReadOnly Property tree As TreeView
@@ -113,7 +79,7 @@ Public Class ElementTests
         Assert.IsType(Of wrappers.HtmlElementProperties)(frm.Controls.OfType(Of PropertyGrid).Single().SelectedObject)
         menuItem("Open in its editor...").PerformClick()
         Dim anchor As frmHtmlAnchor = Application.OpenForms.OfType(Of frmHtmlAnchor).Single()
-        Assert.Equal(prefix & "sub/page.html", anchor.Controls.OfType(Of LinkLabel).Single().Text)
+        Assert.Equal(server.BaseUrl & "sub/page.html", anchor.Controls.OfType(Of LinkLabel).Single().Text)
     End Sub
 
     <Fact>
