@@ -38,13 +38,8 @@ Public Class ElementTests
         Next
         ie.Quit()
         server.Dispose()
+        WindowsManager.mainWindow.Dispose()
     End Sub
-
-    Private ReadOnly Property tree As TreeView
-        Get
-            Return frm.Controls.OfType(Of TreeView).Single()
-        End Get
-    End Property
 
     ''' <summary>The element nodes (not the style rules' nodes) in tree order.</summary>
     Private Function elementNodes(ByVal nodes As TreeNodeCollection) As List(Of TreeNode)
@@ -57,16 +52,12 @@ Public Class ElementTests
     End Function
 
     Private Function node(ByVal tag As String) As TreeNode
-        Return elementNodes(tree.Nodes).First(Function(n) n.Text.Split(" "c)(0) = tag)
-    End Function
-
-    Private Function menuItem(ByVal text As String) As MenuItem
-        Return frm.Menu.MenuItems.Cast(Of MenuItem).SelectMany(Function(m) m.MenuItems.Cast(Of MenuItem)).Single(Function(m) m.Text = text)
+        Return elementNodes(frm.TreeView1.Nodes).First(Function(n) n.Text.Split(" "c)(0) = tag)
     End Function
 
     <Fact>
     Public Sub TreeHoldsThePageTagsInDocumentOrder()
-        Dim tags = elementNodes(tree.Nodes).Select(Function(n) n.Text.Split(" "c)(0)).ToArray()
+        Dim tags = elementNodes(frm.TreeView1.Nodes).Select(Function(n) n.Text.Split(" "c)(0)).ToArray()
         Assert.Equal(New String() {"HTML", "HEAD", "TITLE", "STYLE", "SCRIPT", "BODY", "A", "IMG", "FORM", "INPUT", "SELECT", "OPTION", "IFRAME", "EMBED"}, tags)
         Assert.Equal("A (home)", node("A").Text)
         Assert.Equal("IMG (pic)", node("IMG").Text)
@@ -75,32 +66,30 @@ Public Class ElementTests
 
     <Fact>
     Public Sub AnchorNodeOpensTheAnchorEditorOnItsAbsoluteHref()
-        tree.SelectedNode = node("A")
-        Assert.IsType(Of wrappers.HtmlElementProperties)(frm.Controls.OfType(Of PropertyGrid).Single().SelectedObject)
-        menuItem("Open in its editor...").PerformClick()
+        frm.TreeView1.SelectedNode = node("A")
+        Assert.IsType(Of wrappers.HtmlElementProperties)(frm.PropertyGrid1.SelectedObject)
+        frm.mnuEditElement.PerformClick()
         Dim anchor As frmHtmlAnchor = Application.OpenForms.OfType(Of frmHtmlAnchor).Single()
-        Assert.Equal(server.BaseUrl & "sub/page.html", anchor.Controls.OfType(Of LinkLabel).Single().Text)
+        Assert.Equal(server.BaseUrl & "sub/page.html", anchor.lnkUrl.Text)
     End Sub
 
     <Fact>
     Public Sub StyleNodeHoldsItsSheetAndOneNodePerRule()
         Dim style As TreeNode = node("STYLE")
         Assert.Equal(New String() {".warn", "#home"}, style.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray())
-        Dim grid As PropertyGrid = frm.Controls.OfType(Of PropertyGrid).Single()
-        tree.SelectedNode = style
-        Assert.IsType(Of wrappers.HtmlStylesheetProperties)(grid.SelectedObject)
-        tree.SelectedNode = style.Nodes(1)
-        Assert.Equal("#home", CType(grid.SelectedObject, wrappers.HtmlStylesheetRuleProperties).selectorText)
+        frm.TreeView1.SelectedNode = style
+        Assert.IsType(Of wrappers.HtmlStylesheetProperties)(frm.PropertyGrid1.SelectedObject)
+        frm.TreeView1.SelectedNode = style.Nodes(1)
+        Assert.Equal("#home", CType(frm.PropertyGrid1.SelectedObject, wrappers.HtmlStylesheetRuleProperties).selectorText)
     End Sub
 
     <Fact>
     Public Sub FormNodeHasItsWrapperAndNoTagEditor()
-        tree.SelectedNode = node("FORM")
-        Assert.IsType(Of wrappers.htmlFormProperties)(frm.Controls.OfType(Of PropertyGrid).Single().SelectedObject)
-        Dim edit As MenuItem = menuItem("Open in its editor...")
-        Assert.False(edit.Enabled)
+        frm.TreeView1.SelectedNode = node("FORM")
+        Assert.IsType(Of wrappers.htmlFormProperties)(frm.PropertyGrid1.SelectedObject)
+        Assert.False(frm.mnuEditElement.Enabled)
         Dim before As Integer = Application.OpenForms.Count
-        edit.PerformClick()
+        frm.mnuEditElement.PerformClick()
         Assert.Equal(before, Application.OpenForms.Count)
     End Sub
 
