@@ -23,13 +23,16 @@ Partial Public Class frmHtmlElement
 		mIe = ie
 		mElement = e
 		Me.setCaption()
+		' The tree is filled and expanded before the window shows: expanding the nodes of a shown
+		' tree scrolls it, and under Mono a scroll can wait forever for an X event that the message
+		' loop of another thread (a browser's) took.
+		TreeView1.Nodes.Add(newNode(e))
+		TreeView1.ExpandAll()
 
 		MyBase.Show()
-		' Me.Refresh repaints so this text shows while the tree fills and the grid binds.
+		' Me.Refresh repaints so this text shows while the grid binds.
 		StatusBar1.Text = "Binding properties..."
 		Me.Refresh()
-		TreeView1.Nodes.Add(newNode(e))
-		TreeView1.Nodes(0).Expand()
 		TreeView1.SelectedNode = TreeView1.Nodes(0)
 		StatusBar1.Text = "Ready."
 		Me.Refresh()
