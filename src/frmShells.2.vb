@@ -211,12 +211,15 @@ Partial Public Class frmShells
         Try
 
             ' close all windows
-            For Each lvItem As ListViewItem In Me.lvWindows.Items
+            ' Each close removes its row: the loop runs over a copy, as Mono's list does not copy.
+            For Each lvItem As ListViewItem In New ArrayList(Me.lvWindows.Items)
                 Dim frm As Form = lvItem.Tag
                 frm.Close()
             Next
 
-            Application.Exit()
+            ' Application.Exit would raise the main window's Closing, which cancels it; ending this
+            ' thread's message loop ends the program once the other windows are closed.
+            Application.ExitThread()
 
         Catch ex As Exception
 
@@ -405,7 +408,7 @@ Partial Public Class frmShells
 
     Private Sub mnuCloseAllWindows_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCloseAllWindows.Click
 
-        For Each lvItem As ListViewItem In Me.lvWindows.Items
+        For Each lvItem As ListViewItem In New ArrayList(Me.lvWindows.Items)
             Dim frm As Form = lvItem.Tag
             frm.Close()
         Next
@@ -572,7 +575,7 @@ Partial Public Class frmShells
 
     Private Sub mnuCloseSelectedWindows_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCloseSelectedWindows.Click
         Dim item As ListViewItem
-        For Each item In Me.lvWindows.SelectedItems
+        For Each item In New ArrayList(Me.lvWindows.SelectedItems)
             Dim frm As Form = item.Tag
             frm.Close()
         Next
@@ -603,7 +606,7 @@ Partial Public Class frmShells
     ''' </summary>
     Private Sub mnuCloseSelectedPopups_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCloseSelectedPopups.Click
         Dim item As ListViewItem
-        For Each item In Me.lvPopups.SelectedItems
+        For Each item In New ArrayList(Me.lvPopups.SelectedItems)
             item.Tag = Nothing
             item.Remove()
         Next
@@ -611,7 +614,7 @@ Partial Public Class frmShells
 
     Private Sub mnuCloseAllPopups_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCloseAllPopups.Click
         Dim item As ListViewItem
-        For Each item In Me.lvPopups.Items
+        For Each item In New ArrayList(Me.lvPopups.Items)
             item.Tag = Nothing
             item.Remove()
         Next
