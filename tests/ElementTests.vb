@@ -14,8 +14,7 @@ Public Class ElementTests
         "<form name=""f"" action=""/go""><input name=""q"" value=""v""><select name=""s""><option>one</option></select></form>" &
         "<iframe src=""frame.html""></iframe><embed src=""movie.swf""></body></html>"
 
-    ' One server for the class, left listening: closing it after a browser used it can crash Mono's
-    ' unloading of the test domain.
+    ' One server serves the page to every test of the class.
     Private Shared server As New TestServer(Function(path, request) TestServer.Page(If(path = "/", PAGE, "<html><body>x</body></html>")))
     Private ie As SHDocVw.InternetExplorer
     Private frm As frmHtmlElement
