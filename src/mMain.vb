@@ -111,10 +111,8 @@ Public Class SerialHelper
 End Class
 
 ''' <summary>
-''' The command line of a start, for StartUpEventArgsHandler.
+''' The arguments of StartUpEventArgsHandler, which nothing raises yet.
 ''' </summary>
 Public Class StartUpEventArgs
     Inherits EventArgs
-
-    Public Args() As String
 End Class
