@@ -379,6 +379,15 @@ Partial Public Class frmProject
             End If
             mywebrequest.Credentials = System.Net.CredentialCache.DefaultCredentials
 
+            mywebrequest.AllowAutoRedirect = mSlideshow.AllowAutoRedirect
+            mywebrequest.UserAgent = mSlideshow.UserAgent
+            mywebrequest.Accept = mSlideshow.Accept
+            mywebrequest.Referer = mSlideshow.Referer
+            mywebrequest.Timeout = mSlideshow.Timeout
+            ' One shared container carries cookies from earlier requests into later ones, for
+            ' example a login session.
+            mywebrequest.CookieContainer = mCookiesContainer
+
             ' In VB a Nothing PostData compares equal to "", so slides without post data are sent
             ' as GET.
             If slide.PostData <> "" Then
@@ -400,14 +409,6 @@ Partial Public Class frmProject
             Else
                 mywebrequest.Method = "GET"
             End If
-            mywebrequest.AllowAutoRedirect = mSlideshow.AllowAutoRedirect
-            mywebrequest.UserAgent = mSlideshow.UserAgent
-            mywebrequest.Accept = mSlideshow.Accept
-            mywebrequest.Referer = mSlideshow.Referer
-            mywebrequest.Timeout = mSlideshow.Timeout
-            ' One shared container carries cookies from earlier requests into later ones, for
-            ' example a login session.
-            mywebrequest.CookieContainer = mCookiesContainer
 
             sbpMain.Text = "Sendind request..."
             response = Nothing

@@ -36,17 +36,31 @@ Public Class ProjectWindowTests
 
     <Fact>
     Public Sub OpeningAProjectPlaysItsSlides()
+        ' What the server got for each POST: body, User-Agent and Cookie header.
+        Dim posts As New Collections.Generic.List(Of String)
         Using server As New TestServer(Function(path, req)
+                                           If req.HttpMethod = "POST" Then
+                                               SyncLock posts
+                                                   posts.Add(path & " " & New IO.StreamReader(req.InputStream).ReadToEnd() & " " & req.UserAgent & " " & req.Headers("Cookie"))
+                                               End SyncLock
+                                           End If
                                            Select Case path
                                                Case "/page.html" : Return TestServer.Page("<html><body>page</body></html>")
                                                Case "/notes.txt" : Return Tuple.Create(200, "text/plain", "some notes")
+                                               Case "/login", "/form" : Return Tuple.Create(200, "text/plain", New String("x"c, 2048))
                                                Case Else : Return Tuple.Create(404, "text/html", "<html><body>none</body></html>")
                                            End Select
                                        End Function)
+            server.Cookies("/login") = "session=42; path=/"
             Dim p As New Project
             p.Slides = New Slide() {newSlide(server.BaseUrl & "page.html", Slide.SlideAction.Browse), _
                                     newSlide(server.BaseUrl & "missing.html", Slide.SlideAction.Request), _
+                                    newSlide(server.BaseUrl & "login", Slide.SlideAction.Request), _
+                                    newSlide(server.BaseUrl & "form", Slide.SlideAction.Request), _
                                     newSlide(server.BaseUrl & "notes.txt", Slide.SlideAction.Download)}
+            p.Slides(3).PostData = "a=1&b=2"
+            p.Slides(4).PostData = "c=3"
+            p.UserAgent = "webdoctor-test"
             p.Delay = 0
             p.DownloadDirectory = IO.Path.Combine(IO.Path.GetTempPath(), "wdp" & Guid.NewGuid().ToString("N"))
             Dim file As String = p.DownloadDirectory & ".wdp"
@@ -55,8 +69,11 @@ Public Class ProjectWindowTests
             Try
                 ' Returns once the window has loaded, which for a project file is after playing it.
                 frm = WindowsManager.openProject(file)
-                Assert.Equal(New String() {"200", "404", "200"}, column(frm, frm.lvReport, 1))
+                Assert.Equal(New String() {"200", "404", "200", "200", "200"}, column(frm, frm.lvReport, 1))
                 Assert.Equal(p.Slides.Select(Function(s) s.URL).ToArray(), column(frm, frm.lvReport, 3))
+                ' Mono's HttpListener answers a chunked POST chunked, with no length: only the GET shows its size.
+                Assert.Equal("2 kb", column(frm, frm.lvReport, 4)(2))
+                Assert.Equal(New String() {"/form a=1&b=2 " & p.UserAgent & " session=42", "/notes.txt c=3 " & p.UserAgent & " session=42"}, posts.ToArray())
                 Dim saved() As String = IO.Directory.GetFiles(IO.Path.Combine(p.DownloadDirectory, "127.0.0.1"))
                 Assert.Single(saved)
                 Assert.Matches("notes\.txt\.\d{9}\.txt$", saved(0))

@@ -11,6 +11,8 @@ Public Class TestServer
 
     Private mListener As HttpListener
     Public ReadOnly BaseUrl As String
+    ''' <summary>The cookie that the answer to a path sets (Set-Cookie), by path.</summary>
+    Public ReadOnly Cookies As New Collections.Generic.Dictionary(Of String, String)
 
     Public Sub New(ByVal respond As Responder)
         Dim port As Integer = FreePort()
@@ -30,6 +32,7 @@ Public Class TestServer
                 Dim answer As Tuple(Of Integer, String, String) = respond(ctx.Request.Url.PathAndQuery, ctx.Request)
                 Dim bytes() As Byte = Text.Encoding.UTF8.GetBytes(answer.Item3)
                 ctx.Response.StatusCode = answer.Item1
+                If Cookies.ContainsKey(ctx.Request.Url.PathAndQuery) Then ctx.Response.AppendHeader("Set-Cookie", Cookies(ctx.Request.Url.PathAndQuery))
                 ctx.Response.ContentType = answer.Item2
                 ctx.Response.ContentLength64 = bytes.Length
                 ctx.Response.OutputStream.Write(bytes, 0, bytes.Length)
