@@ -263,7 +263,7 @@ Partial Public Class frmProject
     End Sub
 
     Public Function addSlide(ByVal slide As project.Slide) As ListViewItem
-        Dim item As ListViewItem = lvSlides.Items.Add(slide.URL)
+        Dim item As New ListViewItem(slide.URL)
         item.SubItems.Add("Waiting")
         item.SubItems.Add(slide.Target)
         item.SubItems.Add(slide.PostData)
@@ -290,6 +290,7 @@ Partial Public Class frmProject
         Else
             item.Text = "   " & item.Text
         End If
+        lvSlides.Items.Add(item)
 
         Return item
     End Function

@@ -114,6 +114,28 @@ Public Class ProjectWindowTests
     End Sub
 
     <Fact>
+    Public Sub OpeningAfterAColumnClickListsEverySlideInThatColumnsOrder()
+        Dim p As New Project
+        p.Slides = New Slide() {New Slide("http://127.0.0.1/1", 0, "c", Nothing, ""), New Slide("http://127.0.0.1/2", 0, "a", Nothing, ""), New Slide("http://127.0.0.1/3", 0, "b", Nothing, "")}
+        Dim file As String = IO.Path.GetTempFileName()
+        Assert.True(p.save(file))
+        Dim frm As frmProject = Nothing
+        Try
+            frm = WindowsManager.newProject()
+            frm.Invoke(New MethodInvoker(Sub()
+                                             ' A click on the Target column header, then File > Open.
+                                             GetType(ListView).GetMethod("OnColumnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.lvSlides, New Object() {New ColumnClickEventArgs(2)})
+                                             GetType(frmProject).GetMethod("openSlideshow", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, New Object() {file})
+                                         End Sub))
+            Assert.Equal(New String() {"a", "b", "c"}, column(frm, frm.lvSlides, 2))
+            Assert.Equal(New String() {"   http://127.0.0.1/2", "   http://127.0.0.1/3", "   http://127.0.0.1/1"}, column(frm, frm.lvSlides, 0))
+        Finally
+            closeAll(frm)
+            IO.File.Delete(file)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub RecordingAddsEachNavigationOfTheAttachedBrowser()
         Using server As New TestServer(Function(path, req) TestServer.Page("<html><body><a href='a.html'>a</a> <a href='b.html?x=1'>b</a></body></html>"))
             Dim ie As New SHDocVw.InternetExplorerClass
