@@ -37,7 +37,9 @@ Public Class StartTests
         frm.show("WEBDOCTOR_TEST", "1")
         Application.DoEvents()
         Assert.Equal(1, main.lvWindows.Items.Cast(Of ListViewItem).Count(Function(i) i.Tag Is frm))
-        frm.Close()
+        ' The tray shows the icon only when it has one; its menu closes the listed windows.
+        Assert.NotNull(main.NotifyIcon1.Icon)
+        main.mnuNotifyCloseAllWindows.PerformClick()
         Application.DoEvents()
         Assert.Equal(0, main.lvWindows.Items.Count)
         main.Dispose()
