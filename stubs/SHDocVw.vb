@@ -390,6 +390,14 @@ Namespace SHDocVw
             browser.mUrl = finalUrl
             Dim doc As New mshtml.HTMLDocumentClass(browser, finalUrl, html)
             setDocumentCookies(doc, finalUrl)
+            ' The page's linked style sheets are fetched with it, as IE does.
+            For Each sheet As mshtml.HTMLStyleSheetClass In doc.styleSheets
+                If sheet.readOnly Then
+                    Dim sheetStatus As Integer = 0
+                    Dim css As String = fetch(doc.resolve(sheet.href), Nothing, "", sheetStatus, "")
+                    If sheetStatus = 0 Then sheet.parse(css)
+                End If
+            Next
             browser.mDocument = doc
             If browser.mFrameElement IsNot Nothing Then browser.mFrameElement.ContentDocument = doc
             browser.mTitle = "" & CType(doc, mshtml.IHTMLDocument2).title
@@ -647,6 +655,29 @@ Namespace SHDocVw
                 addLinks(frame, links)
             Next
         End Sub
+
+        ''' <summary>
+        ''' The page it shows set its title: the browser's title, its window's caption and
+        ''' TitleChange follow it, as in IE.
+        ''' </summary>
+        Friend Sub titleChanged(ByVal doc As mshtml.IHTMLDocument2)
+            If doc IsNot mDocument Then Return
+            mTitle = doc.title
+            If mEvents IsNot Me Then Return
+            Dim caption As String = LocationName
+            onWindow(Sub() mWindow.Text = caption)
+            startWorker(Sub() RaiseEvent TitleChange(caption))
+        End Sub
+
+        ''' <summary>
+        ''' Where the page's area is on the screen: the window's list of the page's links, or the
+        ''' AxWebBrowser control; a frame's is its browser's.
+        ''' </summary>
+        Friend Function pageOrigin() As Point
+            If mEvents IsNot Me Then Return mEvents.pageOrigin()
+            If mHost IsNot Nothing Then Return mHost.PointToScreen(Point.Empty)
+            Return CType(mWindow.Invoke(New Func(Of Point)(AddressOf mWindow.pageOrigin)), Point)
+        End Function
 
         ''' <summary>
         ''' The user closed the window: the browser quits.
@@ -1056,6 +1087,10 @@ Namespace SHDocVw
             Next
             lvLinks.EndUpdate()
         End Sub
+
+        Friend Function pageOrigin() As Point
+            Return lvLinks.PointToScreen(Point.Empty)
+        End Function
 
         Friend Sub setMode(ByVal full As Boolean, ByVal statusBar As Boolean, ByVal addressBar As Boolean, ByVal resizable As Boolean)
             sbStatus.Visible = statusBar

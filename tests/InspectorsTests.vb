@@ -64,6 +64,7 @@ Public Class InspectorsTests
                 CType(fLoc.PropertyGrid1.SelectedObject, HtmlLocationProperties).href = server.BaseUrl & "two.html"
                 Assert.True(TestServer.WaitFor(Function() ie.ReadyState = SHDocVw.tagREADYSTATE.READYSTATE_COMPLETE AndAlso ie.LocationURL = server.BaseUrl & "two.html"))
                 Assert.Equal("/two.html", CType(ie.Document, mshtml.HTMLDocument).title)
+                Assert.Equal("/two.html", CType(fLoc.PropertyGrid1.SelectedObject, HtmlLocationProperties).pathname)
                 fLoc.Close()
             Finally
                 ie.Quit()

@@ -119,6 +119,23 @@ Namespace mshtml
         End Sub
 
         ''' <summary>
+        ''' The page its browser shows now: this one, or the one loaded since.
+        ''' </summary>
+        Friend Function current() As HTMLDocumentClass
+            If mBrowser Is Nothing Then Return Me
+            Return mBrowser.Document
+        End Function
+
+        ''' <summary>
+        ''' The browser (or frame browser) whose page this is, Nothing for a page no browser shows.
+        ''' </summary>
+        Friend ReadOnly Property browser() As SHDocVw.InternetExplorerClass
+            Get
+                Return mBrowser
+            End Get
+        End Property
+
+        ''' <summary>
         ''' Moves the address without loading anything (a new hash).
         ''' </summary>
         Friend Sub setUrl(ByVal url As String)
@@ -285,6 +302,7 @@ Namespace mshtml
                     t = wrap(head.AppendChild(mPage.CreateElement("title")))
                 End If
                 t.innerText = value
+                If browser IsNot Nothing Then browser.titleChanged(Me)
             End Set
         End Property
 

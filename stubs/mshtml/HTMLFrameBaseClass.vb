@@ -79,6 +79,8 @@ Namespace mshtml
             End Get
             Set(ByVal value As String)
                 setAttr("src", value)
+                ' The frame loads the new address, which becomes its ContentDocument.
+                If mContentDocument IsNot Nothing Then mContentDocument.navigate(mDoc.resolve(value), Nothing)
             End Set
         End Property
 

@@ -2,7 +2,7 @@
 ' IHTMLStyleSheetsCollection) and their rules (IHTMLStyleSheetRule,
 ' IHTMLStyleSheetRulesCollection). A STYLE element's text is split into rules here (one rule per
 ' selector, as IE lists them); an edit of a rule writes the STYLE element's text again. A LINK
-' sheet is not fetched: it has no rules.
+' sheet's text is the one the browser fetched with the page.
 
 Imports System.Text.RegularExpressions
 
@@ -34,7 +34,7 @@ Namespace mshtml
         ''' Splits the text at the braces of depth 0: "a, b { x: 1 }" gives the rules a and b,
         ''' "@media ... { ... }" and "@import ...;" are kept whole.
         ''' </summary>
-        Private Sub parse(ByVal text As String)
+        Friend Sub parse(ByVal text As String)
             text = Regex.Replace(text, "/\*.*?\*/|<!--|-->", "", RegexOptions.Singleline)
             Dim depth As Integer = 0
             Dim start As Integer = 0
@@ -69,9 +69,10 @@ Namespace mshtml
         End Sub
 
         ''' <summary>
-        ''' Writes the sheet's text back into its STYLE element.
+        ''' Writes the sheet's text back into its STYLE element; a LINK's sheet changes in memory only.
         ''' </summary>
         Friend Sub write()
+            If [readOnly] Then Return
             Dim node As HtmlAgilityPack.HtmlNode = mOwner.node
             node.RemoveAllChildren()
             node.AppendChild(node.OwnerDocument.CreateTextNode(vbCrLf & cssText & vbCrLf))

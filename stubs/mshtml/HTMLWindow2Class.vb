@@ -43,6 +43,7 @@ Namespace mshtml
             End Get
             Set(ByVal value As String)
                 mDefaultStatus = value
+                If mDoc.browser IsNot Nothing Then mDoc.browser.StatusText = value
             End Set
         End Property
 
@@ -52,6 +53,7 @@ Namespace mshtml
             End Get
             Set(ByVal value As String)
                 mStatus = value
+                If mDoc.browser IsNot Nothing Then mDoc.browser.StatusText = value
             End Set
         End Property
 
@@ -113,17 +115,17 @@ Namespace mshtml
         End Property
 
         ''' <summary>
-        ''' Where the window is on the screen is not known here: 0.
+        ''' Where the page's area is on the screen.
         ''' </summary>
         Public ReadOnly Property screenLeft() As Integer Implements DispHTMLWindow2.screenLeft
             Get
-                Return 0
+                Return mDoc.browser.pageOrigin().X
             End Get
         End Property
 
         Public ReadOnly Property screenTop() As Integer Implements DispHTMLWindow2.screenTop
             Get
-                Return 0
+                Return mDoc.browser.pageOrigin().Y
             End Get
         End Property
 
@@ -171,12 +173,21 @@ Namespace mshtml
             mDoc = doc
         End Sub
 
+        ''' <summary>
+        ''' The page the window shows now: the location belongs to the window, not to one page.
+        ''' </summary>
+        Private ReadOnly Property doc() As HTMLDocumentClass
+            Get
+                Return mDoc.current()
+            End Get
+        End Property
+
         Public Property href() As String Implements DispHTMLLocation.href, IHTMLLocation.href
             Get
-                Return mDoc.url
+                Return doc.url
             End Get
             Set(ByVal value As String)
-                mDoc.navigate(value, Nothing)
+                doc.navigate(value, Nothing)
             End Set
         End Property
 
@@ -242,20 +253,20 @@ Namespace mshtml
                 Return UrlParts.part(href, "hash")
             End Get
             Set(ByVal value As String)
-                mDoc.setUrl(UrlParts.withPart(href, "hash", value))
+                doc.setUrl(UrlParts.withPart(href, "hash", value))
             End Set
         End Property
 
         Public Sub reload(Optional ByVal flag As Boolean = False) Implements DispHTMLLocation.reload, IHTMLLocation.reload
-            mDoc.navigate(href, Nothing)
+            doc.navigate(href, Nothing)
         End Sub
 
         Public Sub replace(ByVal bstr As String) Implements DispHTMLLocation.replace, IHTMLLocation.replace
-            mDoc.navigate(bstr, Nothing)
+            doc.navigate(bstr, Nothing)
         End Sub
 
         Public Sub assign(ByVal bstr As String) Implements DispHTMLLocation.assign, IHTMLLocation.assign
-            mDoc.navigate(bstr, Nothing)
+            doc.navigate(bstr, Nothing)
         End Sub
 
         Public Overrides Function ToString() As String Implements DispHTMLLocation.toString, IHTMLLocation.toString
