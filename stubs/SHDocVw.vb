@@ -132,7 +132,7 @@ Namespace SHDocVw
 
         ''' <summary>
         ''' A new browser with its window, created (not shown) before this returns so that HWND is
-        ''' valid. The window runs on a thread of its own.
+        ''' valid. The window runs in the message loop of the thread that creates the browser.
         ''' </summary>
         Public Sub New()
             mEvents = Me
@@ -140,18 +140,9 @@ Namespace SHDocVw
             Dim cascade As Integer = 24 * (Interlocked.Increment(mWindows) Mod 10)
             mLeft += cascade
             mTop += cascade
-            Dim ready As New ManualResetEvent(False)
-            Dim t As New Thread(Sub()
-                                    mWindow = New BrowserWindow(Me)
-                                    mWindow.Bounds = New Rectangle(mLeft, mTop, mWidth, mHeight)
-                                    mHwnd = mWindow.Handle.ToInt32()
-                                    ready.Set()
-                                    System.Windows.Forms.Application.Run(mWindow.Context)
-                                End Sub)
-            t.SetApartmentState(ApartmentState.STA)
-            t.IsBackground = True
-            t.Start()
-            ready.WaitOne()
+            mWindow = New BrowserWindow(Me)
+            mWindow.Bounds = New Rectangle(mLeft, mTop, mWidth, mHeight)
+            mHwnd = mWindow.Handle.ToInt32()
             SyncLock mOpen
                 mOpen.Add(Me)
             End SyncLock
@@ -342,17 +333,20 @@ Namespace SHDocVw
 
         ''' <summary>
         ''' NewWindow2 lets a handler cancel the new window or hand in another browser to load the
-        ''' address; otherwise a new visible browser opens it.
+        ''' address; otherwise a new visible browser, made on the thread of this browser's window,
+        ''' opens it.
         ''' </summary>
         Private Sub openNewWindow(ByVal address As String, ByVal flags As Object, ByVal post As Byte(), ByVal headers As String)
             Dim ppDisp As Object = Nothing
             Dim cancel As Boolean = False
             RaiseEvent NewWindow2(ppDisp, cancel)
-            If cancel Then Return
+            If cancel OrElse mQuit Then Return
 
             Dim other As IWebBrowser2 = TryCast(ppDisp, IWebBrowser2)
             If other Is Nothing Then
-                Dim window As New InternetExplorerClass
+                Dim window As InternetExplorerClass = Nothing
+                Dim owner As Control = If(mWindow, mHost)
+                owner.Invoke(New MethodInvoker(Sub() window = New InternetExplorerClass))
                 window.Visible = True
                 other = window
             End If
@@ -1019,9 +1013,6 @@ Namespace SHDocVw
         Private WithEvents lvLinks As New ListView
         Friend sbStatus As New StatusBar
         Private mClosed As Boolean
-        ' Ends this window's own message loop: Mono posts the quit message to the context's main form,
-        ' and without one to the main thread (as Application.ExitThread does).
-        Friend Context As New ApplicationContext
 
         Public Sub New(ByVal browser As InternetExplorerClass)
             mBrowser = browser
@@ -1106,23 +1097,16 @@ Namespace SHDocVw
         End Sub
 
         ''' <summary>
-        ''' The browser quit: the window closes and its thread ends.
+        ''' The browser quit: the window closes.
         ''' </summary>
         Friend Sub closeWindow()
             If Not mClosed Then Close()
-            endThread()
         End Sub
 
         Protected Overrides Sub OnFormClosed(ByVal e As FormClosedEventArgs)
             mClosed = True
             MyBase.OnFormClosed(e)
             mBrowser.windowClosed()
-            endThread()
-        End Sub
-
-        Private Sub endThread()
-            If Context.MainForm Is Nothing AndAlso IsHandleCreated Then Context.MainForm = Me
-            Context.ExitThread()
         End Sub
 
     End Class

@@ -1,10 +1,9 @@
 ' Stand-in for Internet Explorer's program, iexplore.exe, as Process.Start("iexplore.exe", url)
 ' reaches it (through the script stubs/path/iexplore.exe on the PATH): opens a visible stand-in
-' browser on the address given and runs until that browser quits.
+' browser on the address given and runs its window's message loop until that browser quits.
 Module iexplore
 
     Private WithEvents ie As SHDocVw.InternetExplorerClass
-    Private quitted As New System.Threading.ManualResetEvent(False)
 
     Sub Main(ByVal args As String())
         ie = New SHDocVw.InternetExplorerClass
@@ -15,11 +14,14 @@ Module iexplore
         Else
             ie.Navigate2(String.Join(" ", args))
         End If
-        quitted.WaitOne()
+        Application.Run()
     End Sub
 
+    ''' <summary>
+    ''' OnQuit comes on a worker thread; there Mono's ExitThread posts the quit to the main thread's loop.
+    ''' </summary>
     Private Sub ie_OnQuit() Handles ie.OnQuit
-        quitted.Set()
+        Application.ExitThread()
     End Sub
 
 End Module
