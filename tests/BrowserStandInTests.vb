@@ -19,7 +19,7 @@ Public Class BrowserStandInTests
                                                 If pDisp Is ie Then complete.Set()
                                             End Sub
             ie.Navigate2(url)
-            Assert.True(complete.WaitOne(15000))
+            Assert.True(TestServer.WaitFor(Function() complete.WaitOne(0)))
 
             Dim props As New webdoctor.wrappers.IEProperties(ie)
             Assert.Equal(url, props.LocationURL)

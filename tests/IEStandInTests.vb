@@ -15,7 +15,7 @@ Public Class IEStandInTests
     End Function
 
     ''' <summary>
-    ''' Navigates the browser and waits for its own DocumentComplete.
+    ''' Navigates the browser and waits for its own DocumentComplete, pumping the thread that made it.
     ''' </summary>
     Private Shared Function open(ByVal ie As SHDocVw.InternetExplorerClass, ByVal url As String) As mshtml.HTMLDocument
         Dim complete As New ManualResetEvent(False)
@@ -23,7 +23,7 @@ Public Class IEStandInTests
                                             If pDisp Is ie Then complete.Set()
                                         End Sub
         ie.Navigate2(url)
-        Assert.True(complete.WaitOne(15000))
+        Assert.True(TestServer.WaitFor(Function() complete.WaitOne(0)))
         Return ie.Document
     End Function
 

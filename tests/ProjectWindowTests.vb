@@ -29,7 +29,7 @@ Public Class ProjectWindowTests
         For Each ie As SHDocVw.InternetExplorer In New SHDocVw.ShellWindowsClass
             ie.Quit()
         Next
-        ' Their threads end before the runner unloads the tests.
+        ' They are gone before the runner unloads the tests.
         TestServer.WaitFor(Function() (frm Is Nothing OrElse frm.IsDisposed) AndAlso New SHDocVw.ShellWindowsClass().Count = 0)
         TestServer.WaitFor(Function() False, 1)
     End Sub
