@@ -29,10 +29,11 @@ Public Class TestServer
         While mListener.IsListening
             Try
                 Dim ctx As HttpListenerContext = mListener.GetContext()
-                Dim answer As Tuple(Of Integer, String, String) = respond(ctx.Request.Url.PathAndQuery, ctx.Request)
+                Dim path As String = ctx.Request.Url.PathAndQuery
+                Dim answer As Tuple(Of Integer, String, String) = respond(path, ctx.Request)
                 Dim bytes() As Byte = Text.Encoding.UTF8.GetBytes(answer.Item3)
                 ctx.Response.StatusCode = answer.Item1
-                If Cookies.ContainsKey(ctx.Request.Url.PathAndQuery) Then ctx.Response.AppendHeader("Set-Cookie", Cookies(ctx.Request.Url.PathAndQuery))
+                If Cookies.ContainsKey(path) Then ctx.Response.AppendHeader("Set-Cookie", Cookies(path))
                 ctx.Response.ContentType = answer.Item2
                 ctx.Response.ContentLength64 = bytes.Length
                 ctx.Response.OutputStream.Write(bytes, 0, bytes.Length)
