@@ -243,14 +243,11 @@ Public Class WindowsManager
         End Sub
 
         Function start() As Form
-            Dim thProjectForm As System.Threading.Thread
             Dim sleeping As Boolean
 
-            ' The form gets its own thread and message loop, so its controls belong to that
-            ' thread. Callers of the returned form must marshal calls onto it.
-            thProjectForm = New System.Threading.Thread(AddressOf runForm)
-            thProjectForm.Priority = Threading.ThreadPriority.Lowest
-            thProjectForm.Start()
+            ' The form is made on the thread that asks for it, the main window's, and runs in that
+            ' thread's message loop: under Mono a second thread with a message loop freezes X11.
+            runForm()
 
             sleeping = True
 
@@ -275,7 +272,7 @@ Public Class WindowsManager
 
             mForm.filename = mFilename
 
-            Application.Run(mForm)
+            mForm.Show()
 
         End Sub
 
@@ -289,17 +286,14 @@ Public Class WindowsManager
         End Sub
 
         Sub start()
-            Dim th As System.Threading.Thread
-            ' Unlike ProjectStarter, this returns at once without waiting for the form to exist.
-            th = New System.Threading.Thread(AddressOf runForm)
-            th.Priority = Threading.ThreadPriority.Lowest
-            th.Start()
+            ' Unlike ProjectStarter, this does not wait for the form to finish loading.
+            runForm()
         End Sub
 
         Private Sub runForm()
             Dim f As New frmWebRequest
             f.txtURL.Text = mURL
-            Application.Run(f)
+            f.Show()
         End Sub
 
     End Class

@@ -26,8 +26,8 @@ Public Class frmPopup
         Me.Opacity = 0
         tmShow.Enabled = True
 
-        ' Blocks until the form closes.
-        MyBase.ShowDialog()
+        ' Returns at once; the timers fade the form in and out and close it.
+        MyBase.Show()
 
     End Sub
 

@@ -113,8 +113,7 @@ Public Class frmWebRequest
         slide.Action = project.Slide.SlideAction.Request
         ' The project sends a Request slide with post data as POST and one without as GET.
         If sendsPostData() Then slide.PostData = mRequestProps.PostData
-        ' The project window runs on its own thread, so its list is changed there.
-        frm.Invoke(New Func(Of project.Slide, ListViewItem)(AddressOf frm.addSlide), slide)
+        frm.addSlide(slide)
         StatusBar1.Text = "Added to " & frm.Text
     End Sub
 

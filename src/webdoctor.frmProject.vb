@@ -403,9 +403,17 @@ Partial Public Class frmProject
                 If slide.PostData.Length > 0 Then
                     Dim encoding As New Text.ASCIIEncoding
                     Dim postData As Byte() = encoding.GetBytes(slide.PostData)
-                    Dim requestStream As System.IO.Stream = mywebrequest.GetRequestStream
-                    requestStream.Write(postData, 0, postData.Length)
-                    requestStream.Close()
+                    ' Under Mono a chunked write waits for work that it posts to the main window's
+                    ' thread, which is this one: it is written with no context to post to.
+                    Dim context As Threading.SynchronizationContext = Threading.SynchronizationContext.Current
+                    Threading.SynchronizationContext.SetSynchronizationContext(Nothing)
+                    Try
+                        Dim requestStream As System.IO.Stream = mywebrequest.GetRequestStream
+                        requestStream.Write(postData, 0, postData.Length)
+                        requestStream.Close()
+                    Finally
+                        Threading.SynchronizationContext.SetSynchronizationContext(context)
+                    End Try
                 End If
             Else
                 mywebrequest.Method = "GET"

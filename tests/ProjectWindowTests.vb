@@ -4,7 +4,7 @@ Imports webdoctor.project
 
 ''' <summary>
 ''' The project window as the program starts it (WindowsManager.openProject / newProject: a
-''' frmProject on its own thread), with pages served on 127.0.0.1 and the stand-in browser.
+''' frmProject shown on the asking thread), with pages served on 127.0.0.1 and the stand-in browser.
 ''' </summary>
 Public Class ProjectWindowTests
 
@@ -18,14 +18,14 @@ Public Class ProjectWindowTests
     End Function
 
     Private Shared Function column(ByVal frm As frmProject, ByVal lv As ListView, ByVal index As Integer) As String()
-        Return CType(frm.Invoke(Function() lv.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(index).Text).ToArray()), String())
+        Return lv.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(index).Text).ToArray()
     End Function
 
     ''' <summary>
-    ''' Closes the window (its thread ends) and the stand-in browsers left open.
+    ''' Closes the window and the stand-in browsers left open.
     ''' </summary>
     Private Shared Sub closeAll(ByVal frm As frmProject)
-        If frm IsNot Nothing Then frm.Invoke(New MethodInvoker(AddressOf frm.Close))
+        If frm IsNot Nothing Then frm.Close()
         For Each ie As SHDocVw.InternetExplorer In New SHDocVw.ShellWindowsClass
             ie.Quit()
         Next
@@ -97,15 +97,22 @@ Public Class ProjectWindowTests
             Dim frm As frmProject = Nothing
             Try
                 frm = WindowsManager.newProject()
-                frm.Invoke(New MethodInvoker(Sub() GetType(frmProject).GetMethod("openSlideshow", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, New Object() {file})))
-                ' Play and Stop as their menu items do.
-                frm.BeginInvoke(New MethodInvoker(Sub() frm.mnuPlay.PerformClick()))
-                Assert.True(TestServer.WaitFor(Function() CInt(frm.Invoke(Function() frm.lvReport.Items.Count)) >= 3))
-                frm.Invoke(New MethodInvoker(Sub() frm.mnuStop.PerformClick()))
-                Assert.True(TestServer.WaitFor(Function() frm.state = frmProject.ProjectState.Stopped))
-                Dim rows As Integer = CInt(frm.Invoke(Function() frm.lvReport.Items.Count))
+                GetType(frmProject).GetMethod("openSlideshow", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, New Object() {file})
+                ' Play and Stop as their menu items do: the play pumps this thread's messages, so
+                ' a timer presses Stop once three rows are reported.
+                Dim t As New Timer With {.Interval = 50}
+                AddHandler t.Tick, Sub()
+                                       If frm.lvReport.Items.Count < 3 Then Return
+                                       t.Stop()
+                                       frm.mnuStop.PerformClick()
+                                   End Sub
+                t.Start()
+                frm.mnuPlay.PerformClick()
+                Assert.True(TestServer.WaitFor(Function() Not t.Enabled AndAlso frm.state = frmProject.ProjectState.Stopped))
+                t.Dispose()
+                Dim rows As Integer = frm.lvReport.Items.Count
                 TestServer.WaitFor(Function() False, 1)
-                Assert.Equal(rows, CInt(frm.Invoke(Function() frm.lvReport.Items.Count)))
+                Assert.Equal(rows, frm.lvReport.Items.Count)
             Finally
                 closeAll(frm)
                 IO.File.Delete(file)
@@ -122,11 +129,9 @@ Public Class ProjectWindowTests
         Dim frm As frmProject = Nothing
         Try
             frm = WindowsManager.newProject()
-            frm.Invoke(New MethodInvoker(Sub()
-                                             ' A click on the Target column header, then File > Open.
-                                             GetType(ListView).GetMethod("OnColumnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.lvSlides, New Object() {New ColumnClickEventArgs(2)})
-                                             GetType(frmProject).GetMethod("openSlideshow", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, New Object() {file})
-                                         End Sub))
+            ' A click on the Target column header, then File > Open.
+            GetType(ListView).GetMethod("OnColumnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.lvSlides, New Object() {New ColumnClickEventArgs(2)})
+            GetType(frmProject).GetMethod("openSlideshow", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, New Object() {file})
             Assert.Equal(New String() {"a", "b", "c"}, column(frm, frm.lvSlides, 2))
             Assert.Equal(New String() {"   http://127.0.0.1/2", "   http://127.0.0.1/3", "   http://127.0.0.1/1"}, column(frm, frm.lvSlides, 0))
         Finally
@@ -145,22 +150,24 @@ Public Class ProjectWindowTests
                 Assert.True(TestServer.WaitFor(Function() ie.ReadyState = SHDocVw.tagREADYSTATE.READYSTATE_COMPLETE))
                 frm = WindowsManager.newProject()
 
-                ' Record asks for a browser first: the selector lists the open ones.
-                frm.BeginInvoke(New MethodInvoker(AddressOf frm.record))
-                Dim selector As frmBrowserSelector = Nothing
-                Assert.True(TestServer.WaitFor(Function()
-                                                   selector = Application.OpenForms.OfType(Of frmBrowserSelector).FirstOrDefault(Function(f) f.Visible)
-                                                   Return selector IsNot Nothing
-                                               End Function))
-                selector.Invoke(New MethodInvoker(Sub()
-                                                      For Each item As ListViewItem In selector.lvBrowsers.Items
-                                                          item.Selected = item.Tag Is ie
-                                                      Next
-                                                      selector.cmdOK.PerformClick()
-                                                  End Sub))
-                Assert.True(TestServer.WaitFor(Function() frm.state = frmProject.ProjectState.Recording))
+                ' Record asks for a browser first: the selector lists the open ones, and a timer
+                ' picks this one and presses Ok as a user would.
+                Dim t As New Timer With {.Interval = 200}
+                AddHandler t.Tick, Sub()
+                                       For Each selector As frmBrowserSelector In Application.OpenForms.OfType(Of frmBrowserSelector).Where(Function(f) f.Visible).ToArray()
+                                           t.Stop()
+                                           For Each item As ListViewItem In selector.lvBrowsers.Items
+                                               item.Selected = item.Tag Is ie
+                                           Next
+                                           selector.cmdOK.PerformClick()
+                                       Next
+                                   End Sub
+                t.Start()
+                frm.record()
+                t.Dispose()
+                Assert.Equal(frmProject.ProjectState.Recording, frm.state)
                 ' The selector's end gives the window back its input.
-                Assert.True(CBool(frm.Invoke(Function() frm.Enabled)))
+                Assert.True(frm.Enabled)
 
                 Dim links As New List(Of String)
                 For Each link As Object In CType(ie.Document, mshtml.IHTMLDocument2).links
@@ -199,11 +206,9 @@ Public Class ProjectWindowTests
                 GetType(frmProject).GetField("mScanOptions", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(frm, options)
 
                 ' As the scan thread has the form run it, without its closing message box.
-                frm.Invoke(New MethodInvoker(Sub()
-                                                 frm.state = frmProject.ProjectState.Scanning
-                                                 GetType(frmProject).GetMethod("scan", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, New Object() {server.BaseUrl & "start.html", 0})
-                                                 frm.state = frmProject.ProjectState.Stopped
-                                             End Sub))
+                frm.state = frmProject.ProjectState.Scanning
+                GetType(frmProject).GetMethod("scan", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, New Object() {server.BaseUrl & "start.html", 0})
+                frm.state = frmProject.ProjectState.Stopped
 
                 Assert.Equal(New String() {server.BaseUrl & "start.html", server.BaseUrl & "a.html"}, column(frm, frm.lvSlides, 0))
                 Assert.DoesNotContain("/c.html", requested)

@@ -20,9 +20,8 @@ Public Class StartTests
                 For Each i As ListViewItem In main.lvShells.Items
                     CType(i.Tag, Browsers.ShellListener).quit()
                 Next
-                For Each i As ListViewItem In main.lvWindows.Items
-                    Dim f As Form = i.Tag
-                    f.Invoke(New MethodInvoker(AddressOf f.Close))
+                For Each i As ListViewItem In New ArrayList(main.lvWindows.Items)
+                    CType(i.Tag, Form).Close()
                 Next
                 main.Dispose()
             End Try

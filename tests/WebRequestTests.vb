@@ -84,10 +84,9 @@ Public Class WebRequestTests
         t.Start()
         f.mnuAddToProject.PerformClick()
         t.Dispose()
-        Dim slides As project.Slide() = proj.Invoke(New Func(Of project.Slide())(
-            Function() proj.lvSlides.Items.Cast(Of ListViewItem)().Select(Function(i) CType(i.Tag, project.Slide)).ToArray()))
+        Dim slides As project.Slide() = proj.lvSlides.Items.Cast(Of ListViewItem)().Select(Function(i) CType(i.Tag, project.Slide)).ToArray()
         Dim enabled As Boolean = f.Enabled
-        proj.Invoke(New MethodInvoker(AddressOf proj.Close))
+        proj.Close()
         f.Close()
         Assert.Equal(2, slides.Length)
         Assert.All(slides, Sub(s)

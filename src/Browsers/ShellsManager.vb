@@ -71,7 +71,7 @@ Namespace Browsers
 
         ''' <summary>
         ''' Opens a new visible browser, on the address when one is given, and lists it. The browser
-        ''' is made on the main window's thread whichever thread asks (a popup notice has its own).
+        ''' is made on the main window's thread whichever thread asks.
         ''' </summary>
         Public Shared Sub newShell(ByVal url As String)
             If lvShells.InvokeRequired Then
@@ -96,11 +96,7 @@ Namespace Browsers
             Dim pop As New Popup(CStr(e.uRL))
             lvShells.BeginInvoke(New Action(Of Popup)(AddressOf WindowsManager.mainWindow.addPopup), pop)
 
-            ' The notice blocks while it fades in and out, so it runs on its own thread and does not
-            ' keep the program alive.
-            Dim th As New System.Threading.Thread(AddressOf showPopupNotice)
-            th.IsBackground = True
-            th.Start(pop)
+            lvShells.BeginInvoke(New Action(Of Object)(AddressOf showPopupNotice), pop)
         End Sub
 
         Private Shared Sub showPopupNotice(ByVal pop As Object)
