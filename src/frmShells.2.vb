@@ -218,8 +218,9 @@ Partial Public Class frmShells
             Next
 
             ' Application.Exit would raise the main window's Closing, which cancels it; ending this
-            ' thread's message loop ends the program once the other windows are closed.
-            Application.ExitThread()
+            ' thread's message loop ends the program once the other windows are closed. A play's
+            ' DoEvents would take the quit message for itself, so the loop is ended once it is idle.
+            AddHandler Application.Idle, Sub() Application.ExitThread()
 
         Catch ex As Exception
 
