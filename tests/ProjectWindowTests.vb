@@ -17,7 +17,7 @@ Public Class ProjectWindowTests
         newSlide.Action = action
     End Function
 
-    Private Shared Function column(ByVal frm As frmProject, ByVal lv As ListView, ByVal index As Integer) As String()
+    Private Shared Function column(ByVal lv As ListView, ByVal index As Integer) As String()
         Return lv.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(index).Text).ToArray()
     End Function
 
@@ -69,10 +69,10 @@ Public Class ProjectWindowTests
             Try
                 ' Returns once the window has loaded, which for a project file is after playing it.
                 frm = WindowsManager.openProject(file)
-                Assert.Equal(New String() {"200", "404", "200", "200", "200"}, column(frm, frm.lvReport, 1))
-                Assert.Equal(p.Slides.Select(Function(s) s.URL).ToArray(), column(frm, frm.lvReport, 3))
+                Assert.Equal(New String() {"200", "404", "200", "200", "200"}, column(frm.lvReport, 1))
+                Assert.Equal(p.Slides.Select(Function(s) s.URL).ToArray(), column(frm.lvReport, 3))
                 ' Mono's HttpListener answers a chunked POST chunked, with no length: only the GET shows its size.
-                Assert.Equal("2 kb", column(frm, frm.lvReport, 4)(2))
+                Assert.Equal("2 kb", column(frm.lvReport, 4)(2))
                 Assert.Equal(New String() {"/form a=1&b=2 " & p.UserAgent & " session=42", "/notes.txt c=3 " & p.UserAgent & " session=42"}, posts.ToArray())
                 Dim saved() As String = IO.Directory.GetFiles(IO.Path.Combine(p.DownloadDirectory, "127.0.0.1"))
                 Assert.Single(saved)
@@ -132,8 +132,8 @@ Public Class ProjectWindowTests
             ' A click on the Target column header, then File > Open.
             GetType(ListView).GetMethod("OnColumnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm.lvSlides, New Object() {New ColumnClickEventArgs(2)})
             GetType(frmProject).GetMethod("openSlideshow", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, New Object() {file})
-            Assert.Equal(New String() {"a", "b", "c"}, column(frm, frm.lvSlides, 2))
-            Assert.Equal(New String() {"   http://127.0.0.1/2", "   http://127.0.0.1/3", "   http://127.0.0.1/1"}, column(frm, frm.lvSlides, 0))
+            Assert.Equal(New String() {"a", "b", "c"}, column(frm.lvSlides, 2))
+            Assert.Equal(New String() {"   http://127.0.0.1/2", "   http://127.0.0.1/3", "   http://127.0.0.1/1"}, column(frm.lvSlides, 0))
         Finally
             closeAll(frm)
             IO.File.Delete(file)
@@ -178,7 +178,7 @@ Public Class ProjectWindowTests
                     Assert.True(TestServer.WaitFor(Function() ie.LocationURL = href AndAlso ie.ReadyState = SHDocVw.tagREADYSTATE.READYSTATE_COMPLETE))
                 Next
                 Assert.Equal(New String() {server.BaseUrl & "a.html", server.BaseUrl & "b.html?x=1"}, links.ToArray())
-                Assert.Equal(links.ToArray(), column(frm, frm.lvSlides, 0))
+                Assert.Equal(links.ToArray(), column(frm.lvSlides, 0))
             Finally
                 closeAll(frm)
             End Try
@@ -210,7 +210,7 @@ Public Class ProjectWindowTests
                 GetType(frmProject).GetMethod("scan", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, New Object() {server.BaseUrl & "start.html", 0})
                 frm.state = frmProject.ProjectState.Stopped
 
-                Assert.Equal(New String() {server.BaseUrl & "start.html", server.BaseUrl & "a.html"}, column(frm, frm.lvSlides, 0))
+                Assert.Equal(New String() {server.BaseUrl & "start.html", server.BaseUrl & "a.html"}, column(frm.lvSlides, 0))
                 Assert.DoesNotContain("/c.html", requested)
             Finally
                 closeAll(frm)
