@@ -219,8 +219,11 @@ Partial Public Class frmShells
 
             ' Application.Exit would raise the main window's Closing, which cancels it; ending this
             ' thread's message loop ends the program once the other windows are closed. A play's
-            ' DoEvents would take the quit message for itself, so the loop is ended once it is idle.
-            AddHandler Application.Idle, Sub() Application.ExitThread()
+            ' DoEvents takes the quit message for itself, so it is sent again on each tick until the
+            ' outermost loop gets it.
+            Dim quit As New Timer With {.Interval = 100}
+            AddHandler quit.Tick, Sub() Application.ExitThread()
+            quit.Start()
 
         Catch ex As Exception
 

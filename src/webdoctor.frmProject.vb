@@ -244,8 +244,11 @@ Partial Public Class frmProject
 
         Show()
         Refresh()
+    End Sub
 
-        ' A file name assigned before the form loads is opened and played at once.
+    Private Sub frmWebslide_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+        ' A file name assigned before the form loads is opened and played at once, once Mono has
+        ' put the window on screen: it maps a form only after its Load.
         If mFilename = Nothing Then
             Me.newSlideshow()
         Else
