@@ -64,8 +64,8 @@ Public Class frmBrowserSelector
     lvBrowsers.Items.Clear()
 
     For Each ie In shellWindows
-      ' A window that throws while being read is skipped, so the remaining windows are still
-      ' listed.
+      ' A window that throws while being read is skipped, its half-filled row removed, so the
+      ' remaining windows are still listed.
       Try
         item = lvBrowsers.Items.Add(ie.LocationName)
         item.SubItems.Add(ie.LocationURL)
@@ -87,6 +87,7 @@ Public Class frmBrowserSelector
           End If
         End If
       Catch ex As Exception
+        If Not item Is Nothing AndAlso item.Tag Is Nothing Then item.Remove()
       End Try
     Next
     ie = Nothing

@@ -206,13 +206,13 @@ Partial Public Class frmHtmlLocation
         '
         'ToolBarButton1
         '
-        Me.ToolBarButton1.ImageIndex = 2
+        Me.ToolBarButton1.ImageIndex = 3
         Me.ToolBarButton1.Tag = "Arrange"
         Me.ToolBarButton1.ToolTipText = "Arrange windows"
         '
         'tbbWebDoctor
         '
-        Me.tbbWebDoctor.ImageIndex = 3
+        Me.tbbWebDoctor.ImageIndex = 2
         Me.tbbWebDoctor.Tag = "WebDoctor"
         Me.tbbWebDoctor.ToolTipText = "Show WebDoctor window"
         '

@@ -32,10 +32,11 @@ Partial Public Class frmProject
 
                 doc = mIE.Document
                 currentURL = New Uri(CType(URL, String))
-                mCookiesContainer.SetCookies(currentURL, doc.cookie)
+                ' document.cookie reads "a=1; b=2", where a cookie header separates cookies by commas.
+                mCookiesContainer.SetCookies(currentURL, doc.cookie.Replace(";", ","))
 
                 docURL = New Uri(currentURL, "/")
-                mCookiesContainer.SetCookies(docURL, doc.cookie)
+                mCookiesContainer.SetCookies(docURL, doc.cookie.Replace(";", ","))
             End If
         End If
 
@@ -139,7 +140,7 @@ Partial Public Class frmProject
                         Nothing, "")
 
         frm = New frmSlide()
-        frm.showDialog(slide, "1/1", Me)
+        If frm.showDialog(slide, "1/1", Me) Then Return
 
         addSlide(slide).EnsureVisible()
 
@@ -593,7 +594,7 @@ Partial Public Class frmProject
 
                     Next elem
                 Catch ex As Exception
-                    ' Do nothing
+                    MsgBox(ex.Message, MsgBoxStyle.Information)
                 End Try
                 ' Links are followed only after the walk ends, because nested scans reuse the same
                 ' browser document. Empty links are skipped.

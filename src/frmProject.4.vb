@@ -49,9 +49,9 @@ Partial Public Class frmProject
             If Clipboard.GetDataObject().GetDataPresent(DataFormats.StringFormat) Then
                 Dim str As String = Clipboard.GetDataObject.GetData(DataFormats.StringFormat)
 
-                ' Splits on CR only, and every piece becomes a slide, empty ones included: "a" CR
-                ' "b" CR gives "a", "b" and "".
-                Dim slides As String() = str.Split(vbCr)
+                ' Each line becomes a slide, whatever its line end (CR LF, CR or LF); empty lines
+                ' are skipped: "a" CR LF "b" CR LF gives "a" and "b".
+                Dim slides As String() = str.Split(New String() {vbCrLf, vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries)
                 For Each url As String In slides
                     addSlide(New project.Slide(url, 0, "", Nothing, ""))
                 Next url
@@ -100,6 +100,7 @@ Partial Public Class frmProject
             ' Lowest priority keeps the UI thread ahead of the work.
             mForm.mWorkThread.Priority = ThreadPriority.Lowest
             mForm.mWorkThread.Start()
+            Return mForm.mWorkThread
         End Function
 
         Private Sub run()
@@ -124,6 +125,7 @@ Partial Public Class frmProject
             mForm.mWorkThread = New Thread(AddressOf run)
             mForm.mWorkThread.Priority = ThreadPriority.Lowest
             mForm.mWorkThread.Start()
+            Return mForm.mWorkThread
         End Function
 
         Private Sub run()

@@ -30,7 +30,8 @@ Partial Public Class frmProjectSelector
         Else
             ' Ok and New set DialogResult rather than Close, which ends this modal call but keeps
             ' the form for reuse; Mono gives the windows the dialog disabled back only then, not on
-            ' a plain Hide.
+            ' a plain Hide. The main window's events are hooked again, as New unhooks them.
+            mMainForm = WindowsManager.mainWindow
             MyBase.ShowDialog()
         End If
 

@@ -2,11 +2,12 @@ Public Class frmScanOptions
 
     Private mCanceled As Boolean = False
     ''' <summary>
-    ''' Returns True when canceled. The flag is reset each call so the form can be shown again.
+    ''' Returns True when canceled, by Cancel or by the window's close box. The flag is reset each
+    ''' call so the form can be shown again.
     ''' </summary>
     Public Function showDialog() As Boolean
         mCanceled = False
-        MyBase.ShowDialog()
+        If MyBase.ShowDialog() <> DialogResult.OK Then mCanceled = True
         Return mCanceled
     End Function
 

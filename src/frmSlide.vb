@@ -31,10 +31,9 @@ Public Class frmSlide
     End Sub
 
     Private Sub applyForm()
-        mSlide.URL = txtURL.Text
-        ' CInt throws on non-numeric text. URL is already stored at that point, but Target,
-        ' PostData and Headers are not.
+        ' CInt throws on non-numeric text, before anything is stored.
         mSlide.Flags = CInt(txtFlags.Text)
+        mSlide.URL = txtURL.Text
         mSlide.Target = txtTarget.Text
         mSlide.PostData = txtPostdata.Text
         mSlide.Headers = txtHeaders.Text
@@ -53,6 +52,9 @@ Public Class frmSlide
         refreshForm()
         setCaption()
         MyBase.ShowDialog(owner)
+        ' A closed modal dialog is only hidden. Disposed here, it leaves Mono no finalizer that
+        ' lays it out again (for a message box it owned) once its fonts are freed, a crash.
+        Me.Dispose()
         Return mCanceled
     End Function
 
@@ -107,9 +109,13 @@ Public Class frmSlide
     End Sub
 
     Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click
-        ' If applyForm throws, Close is skipped and the dialog stays open.
-        applyForm()
-        Me.Close()
+        ' If applyForm throws, the message is shown, Close is skipped and the dialog stays open.
+        Try
+            applyForm()
+            Me.Close()
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Information)
+        End Try
     End Sub
 
     Private Sub mnuNewRequest_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuNewRequest.Click

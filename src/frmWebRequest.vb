@@ -68,8 +68,8 @@ Public Class frmWebRequest
             request.Timeout = mRequestProps.Timeout
             request.AllowAutoRedirect = mRequestProps.AllowAutoRedirect
             If sendsPostData() Then
-                ' Sent as ASCII, as the project's Request slides send it.
-                Dim postData As Byte() = System.Text.Encoding.ASCII.GetBytes(mRequestProps.PostData)
+                ' Sent one byte a character (Latin-1), as the project's Request slides send it.
+                Dim postData As Byte() = System.Text.Encoding.GetEncoding(28591).GetBytes(mRequestProps.PostData)
                 request.ContentType = "application/x-www-form-urlencoded"
                 request.ContentLength = postData.Length
                 Dim requestStream As System.IO.Stream = request.GetRequestStream

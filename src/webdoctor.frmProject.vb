@@ -41,13 +41,12 @@ Partial Public Class frmProject
     End Sub
 
     Private Sub openSlideshow(ByVal filename As Object)
-        lvSlides.Items.Clear()
-        lvReport.Items.Clear()
         sbpMain.Text = "Loading file : " & filename & "..."
-        ' If loading fails, the current project and file name are kept, but both lists have
-        ' already been cleared.
+        ' If loading fails, the current project, its file name and both lists are kept.
         Dim mySlideshow As project.Project = project.Project.load(filename)
         If Not mySlideshow Is Nothing Then
+            lvSlides.Items.Clear()
+            lvReport.Items.Clear()
             mFilename = filename
             mSlideshow = mySlideshow
             If Not mSlideshow.Slides Is Nothing Then
@@ -82,10 +81,12 @@ Partial Public Class frmProject
 
         If mSlideshow.save(filename) Then
             mFilename = filename
+            sbpMain.Text = "File saved."
+        Else
+            sbpMain.Text = "File not saved."
         End If
 
         setCaption()
-        sbpMain.Text = "File saved."
     End Sub
 
     Private Sub setCaption()
@@ -400,12 +401,10 @@ Partial Public Class frmProject
                 mywebrequest.AllowWriteStreamBuffering = True
                 mywebrequest.ContentType = "application/x-www-form-urlencoded"
                 mywebrequest.SendChunked = True
-                ' ASCII gives one byte per character, so the string length equals the byte count.
-                ' Characters outside ASCII are sent as "?".
+                ' The slide keeps one character per byte, so the string length equals the byte count.
                 mywebrequest.ContentLength = slide.PostData.Length
                 If slide.PostData.Length > 0 Then
-                    Dim encoding As New Text.ASCIIEncoding
-                    Dim postData As Byte() = encoding.GetBytes(slide.PostData)
+                    Dim postData As Byte() = slide.getPostDataAsBytes()
                     ' Under Mono a chunked write waits for work that it posts to the main window's
                     ' thread, which is this one: it is written with no context to post to.
                     Dim context As Threading.SynchronizationContext = Threading.SynchronizationContext.Current
@@ -428,12 +427,13 @@ Partial Public Class frmProject
                 response = mywebrequest.GetResponse
             Catch ex As System.Net.WebException
                 ' A WebException carrying an HTTP response, such as a 404, is recorded as a status
-                ' rather than an error. Without a response it is rethrown to the outer Catch. In
-                ' both cases response stays Nothing, so nothing is downloaded.
+                ' rather than an error, and closed. Without a response it is rethrown to the outer
+                ' Catch. In both cases response stays Nothing, so nothing is downloaded.
                 Dim errorResponse As System.Net.HttpWebResponse = ex.Response
                 If errorResponse Is Nothing Then Throw
                 statusCode = errorResponse.StatusCode
                 statusDescription = errorResponse.StatusDescription & " (" & errorResponse.Server & ")"
+                errorResponse.Close()
             End Try
             Me.mNavigationCompleteTime = Now.TimeOfDay
 

@@ -30,6 +30,9 @@ Public Class InspectorsTests
                 Dim docProps As HtmlDocumentProperties = fDoc.PropertyGrid1.SelectedObject
                 Assert.Equal("Inspect me", docProps.title)
                 Assert.Equal(url, docProps.url)
+                ' A colour picked in the grid reaches the page as HTML writes one.
+                docProps.bgColor = Drawing.Color.FromArgb(1, 2, 171)
+                Assert.Equal("#0102AB", CType(ie.Document, mshtml.HTMLDocument).bgColor)
 
                 Dim doc As mshtml.HTMLDocument = ie.Document
                 Dim fWin As New frmHtmlWindow

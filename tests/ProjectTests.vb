@@ -36,10 +36,17 @@ Public Class ProjectTests
     End Sub
 
     <Fact>
-    Public Sub PostDataIsKeptAsAscii()
-        Dim s As New Slide("http://127.0.0.1/", 0, Nothing, New Byte() {65, 200, 66}, Nothing)
-        Assert.Equal("A?B", s.PostData)
-        Assert.Equal(New Byte() {65, 63, 66}, s.getPostDataAsBytes())
+    Public Sub RecordedPostDataKeepsEveryByteThroughSaveAndLoad()
+        Dim bytes() As Byte = {65, 200, 66, 255}
+        Dim p As New Project
+        p.Slides = New Slide() {New Slide("http://127.0.0.1/", 0, Nothing, bytes, Nothing)}
+        Dim file As String = IO.Path.GetTempFileName()
+        Try
+            Assert.True(p.save(file))
+            Assert.Equal(bytes, Project.load(file).Slides(0).getPostDataAsBytes())
+        Finally
+            IO.File.Delete(file)
+        End Try
     End Sub
 
 End Class

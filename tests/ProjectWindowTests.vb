@@ -22,6 +22,21 @@ Public Class ProjectWindowTests
     End Function
 
     ''' <summary>
+    ''' Closes each message box the program shows, as its OK button would, counting them in Tag.
+    ''' </summary>
+    Private Shared Function closeMessageBoxes() As Timer
+        Dim t As New Timer With {.Interval = 100, .Tag = 0}
+        AddHandler t.Tick, Sub()
+                               For Each box As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType().Name = "MessageBoxForm").ToArray()
+                                   box.Close()
+                                   t.Tag += 1
+                               Next
+                           End Sub
+        t.Start()
+        Return t
+    End Function
+
+    ''' <summary>
     ''' Closes the window and the stand-in browsers left open.
     ''' </summary>
     Private Shared Sub closeAll(ByVal frm As frmProject)
@@ -52,6 +67,8 @@ Public Class ProjectWindowTests
                                            End Select
                                        End Function)
             server.Cookies("/login") = "session=42; path=/"
+            ' The browsed page sets two cookies, which its document holds as "a=1; b=2".
+            server.Cookies("/page.html") = "a=1; path=/, b=2; path=/"
             Dim p As New Project
             p.Slides = New Slide() {newSlide(server.BaseUrl & "page.html", Slide.SlideAction.Browse), _
                                     newSlide(server.BaseUrl & "missing.html", Slide.SlideAction.Request), _
@@ -59,7 +76,8 @@ Public Class ProjectWindowTests
                                     newSlide(server.BaseUrl & "form", Slide.SlideAction.Request), _
                                     newSlide(server.BaseUrl & "notes.txt", Slide.SlideAction.Download)}
             p.Slides(3).PostData = "a=1&b=2"
-            p.Slides(4).PostData = "c=3"
+            ' As a recorded post of UTF-8 form text: bytes above 127 are sent back as they came.
+            p.Slides(4).setPostData(Text.Encoding.UTF8.GetBytes("c=" & ChrW(233)))
             p.UserAgent = "webdoctor-test"
             p.Delay = 0
             p.DownloadDirectory = IO.Path.Combine(IO.Path.GetTempPath(), "wdp" & Guid.NewGuid().ToString("N"))
@@ -73,7 +91,7 @@ Public Class ProjectWindowTests
                 Assert.Equal(p.Slides.Select(Function(s) s.URL).ToArray(), column(frm.lvReport, 3))
                 ' Mono's HttpListener answers a chunked POST chunked, with no length: only the GET shows its size.
                 Assert.Equal("2 kb", column(frm.lvReport, 4)(2))
-                Assert.Equal(New String() {"/form a=1&b=2 " & p.UserAgent & " session=42", "/notes.txt c=3 " & p.UserAgent & " session=42"}, posts.ToArray())
+                Assert.Equal(New String() {"/form a=1&b=2 " & p.UserAgent & " a=1; b=2; session=42", "/notes.txt c=" & ChrW(233) & " " & p.UserAgent & " a=1; b=2; session=42"}, posts.ToArray())
                 Dim saved() As String = IO.Directory.GetFiles(IO.Path.Combine(p.DownloadDirectory, "127.0.0.1"))
                 Assert.Single(saved)
                 Assert.Matches("notes\.txt\.\d{9}\.txt$", saved(0))
@@ -186,6 +204,72 @@ Public Class ProjectWindowTests
     End Sub
 
     <Fact>
+    Public Sub AFileThatFailsToOpenLeavesTheOpenProjectAsItWas()
+        Dim p As New Project
+        p.Slides = New Slide() {newSlide("http://127.0.0.1/1", Slide.SlideAction.Browse), newSlide("http://127.0.0.1/2", Slide.SlideAction.Request)}
+        Dim file As String = IO.Path.GetTempFileName()
+        Dim broken As String = IO.Path.GetTempFileName()
+        Assert.True(p.save(file))
+        IO.File.WriteAllText(broken, "not a project")
+        Dim frm As frmProject = Nothing
+        Dim boxes As Timer = closeMessageBoxes()
+        Try
+            frm = WindowsManager.newProject()
+            Dim open As MethodInfo = GetType(frmProject).GetMethod("openSlideshow", BindingFlags.NonPublic Or BindingFlags.Instance)
+            open.Invoke(frm, New Object() {file})
+            ' File > Open of a file that is no project says so, then File > Save.
+            open.Invoke(frm, New Object() {broken})
+            Assert.Equal(1, boxes.Tag)
+            Assert.Equal(2, frm.lvSlides.Items.Count)
+            GetType(frmProject).GetMethod("saveSlideshow", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, New Object() {file})
+            Assert.Equal(2, Project.load(file).Slides.Length)
+        Finally
+            boxes.Dispose()
+            closeAll(frm)
+            IO.File.Delete(file)
+            IO.File.Delete(broken)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EditingASlideWithFlagsThatAreNoNumberChangesNothing()
+        Dim frm As frmProject = Nothing
+        Dim boxes As Timer = closeMessageBoxes()
+        Dim t As New Timer With {.Interval = 200}
+        Try
+            frm = WindowsManager.newProject()
+            Dim slide As Slide = newSlide("http://127.0.0.1/1", Slide.SlideAction.Browse)
+            frm.addSlide(slide).Selected = True
+            ' In the slide dialog: another URL and the flags "x", OK (which says why it can't), then Cancel.
+            Dim pressed As Boolean = False
+            AddHandler t.Tick, Sub()
+                                   For Each dialog As frmSlide In Application.OpenForms.OfType(Of frmSlide).Where(Function(f) f.Visible).ToArray()
+                                       If pressed Then
+                                           t.Stop()
+                                           dialog.cmdCancel.PerformClick()
+                                       Else
+                                           pressed = True
+                                           dialog.txtURL.Text = "http://127.0.0.1/2"
+                                           dialog.txtFlags.Text = "x"
+                                           dialog.cmdOK.PerformClick()
+                                       End If
+                                   Next
+                               End Sub
+            t.Start()
+            frm.mnuEditSlides.PerformClick()
+            Assert.Equal(1, boxes.Tag)
+            Assert.Equal("http://127.0.0.1/1", slide.URL)
+        Finally
+            t.Dispose()
+            boxes.Dispose()
+            closeAll(frm)
+        End Try
+        ' Neither the dialog nor the message box it showed leaves a finalizer that reaches a closed window.
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
+    End Sub
+
+    <Fact>
     Public Sub ScanListsTheOnDomainPagesOnce()
         Dim requested As New List(Of String)
         Dim offDomain As String = Nothing
@@ -203,6 +287,16 @@ Public Class ProjectWindowTests
                 frm = WindowsManager.newProject()
                 Dim options As New frmScanOptions
                 Assert.True(options.chkDomain.Checked)
+                ' The options dialog closed by its window frame cancels the scan, as Cancel does.
+                Dim t As New Timer With {.Interval = 100}
+                AddHandler t.Tick, Sub()
+                                       If Not options.Visible Then Return
+                                       t.Stop()
+                                       options.Close()
+                                   End Sub
+                t.Start()
+                Assert.True(options.showDialog())
+                t.Dispose()
                 GetType(frmProject).GetField("mScanOptions", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(frm, options)
 
                 ' As the scan thread has the form run it, without its closing message box.

@@ -44,4 +44,15 @@ Public Class StartTests
         main.Dispose()
     End Sub
 
+    <Fact>
+    Public Sub ProjectFilesAreRegisteredWithTheirDefaultAction()
+        ' As the start registers the .wdp type; the Run verb is then made its default action.
+        Tools.FileAssociation.RegisterWebDoctorFiles()
+        Tools.FileAssociation.SetDefaultAction("WDPFile", "Run")
+        Assert.Equal("WDPFile", Microsoft.Win32.Registry.ClassesRoot.OpenSubKey(".wdp").GetValue(""))
+        Dim shell As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.ClassesRoot.OpenSubKey("WDPFile\Shell")
+        Assert.Equal("Run", shell.GetValue(""))
+        Assert.Equal("""" & Application.ExecutablePath & """ ""%1""", shell.OpenSubKey("Run\Command").GetValue(""))
+    End Sub
+
 End Class

@@ -30,12 +30,14 @@ Public Class FileAssociation
         Dim key As RegistryKey = Registry.ClassesRoot
         Dim subKey As RegistryKey = key.CreateSubKey([extension])
         subKey.SetValue("", FileType)
+        subKey.Close()
     End Sub
 
     Public Shared Sub SetFileDescription(ByVal FileType As String, ByVal Description As String)
         Dim key As RegistryKey = Registry.ClassesRoot
         Dim subKey As RegistryKey = key.CreateSubKey(FileType)
         subKey.SetValue("", Description)
+        subKey.Close()
     End Sub
 
     Public Shared Sub AddAction(ByVal FileType As String, ByVal Verb As String, ByVal ActionDescription As String)
@@ -44,6 +46,7 @@ Public Class FileAssociation
         ' CreateSubKey throw.
         Dim subKey As RegistryKey = key.OpenSubKey(FileType, True).CreateSubKey("Shell").CreateSubKey(Verb)
         subKey.SetValue("", ActionDescription)
+        subKey.Close()
     End Sub
 
     Public Shared Sub SetExtensionCommandLine(ByVal Command As String, ByVal FileType As String, ByVal CommandLine As String, Optional ByVal Name As String = "")
@@ -52,18 +55,21 @@ Public Class FileAssociation
         ' An empty Name sets the key's default value.
         Dim subKey As RegistryKey = key.OpenSubKey(FileType).OpenSubKey("Shell").OpenSubKey(Command, True).CreateSubKey("Command")
         subKey.SetValue(Name, CommandLine)
+        subKey.Close()
     End Sub
 
     Public Shared Sub SetDefaultAction(ByVal FileType As String, ByVal Verb As String)
         Dim key As RegistryKey = Registry.ClassesRoot
-        Dim subKey As RegistryKey = key.OpenSubKey(FileType).OpenSubKey("Shell")
+        Dim subKey As RegistryKey = key.OpenSubKey(FileType).OpenSubKey("Shell", True)
         subKey.SetValue("", Verb)
+        subKey.Close()
     End Sub
 
     Public Shared Sub SetDefaultIcon(ByVal FileType As String, ByVal Icon As String)
         Dim key As RegistryKey = Registry.ClassesRoot
         Dim subKey As RegistryKey = key.OpenSubKey(FileType, True).CreateSubKey("DefaultIcon")
         subKey.SetValue("", Icon)
+        subKey.Close()
     End Sub
 
 End Class

@@ -47,7 +47,8 @@ Public Class HTTP
         If regkey Is Nothing Then
             Return Nothing
         Else
-            Return CType(regkey.GetValue("Extension", Nothing), String)
+            getMimeTypeExtension = CType(regkey.GetValue("Extension", Nothing), String)
+            regkey.Close()
         End If
     End Function
 

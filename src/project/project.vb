@@ -29,8 +29,8 @@ Public Class SlidesCollection
 End Class
 
 ''' <summary>
-''' One recorded step. Post data is kept as an ASCII string, so only 7-bit bytes survive the round
-''' trip. Bytes above 127 read back as '?'.
+''' One recorded step. Post data is kept as a Latin-1 string, one character for each byte, so every
+''' byte survives the round trip.
 ''' </summary>
 Public Class Slide
     ''' <summary>
@@ -66,7 +66,7 @@ Public Class Slide
         ' Without post data the field stays Nothing, not an empty string.
         mPostData = Nothing
         If Not PostData Is Nothing Then
-            mPostData = System.Text.Encoding.ASCII.GetString(PostData)
+            mPostData = System.Text.Encoding.GetEncoding(28591).GetString(PostData)
         End If
         mHeaders = Headers
         mAction = SlideAction.Browse
@@ -125,7 +125,7 @@ Public Class Slide
             Return Nothing
         Else
             Dim x As Byte()
-            x = System.Text.Encoding.ASCII.GetBytes(mPostData)
+            x = System.Text.Encoding.GetEncoding(28591).GetBytes(mPostData)
             Return x
         End If
     End Function
@@ -134,7 +134,7 @@ Public Class Slide
     ''' Passing Nothing throws ArgumentNullException from GetString.
     ''' </summary>
     Public Sub setPostData(ByVal data() As Byte)
-        mPostData = System.Text.Encoding.ASCII.GetString(data)
+        mPostData = System.Text.Encoding.GetEncoding(28591).GetString(data)
     End Sub
 
     Public Property Headers() As String

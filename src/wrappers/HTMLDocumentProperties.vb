@@ -7,7 +7,7 @@ Namespace wrappers
 Public Class HtmlDocumentProperties
     Private doc As mshtml.HTMLDocument
     ''' <summary>
-    ''' One converter is shared by all instances and used by every color getter and setter below.
+    ''' One converter is shared by all instances and used by every color getter below.
     ''' </summary>
     Private Shared mCC As System.Drawing.ColorConverter = New System.Drawing.ColorConverter()
 
@@ -28,9 +28,9 @@ Public Class HtmlDocumentProperties
             Return CType(mCC.ConvertFromString(doc.alinkColor), System.Drawing.Color)
         End Get
         Set(ByVal Value As System.Drawing.Color)
-            ' Writes the converter's text form back into the document; Color.Red is stored as
-            ' "Red".
-            doc.alinkColor = mCC.ConvertTo(Value, GetType(String))
+            ' Writes the color back into the document as HTML writes one, "#rrggbb"; Color.Red is
+            ' stored as "#FF0000".
+            doc.alinkColor = System.Drawing.ColorTranslator.ToHtml(System.Drawing.Color.FromArgb(Value.ToArgb()))
         End Set
     End Property
 
@@ -41,7 +41,7 @@ Public Class HtmlDocumentProperties
             Return CType(mCC.ConvertFromString(doc.linkColor), System.Drawing.Color)
         End Get
         Set(ByVal Value As System.Drawing.Color)
-            doc.linkColor = mCC.ConvertTo(Value, GetType(String))
+            doc.linkColor = System.Drawing.ColorTranslator.ToHtml(System.Drawing.Color.FromArgb(Value.ToArgb()))
         End Set
     End Property
 
@@ -52,7 +52,7 @@ Public Class HtmlDocumentProperties
             Return CType(mCC.ConvertFromString(doc.bgColor), System.Drawing.Color)
         End Get
         Set(ByVal Value As System.Drawing.Color)
-            doc.bgColor = mCC.ConvertTo(Value, GetType(String))
+            doc.bgColor = System.Drawing.ColorTranslator.ToHtml(System.Drawing.Color.FromArgb(Value.ToArgb()))
         End Set
     End Property
 
@@ -63,7 +63,7 @@ Public Class HtmlDocumentProperties
             Return CType(mCC.ConvertFromString(doc.fgColor), System.Drawing.Color)
         End Get
         Set(ByVal Value As System.Drawing.Color)
-            doc.fgColor = mCC.ConvertTo(Value, GetType(String))
+            doc.fgColor = System.Drawing.ColorTranslator.ToHtml(System.Drawing.Color.FromArgb(Value.ToArgb()))
         End Set
     End Property
 
@@ -74,7 +74,7 @@ Public Class HtmlDocumentProperties
             Return CType(mCC.ConvertFromString(doc.vlinkColor), System.Drawing.Color)
         End Get
         Set(ByVal Value As System.Drawing.Color)
-            doc.vlinkColor = mCC.ConvertTo(Value, GetType(String))
+            doc.vlinkColor = System.Drawing.ColorTranslator.ToHtml(System.Drawing.Color.FromArgb(Value.ToArgb()))
         End Set
     End Property
 
