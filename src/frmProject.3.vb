@@ -29,14 +29,16 @@ Partial Public Class frmProject
                 Dim doc As mshtml.HTMLDocument
                 Dim docURL As Uri
                 Dim currentURL As Uri
+                Dim cookies As String
 
                 doc = mIE.Document
                 currentURL = New Uri(CType(URL, String))
                 ' document.cookie reads "a=1; b=2", where a cookie header separates cookies by commas.
-                mCookiesContainer.SetCookies(currentURL, doc.cookie.Replace(";", ","))
+                cookies = doc.cookie.Replace(";", ",")
+                mCookiesContainer.SetCookies(currentURL, cookies)
 
                 docURL = New Uri(currentURL, "/")
-                mCookiesContainer.SetCookies(docURL, doc.cookie.Replace(";", ","))
+                mCookiesContainer.SetCookies(docURL, cookies)
             End If
         End If
 
