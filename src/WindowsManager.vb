@@ -53,19 +53,16 @@ Public Class WindowsManager
     ''' Resuming does not itself repaint.
     ''' </summary>
     Public Shared Sub stopDrawing(ByVal hWnd As Integer)
-        Dim ret As IntPtr
-        ret = SendMessage(hWnd, WM_SETREDRAW, 0, IntPtr.Zero)
+        SendMessage(hWnd, WM_SETREDRAW, 0, IntPtr.Zero)
     End Sub
     Public Shared Sub resumeDrawing(ByVal hWnd As Integer)
-        Dim ret As IntPtr
-        ret = SendMessage(hWnd, WM_SETREDRAW, 1, IntPtr.Zero)
+        SendMessage(hWnd, WM_SETREDRAW, 1, IntPtr.Zero)
 
     End Sub
     Public Shared Sub setToolWindow(ByVal hWnd As Integer, ByVal hWndParentWindow As Integer)
-        Dim hwndOld As Integer
         ' GWL_HWNDPARENT sets the owner, so the window stays above its owner and minimizes with
         ' it. The previous owner that is returned is discarded.
-        hwndOld = SetWindowLong(hWnd, GWL_HWNDPARENT, hWndParentWindow)
+        SetWindowLong(hWnd, GWL_HWNDPARENT, hWndParentWindow)
 
     End Sub
     Public Shared Sub setWindowCaption(ByVal hwnd As Integer, ByVal caption As String)
@@ -74,7 +71,6 @@ Public Class WindowsManager
 
     Public Shared Function getWindowProcess(ByVal hWnd As Integer) As System.Diagnostics.Process
         Dim p As System.Diagnostics.Process
-        Dim hWndMain As IntPtr
         Dim ps() As System.Diagnostics.Process
         Dim l As Integer
 
@@ -82,10 +78,9 @@ Public Class WindowsManager
 
         For l = 0 To ps.Length - 1
             p = ps(l)
-            hWndMain = p.MainWindowHandle
             ' Only each process's main window handle is compared, so an owned or secondary window
             ' yields Nothing. Every call scans all running processes.
-            If hWndMain.ToInt32 = hWnd Then
+            If p.MainWindowHandle.ToInt32 = hWnd Then
                 Return p
             End If
 
@@ -211,27 +206,17 @@ Public Class WindowsManager
     End Sub
 
     Public Shared Function openProject(ByVal filename As String) As frmProject
-        Dim starter As ProjectStarter
-        starter = New ProjectStarter(filename)
-        Return starter.start()
+        Return New ProjectStarter(filename).start()
     End Function
 
     Public Shared Function newProject() As frmProject
-        Dim starter As ProjectStarter
-
-        starter = New ProjectStarter(Nothing)
-
-        Return starter.start()
+        Return New ProjectStarter(Nothing).start()
 
 
     End Function
 
     Public Shared Sub newRequest(ByVal URL As String)
-        Dim starter As RequestFormStarter
-
-        starter = New RequestFormStarter(URL)
-
-        starter.start()
+        Call New RequestFormStarter(URL).start()
     End Sub
 
     Class ProjectStarter

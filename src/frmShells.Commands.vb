@@ -88,8 +88,8 @@ Partial Public Class frmShells
         For Each lvi In lvShells.SelectedItems
             Try
                 Dim frm As New frmWebRequest
-                Dim browser As ShellListener = lvi.Tag
-                frm.show(browser.ie.LocationURL)
+                Dim listener As ShellListener = lvi.Tag
+                frm.show(listener.ie.LocationURL)
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Information)
             End Try
@@ -127,12 +127,12 @@ Partial Public Class frmShells
         Dim lvi As ListViewItem
         For Each lvi In lvShells.SelectedItems
             Try
-                Dim browser As ShellListener = lvi.Tag
+                Dim listener As ShellListener = lvi.Tag
                 Dim frm As New frmHtmlWindow
                 ' Throws if the browser's current document is not an HTML document; the Catch
                 ' below reports it.
-                Dim doc As mshtml.HTMLDocument = browser.ie.Document
-                frm.show(browser.ie, doc.parentWindow)
+                Dim doc As mshtml.HTMLDocument = listener.ie.Document
+                frm.show(listener.ie, doc.parentWindow)
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Information)
             End Try
@@ -146,19 +146,19 @@ Partial Public Class frmShells
         For Each lvi In lvShells.SelectedItems
             ' No Try wraps this loop, so an exception on one browser ends it for the remaining
             ' items.
-            Dim browser As ShellListener = lvi.Tag
-            browser.toggleWebSpyMode()
+            Dim listener As ShellListener = lvi.Tag
+            listener.toggleWebSpyMode()
             ' Runs after the toggle so the display reflects the new mode.
-            browser.display()
+            listener.display()
         Next
     End Sub
     Private Sub ctxToggleWebspy_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ctxToggleWebspy.Click
         mnuToggleWebspy_Click(Nothing, Nothing)
     End Sub
     Private Sub mnuDonate_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuDonate.Click
-        Dim x As String = "https://www.paypal.com/cgi-bin/webscr?cmd=_xclick&business=owner%40mail%2eexample&item_name=WebDoctor%2eNet&no_shipping=0&no_note=1&tax=0&currency_code=EUR&charset=UTF%2d8&charset=UTF%2d8"
+        Dim url As String = "https://www.paypal.com/cgi-bin/webscr?cmd=_xclick&business=owner%40mail%2eexample&item_name=WebDoctor%2eNet&no_shipping=0&no_note=1&tax=0&currency_code=EUR&charset=UTF%2d8&charset=UTF%2d8"
         ' Opens in Internet Explorer by name rather than the default browser.
-        System.Diagnostics.Process.Start("iexplore.exe", x)
+        System.Diagnostics.Process.Start("iexplore.exe", url)
     End Sub
 End Class
 

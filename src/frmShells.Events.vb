@@ -13,10 +13,6 @@ Partial Public Class frmShells
     Inherits System.Windows.Forms.Form
     Implements mMain.SingleInstance.ISingleInstanceForm
 
-#Region " Windows Form Designer generated code "
-
-#End Region
-
 #Region " Add / Remove Popups "
 
     ''' <summary>
@@ -29,7 +25,7 @@ Partial Public Class frmShells
         lvItem.SubItems.Add(Target)
         lvItem.SubItems.Add(Redirection)
         lvItem.SubItems.Add(Hwnd)
-        lvItem.ImageIndex = 24
+        lvItem.ImageIndex = IconIndex.Webspy
     End Sub
 
     ''' <summary>
@@ -46,8 +42,8 @@ Partial Public Class frmShells
         ' Image 2 marks an opened popup and 3 a stopped one. Any other state keeps the list's
         ' default image.
         Select Case popup.state
-            Case Popup.eStates.opened : lvItem.ImageIndex = 2
-            Case Popup.eStates.stopped : lvItem.ImageIndex = 3
+            Case Popup.eStates.opened : lvItem.ImageIndex = IconIndex.Browser
+            Case Popup.eStates.stopped : lvItem.ImageIndex = IconIndex.Popup
         End Select
     End Sub
 
@@ -114,8 +110,8 @@ Partial Public Class frmShells
                 End If
 
                 Select Case pop.state
-                    Case Popup.eStates.opened : lvItem.ImageIndex = 2
-                    Case Popup.eStates.stopped : lvItem.ImageIndex = 3
+                    Case Popup.eStates.opened : lvItem.ImageIndex = IconIndex.Browser
+                    Case Popup.eStates.stopped : lvItem.ImageIndex = IconIndex.Popup
                 End Select
 
                 ' Clearing the flag means the next refresh leaves the text alone until the Popup
@@ -171,10 +167,10 @@ Partial Public Class frmShells
             Case "TopMost" : mnuTopMost_Click(Nothing, Nothing)
             Case "Refresh" : mnuRefresh_Click(Nothing, Nothing)
             Case "ArrangeWindows" : mnuArrangeSelectedWindows_Click(Nothing, Nothing)
-            Case "Documents" : mnuEditDocuments_Click(Nothing, Nothing)
-            Case "Locations" : mnuEditLocations_Click(Nothing, Nothing)
+            Case "Documents" : mnuEditDocument_Click(Nothing, Nothing)
+            Case "Locations" : mnuEditLocation_Click(Nothing, Nothing)
             Case "HTML" : mnuEditHTML_Click(Nothing, Nothing)
-            Case "Processes" : mnuEditProcesses_Click(Nothing, Nothing)
+            Case "Processes" : mnuEditProcess_Click(Nothing, Nothing)
             Case "Settings" : mnuEditSettings_Click(Nothing, Nothing)
             Case "HTTPRequest" : mnuNewHTTPRequest_Click(Nothing, Nothing)
             Case "WebSlide" : mnuNewWebSlide_Click(Nothing, Nothing)
@@ -316,7 +312,7 @@ Partial Public Class frmShells
         mnuRefresh_Click(Nothing, Nothing)
     End Sub
 
-    Private Sub ctxCloseSelectedWindows_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxCloseSelectedBrowsers.Click
+    Private Sub ctxCloseSelectedBrowsers_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxCloseSelectedBrowsers.Click
         mnuCloseSelectedBrowsers_Click(Nothing, Nothing)
     End Sub
 
@@ -324,7 +320,7 @@ Partial Public Class frmShells
         mnuCloseAllBrowsers_Click(Nothing, Nothing)
     End Sub
 
-    Private Sub ctx_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxEditBrowser.Click
+    Private Sub ctxEditBrowser_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxEditBrowser.Click
         mnuEditBrowser_Click(Nothing, Nothing)
     End Sub
 
@@ -458,7 +454,7 @@ Partial Public Class frmShells
     ''' <summary>
     ''' Each row has its own Try, so one failing browser shows a message and the loop goes on.
     ''' </summary>
-    Private Sub mnuEditDocuments_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuEditDocument.Click
+    Private Sub mnuEditDocument_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuEditDocument.Click
         Dim lvItem As ListViewItem
         For Each lvItem In Me.lvShells.SelectedItems
             Try
@@ -471,7 +467,7 @@ Partial Public Class frmShells
         Next
     End Sub
 
-    Private Sub mnuEditLocations_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuEditLocation.Click
+    Private Sub mnuEditLocation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuEditLocation.Click
         Dim lvItem As ListViewItem
         For Each lvItem In Me.lvShells.SelectedItems
             Try
@@ -510,7 +506,7 @@ Partial Public Class frmShells
     ''' No process found gives one message and moves on to the next row. An exception gives a
     ''' different message that includes the error text.
     ''' </summary>
-    Private Sub mnuEditProcesses_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuEditProcess.Click
+    Private Sub mnuEditProcess_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuEditProcess.Click
         Dim lvItem As ListViewItem
         For Each lvItem In Me.lvShells.SelectedItems
             Try
@@ -533,11 +529,11 @@ Partial Public Class frmShells
 
 
     Private Sub ctxEditProcess_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxEditProcess.Click
-        mnuEditProcesses_Click(Nothing, Nothing)
+        mnuEditProcess_Click(Nothing, Nothing)
     End Sub
 
     Private Sub ctxEditDocument_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxEditDocument.Click
-        mnuEditDocuments_Click(Nothing, Nothing)
+        mnuEditDocument_Click(Nothing, Nothing)
     End Sub
 
     Private Sub ctxEditHTML_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxEditHTML.Click
@@ -545,7 +541,7 @@ Partial Public Class frmShells
     End Sub
 
     Private Sub ctxEditLocation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxEditLocation.Click
-        mnuEditLocations_Click(Nothing, Nothing)
+        mnuEditLocation_Click(Nothing, Nothing)
     End Sub
 
     ''' <summary>
@@ -555,12 +551,12 @@ Partial Public Class frmShells
     Private Sub mnuEditPopups_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuEditPopups.Click
         Dim item As ListViewItem
         For Each item In Me.lvPopups.SelectedItems
-            Dim frmPopup As frmPopupProperties = New frmPopupProperties
-            frmPopup.StartPosition = FormStartPosition.WindowsDefaultLocation
-            frmPopup.TopMost = False
-            frmPopup.mnuTopMost.Checked = False
-            frmPopup.tbbTopmost.Pushed = False
-            frmPopup.show(item.Tag)
+            Dim frm As frmPopupProperties = New frmPopupProperties
+            frm.StartPosition = FormStartPosition.WindowsDefaultLocation
+            frm.TopMost = False
+            frm.mnuTopMost.Checked = False
+            frm.tbbTopmost.Pushed = False
+            frm.show(item.Tag)
         Next
     End Sub
 
@@ -597,7 +593,7 @@ Partial Public Class frmShells
         mnuShowSelectedWindows_Click(Nothing, Nothing)
     End Sub
 
-    Private Sub ctxCloseSelectedWindows_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxCloseSelectedWindows.Click
+    Private Sub ctxCloseSelectedWindows_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ctxCloseSelectedWindows.Click
         mnuCloseSelectedWindows_Click(Nothing, Nothing)
     End Sub
 

@@ -193,7 +193,7 @@ Partial Public Class frmShells
         'ctxCloseSelectedBrowsers
         '
         Me.MenuExtender1.SetExtEnable(Me.ctxCloseSelectedBrowsers, True)
-        Me.MenuExtender1.SetImageIndex(Me.ctxCloseSelectedBrowsers, WM_ENDSESSION)
+        Me.MenuExtender1.SetImageIndex(Me.ctxCloseSelectedBrowsers, 22)
         Me.ctxCloseSelectedBrowsers.Index = 4
         Me.ctxCloseSelectedBrowsers.OwnerDraw = True
         Me.ctxCloseSelectedBrowsers.Text = "Close selected browsers"
@@ -215,7 +215,7 @@ Partial Public Class frmShells
         'ctxCloseAllBrowsers
         '
         Me.MenuExtender1.SetExtEnable(Me.ctxCloseAllBrowsers, True)
-        Me.MenuExtender1.SetImageIndex(Me.ctxCloseAllBrowsers, WM_ENDSESSION)
+        Me.MenuExtender1.SetImageIndex(Me.ctxCloseAllBrowsers, 22)
         Me.ctxCloseAllBrowsers.Index = 7
         Me.ctxCloseAllBrowsers.OwnerDraw = True
         Me.ctxCloseAllBrowsers.Text = "Close all browsers"
@@ -267,7 +267,7 @@ Partial Public Class frmShells
         'ctxEditHTMLWindow
         '
         Me.MenuExtender1.SetExtEnable(Me.ctxEditHTMLWindow, True)
-        Me.MenuExtender1.SetImageIndex(Me.ctxEditHTMLWindow, WM_QUERYENDSESSION)
+        Me.MenuExtender1.SetImageIndex(Me.ctxEditHTMLWindow, 17)
         Me.ctxEditHTMLWindow.Index = 14
         Me.ctxEditHTMLWindow.OwnerDraw = True
         Me.ctxEditHTMLWindow.Text = "Edit HTML window..."
@@ -292,7 +292,7 @@ Partial Public Class frmShells
         '
         Me.MenuExtender1.SetExtEnable(Me.ctxEditHTTPRequest, True)
         Me.MenuExtender1.SetImageIndex(Me.ctxEditHTTPRequest, 20)
-        Me.ctxEditHTTPRequest.Index = WM_QUERYENDSESSION
+        Me.ctxEditHTTPRequest.Index = 17
         Me.ctxEditHTTPRequest.OwnerDraw = True
         Me.ctxEditHTTPRequest.Text = "Edit HTTP request..."
         '
@@ -366,7 +366,7 @@ Partial Public Class frmShells
         '
         'tbbHTMLWindow
         '
-        Me.tbbHTMLWindow.ImageIndex = WM_QUERYENDSESSION
+        Me.tbbHTMLWindow.ImageIndex = 17
         Me.tbbHTMLWindow.Tag = "Window"
         Me.tbbHTMLWindow.ToolTipText = "Edit HTML window..."
         Me.tbbHTMLWindow.Visible = False
@@ -554,7 +554,7 @@ Partial Public Class frmShells
         'mnuCloseSelectedBrowsers
         '
         Me.MenuExtender1.SetExtEnable(Me.mnuCloseSelectedBrowsers, True)
-        Me.MenuExtender1.SetImageIndex(Me.mnuCloseSelectedBrowsers, WM_ENDSESSION)
+        Me.MenuExtender1.SetImageIndex(Me.mnuCloseSelectedBrowsers, 22)
         Me.mnuCloseSelectedBrowsers.Index = 1
         Me.mnuCloseSelectedBrowsers.OwnerDraw = True
         Me.mnuCloseSelectedBrowsers.Shortcut = System.Windows.Forms.Shortcut.CtrlK
@@ -569,7 +569,7 @@ Partial Public Class frmShells
         'mnuCloseAllBrowsers
         '
         Me.MenuExtender1.SetExtEnable(Me.mnuCloseAllBrowsers, True)
-        Me.MenuExtender1.SetImageIndex(Me.mnuCloseAllBrowsers, WM_ENDSESSION)
+        Me.MenuExtender1.SetImageIndex(Me.mnuCloseAllBrowsers, 22)
         Me.mnuCloseAllBrowsers.Index = 3
         Me.mnuCloseAllBrowsers.OwnerDraw = True
         Me.mnuCloseAllBrowsers.Shortcut = System.Windows.Forms.Shortcut.CtrlShiftK
@@ -622,7 +622,7 @@ Partial Public Class frmShells
         'mnuEditHTMLWindow
         '
         Me.MenuExtender1.SetExtEnable(Me.mnuEditHTMLWindow, True)
-        Me.MenuExtender1.SetImageIndex(Me.mnuEditHTMLWindow, WM_QUERYENDSESSION)
+        Me.MenuExtender1.SetImageIndex(Me.mnuEditHTMLWindow, 17)
         Me.mnuEditHTMLWindow.Index = 10
         Me.mnuEditHTMLWindow.OwnerDraw = True
         Me.mnuEditHTMLWindow.Text = "Edit HTML window..."
@@ -687,7 +687,7 @@ Partial Public Class frmShells
         'mnuCloseSelectedWindows
         '
         Me.MenuExtender1.SetExtEnable(Me.mnuCloseSelectedWindows, True)
-        Me.MenuExtender1.SetImageIndex(Me.mnuCloseSelectedWindows, WM_ENDSESSION)
+        Me.MenuExtender1.SetImageIndex(Me.mnuCloseSelectedWindows, 22)
         Me.mnuCloseSelectedWindows.Index = 3
         Me.mnuCloseSelectedWindows.OwnerDraw = True
         Me.mnuCloseSelectedWindows.Text = "Close selected windows"
@@ -695,7 +695,7 @@ Partial Public Class frmShells
         'mnuCloseAllWindows
         '
         Me.MenuExtender1.SetExtEnable(Me.mnuCloseAllWindows, True)
-        Me.MenuExtender1.SetImageIndex(Me.mnuCloseAllWindows, WM_ENDSESSION)
+        Me.MenuExtender1.SetImageIndex(Me.mnuCloseAllWindows, 22)
         Me.mnuCloseAllWindows.Index = 4
         Me.mnuCloseAllWindows.OwnerDraw = True
         Me.mnuCloseAllWindows.Text = "Close all windows"
@@ -720,7 +720,7 @@ Partial Public Class frmShells
         'mnuCloseSelectedPopups
         '
         Me.MenuExtender1.SetExtEnable(Me.mnuCloseSelectedPopups, True)
-        Me.MenuExtender1.SetImageIndex(Me.mnuCloseSelectedPopups, WM_ENDSESSION)
+        Me.MenuExtender1.SetImageIndex(Me.mnuCloseSelectedPopups, 22)
         Me.mnuCloseSelectedPopups.Index = 1
         Me.mnuCloseSelectedPopups.OwnerDraw = True
         Me.mnuCloseSelectedPopups.Text = "Close selected popups"
@@ -728,7 +728,7 @@ Partial Public Class frmShells
         'mnuCloseAllPopups
         '
         Me.MenuExtender1.SetExtEnable(Me.mnuCloseAllPopups, True)
-        Me.MenuExtender1.SetImageIndex(Me.mnuCloseAllPopups, WM_ENDSESSION)
+        Me.MenuExtender1.SetImageIndex(Me.mnuCloseAllPopups, 22)
         Me.mnuCloseAllPopups.Index = 2
         Me.mnuCloseAllPopups.OwnerDraw = True
         Me.mnuCloseAllPopups.Text = "Close all popups"
@@ -996,7 +996,7 @@ Partial Public Class frmShells
         'ctxCloseSelectedWindows
         '
         Me.MenuExtender1.SetExtEnable(Me.ctxCloseSelectedWindows, True)
-        Me.MenuExtender1.SetImageIndex(Me.ctxCloseSelectedWindows, WM_ENDSESSION)
+        Me.MenuExtender1.SetImageIndex(Me.ctxCloseSelectedWindows, 22)
         Me.ctxCloseSelectedWindows.Index = 6
         Me.ctxCloseSelectedWindows.OwnerDraw = True
         Me.ctxCloseSelectedWindows.Text = "Close selected windows"
@@ -1004,7 +1004,7 @@ Partial Public Class frmShells
         'ctxCloseAllWindows
         '
         Me.MenuExtender1.SetExtEnable(Me.ctxCloseAllWindows, True)
-        Me.MenuExtender1.SetImageIndex(Me.ctxCloseAllWindows, WM_ENDSESSION)
+        Me.MenuExtender1.SetImageIndex(Me.ctxCloseAllWindows, 22)
         Me.ctxCloseAllWindows.Index = 7
         Me.ctxCloseAllWindows.OwnerDraw = True
         Me.ctxCloseAllWindows.Text = "Close all windows"
@@ -1104,7 +1104,7 @@ Partial Public Class frmShells
         'ctxCloseSelectedPopups
         '
         Me.MenuExtender1.SetExtEnable(Me.ctxCloseSelectedPopups, True)
-        Me.MenuExtender1.SetImageIndex(Me.ctxCloseSelectedPopups, WM_ENDSESSION)
+        Me.MenuExtender1.SetImageIndex(Me.ctxCloseSelectedPopups, 22)
         Me.ctxCloseSelectedPopups.Index = 4
         Me.ctxCloseSelectedPopups.OwnerDraw = True
         Me.ctxCloseSelectedPopups.Text = "Close selected popups"
@@ -1112,7 +1112,7 @@ Partial Public Class frmShells
         'ctxCloseAllPopups
         '
         Me.MenuExtender1.SetExtEnable(Me.ctxCloseAllPopups, True)
-        Me.MenuExtender1.SetImageIndex(Me.ctxCloseAllPopups, WM_ENDSESSION)
+        Me.MenuExtender1.SetImageIndex(Me.ctxCloseAllPopups, 22)
         Me.ctxCloseAllPopups.Index = 5
         Me.ctxCloseAllPopups.OwnerDraw = True
         Me.ctxCloseAllPopups.Text = "Close all poups"

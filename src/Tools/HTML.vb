@@ -13,7 +13,7 @@ Public Class HTML
         Dim rngTxt As mshtml.IHTMLTxtRange
         Try
             rngTxt = e.document.body.createTextRange()
-            If rngTxt Is Nothing = False Then
+            If rngTxt IsNot Nothing Then
                 rngTxt.moveToElementText(e)
                 rngTxt.scrollIntoView(True)
                 rngTxt.select()

@@ -43,7 +43,7 @@ Public Class HTTP
     ''' </summary>
     Public Shared Function getMimeTypeExtension(ByVal mimeType As String) As String
         Dim regkey As RegistryKey
-        regkey = Registry.ClassesRoot.OpenSubKey("MIME\\Database\\Content Type\\" & mimeType, False)
+        regkey = Registry.ClassesRoot.OpenSubKey("MIME\Database\Content Type\" & mimeType, False)
         If regkey Is Nothing Then
             Return Nothing
         Else
