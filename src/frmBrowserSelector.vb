@@ -142,10 +142,8 @@ Public Class frmBrowserSelector
   End Sub
 
   Private Sub ToolBar1_ButtonClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles ToolBar1.ButtonClick
-    Dim mnu As Object = e.Button.Tag
-
     ' These cases must match the Tag strings set on the toolbar buttons.
-    Select Case mnu
+    Select Case e.Button.Tag
       Case "Refresh"
         mnuRefresh_Click(Nothing, Nothing)
       Case "TopMost"

@@ -7,8 +7,6 @@ Imports System.IO
 Imports System.ComponentModel
 Imports System.ComponentModel.Design
 Imports system.Xml
-Imports WebDoctor.Constants
-Imports WebDoctor.WebClient.Browser.HtmlWindow
 
 Partial Public Class frmProject
 	Inherits System.Windows.Forms.Form
@@ -106,7 +104,7 @@ Partial Public Class frmProject
 		Me.iml16 = New System.Windows.Forms.ImageList(Me.components)
 		Me.MenuExtender1 = New MenuExtender.MenuExtender(Me.components)
 		Me.TabControl1 = New System.Windows.Forms.TabControl
-		Me.tbbSlides = New System.Windows.Forms.TabPage
+		Me.tpSlides = New System.Windows.Forms.TabPage
 		Me.ProgressBar1 = New System.Windows.Forms.ProgressBar
 		Me.lvSlides = New System.Windows.Forms.ListView
 		Me.ColumnHeader2 = New System.Windows.Forms.ColumnHeader
@@ -117,9 +115,9 @@ Partial Public Class frmProject
 		Me.ColumnHeader6 = New System.Windows.Forms.ColumnHeader
 		Me.ColumnHeader14 = New System.Windows.Forms.ColumnHeader
 		Me.ColumnHeader15 = New System.Windows.Forms.ColumnHeader
-		Me.tbbProperties = New System.Windows.Forms.TabPage
+		Me.tpProperties = New System.Windows.Forms.TabPage
 		Me.PropertyGrid1 = New System.Windows.Forms.PropertyGrid
-		Me.tbbReport = New System.Windows.Forms.TabPage
+		Me.tpReport = New System.Windows.Forms.TabPage
 		Me.lvReport = New System.Windows.Forms.ListView
 		Me.ColumnHeader11 = New System.Windows.Forms.ColumnHeader
 		Me.ColumnHeader7 = New System.Windows.Forms.ColumnHeader
@@ -135,9 +133,9 @@ Partial Public Class frmProject
 		CType(Me.sbpProgress, System.ComponentModel.ISupportInitialize).BeginInit()
 		CType(Me.sbpCounter, System.ComponentModel.ISupportInitialize).BeginInit()
 		Me.TabControl1.SuspendLayout()
-		Me.tbbSlides.SuspendLayout()
-		Me.tbbProperties.SuspendLayout()
-		Me.tbbReport.SuspendLayout()
+		Me.tpSlides.SuspendLayout()
+		Me.tpProperties.SuspendLayout()
+		Me.tpReport.SuspendLayout()
 		Me.SuspendLayout()
 		'
 		'mnuExit
@@ -774,9 +772,9 @@ Partial Public Class frmProject
 		Me.TabControl1.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
 					Or System.Windows.Forms.AnchorStyles.Left) _
 					Or System.Windows.Forms.AnchorStyles.Right, System.Windows.Forms.AnchorStyles)
-		Me.TabControl1.Controls.Add(Me.tbbSlides)
-		Me.TabControl1.Controls.Add(Me.tbbProperties)
-		Me.TabControl1.Controls.Add(Me.tbbReport)
+		Me.TabControl1.Controls.Add(Me.tpSlides)
+		Me.TabControl1.Controls.Add(Me.tpProperties)
+		Me.TabControl1.Controls.Add(Me.tpReport)
 		Me.TabControl1.ImageList = Me.iml16
 		Me.TabControl1.Location = New System.Drawing.Point(3, 25)
 		Me.TabControl1.Multiline = True
@@ -785,17 +783,17 @@ Partial Public Class frmProject
 		Me.TabControl1.Size = New System.Drawing.Size(652, 528)
 		Me.TabControl1.TabIndex = 77
 		'
-		'tbbSlides
+		'tpSlides
 		'
-		Me.tbbSlides.Controls.Add(Me.ProgressBar1)
-		Me.tbbSlides.Controls.Add(Me.lvSlides)
-		Me.tbbSlides.ImageIndex = 4
-		Me.tbbSlides.Location = New System.Drawing.Point(24, 4)
-		Me.tbbSlides.Name = "tbbSlides"
-		Me.tbbSlides.Size = New System.Drawing.Size(624, 520)
-		Me.tbbSlides.TabIndex = 1
-		Me.tbbSlides.Tag = "Slides"
-		Me.tbbSlides.Text = "Slides"
+		Me.tpSlides.Controls.Add(Me.ProgressBar1)
+		Me.tpSlides.Controls.Add(Me.lvSlides)
+		Me.tpSlides.ImageIndex = 4
+		Me.tpSlides.Location = New System.Drawing.Point(24, 4)
+		Me.tpSlides.Name = "tpSlides"
+		Me.tpSlides.Size = New System.Drawing.Size(624, 520)
+		Me.tpSlides.TabIndex = 1
+		Me.tpSlides.Tag = "Slides"
+		Me.tpSlides.Text = "Slides"
 		'
 		'ProgressBar1
 		'
@@ -862,15 +860,15 @@ Partial Public Class frmProject
 		Me.ColumnHeader15.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
 		Me.ColumnHeader15.Width = 100
 		'
-		'tbbProperties
+		'tpProperties
 		'
-		Me.tbbProperties.Controls.Add(Me.PropertyGrid1)
-		Me.tbbProperties.ImageIndex = 6
-		Me.tbbProperties.Location = New System.Drawing.Point(23, 4)
-		Me.tbbProperties.Name = "tbbProperties"
-		Me.tbbProperties.Size = New System.Drawing.Size(625, 520)
-		Me.tbbProperties.TabIndex = 0
-		Me.tbbProperties.Text = "Options"
+		Me.tpProperties.Controls.Add(Me.PropertyGrid1)
+		Me.tpProperties.ImageIndex = 6
+		Me.tpProperties.Location = New System.Drawing.Point(23, 4)
+		Me.tpProperties.Name = "tpProperties"
+		Me.tpProperties.Size = New System.Drawing.Size(625, 520)
+		Me.tpProperties.TabIndex = 0
+		Me.tpProperties.Text = "Options"
 		'
 		'PropertyGrid1
 		'
@@ -891,15 +889,15 @@ Partial Public Class frmProject
 		Me.PropertyGrid1.ViewBackColor = System.Drawing.SystemColors.Window
 		Me.PropertyGrid1.ViewForeColor = System.Drawing.SystemColors.WindowText
 		'
-		'tbbReport
+		'tpReport
 		'
-		Me.tbbReport.Controls.Add(Me.lvReport)
-		Me.tbbReport.ImageIndex = 3
-		Me.tbbReport.Location = New System.Drawing.Point(24, 4)
-		Me.tbbReport.Name = "tbbReport"
-		Me.tbbReport.Size = New System.Drawing.Size(624, 520)
-		Me.tbbReport.TabIndex = 2
-		Me.tbbReport.Text = "Report"
+		Me.tpReport.Controls.Add(Me.lvReport)
+		Me.tpReport.ImageIndex = 3
+		Me.tpReport.Location = New System.Drawing.Point(24, 4)
+		Me.tpReport.Name = "tpReport"
+		Me.tpReport.Size = New System.Drawing.Size(624, 520)
+		Me.tpReport.TabIndex = 2
+		Me.tpReport.Text = "Report"
 		'
 		'lvReport
 		'
@@ -977,9 +975,9 @@ Partial Public Class frmProject
 		CType(Me.sbpProgress, System.ComponentModel.ISupportInitialize).EndInit()
 		CType(Me.sbpCounter, System.ComponentModel.ISupportInitialize).EndInit()
 		Me.TabControl1.ResumeLayout(False)
-		Me.tbbSlides.ResumeLayout(False)
-		Me.tbbProperties.ResumeLayout(False)
-		Me.tbbReport.ResumeLayout(False)
+		Me.tpSlides.ResumeLayout(False)
+		Me.tpProperties.ResumeLayout(False)
+		Me.tpReport.ResumeLayout(False)
 		Me.ResumeLayout(False)
 
 	End Sub

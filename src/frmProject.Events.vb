@@ -5,8 +5,6 @@ Partial Public Class frmProject
     Inherits System.Windows.Forms.Form
 
 
-    ' Scan & Find options
-
     Private WithEvents mIE As InternetExplorer
 
     ''' <summary>
@@ -20,14 +18,12 @@ Partial Public Class frmProject
                     mDocumentComplete = True
                     mDocumentCompleteTime = Now.TimeOfDay
                 End If
-            Case Else
         End Select
 
         ' URL or Document can be Nothing here. Cookies are then left unchanged.
         If Not URL Is Nothing Then
             If Not mIE.Document Is Nothing Then
                 Dim doc As mshtml.HTMLDocument
-                Dim docURL As Uri
                 Dim currentURL As Uri
                 Dim cookies As String
 
@@ -37,8 +33,7 @@ Partial Public Class frmProject
                 cookies = doc.cookie.Replace(";", ",")
                 mCookiesContainer.SetCookies(currentURL, cookies)
 
-                docURL = New Uri(currentURL, "/")
-                mCookiesContainer.SetCookies(docURL, cookies)
+                mCookiesContainer.SetCookies(New Uri(currentURL, "/"), cookies)
             End If
         End If
 
@@ -79,8 +74,6 @@ Partial Public Class frmProject
                 If ftName.Trim.ToUpper() = mCurrentTarget Then
                     mPDispTarget = pDisp
                 End If
-
-            Case Else
         End Select
 
     End Sub
@@ -98,8 +91,6 @@ Partial Public Class frmProject
                     mNavigationCompleteTime = Now.TimeOfDay
                     mDocumentCompleteTime = Now.TimeOfDay
                 End If
-
-            Case Else
         End Select
     End Sub
 
@@ -157,23 +148,23 @@ Partial Public Class frmProject
         Dim slide As Project.Slide
         Dim frm As frmSlide
         Dim cancel As Boolean
-        Dim sbCount As Integer
+        Dim slideNumber As Integer
         Dim lvi As System.Windows.Forms.ListViewItem
         Dim caption As String
 
-        sbCount = 1
+        slideNumber = 1
         nbSelected = Me.lvSlides.SelectedItems.Count
 
         For Each lvi In lvSlides.SelectedItems
             slide = lvi.Tag
-            caption = sbCount & "/" & nbSelected
+            caption = slideNumber & "/" & nbSelected
 
             frm = New frmSlide()
             cancel = frm.showDialog(slide, caption, Me)
 
             If cancel Then Exit For
 
-            sbCount += 1
+            slideNumber += 1
         Next
 
         ' Runs even after a cancel, so edits already confirmed still show in the list.
@@ -307,7 +298,6 @@ Partial Public Class frmProject
     End Sub
 
     Private Sub mnuOpenSlideshow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuOpenSlideshow.Click
-        Dim res As System.Windows.Forms.DialogResult
         With OpenFileDialog1
             .Multiselect = False
             .CheckFileExists = True
@@ -316,9 +306,7 @@ Partial Public Class frmProject
             .Filter = "WebDoctor projects (*.wdp)|*.wdp"
         End With
 
-        res = OpenFileDialog1.ShowDialog()
-
-        If res = Windows.Forms.DialogResult.OK Then
+        If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             openSlideshow(OpenFileDialog1.FileName)
         End If
     End Sub
@@ -334,16 +322,13 @@ Partial Public Class frmProject
     End Sub
 
     Private Sub mnuSaveAs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSaveAs.Click
-        Dim res As System.Windows.Forms.DialogResult
         With SaveFileDialog1
             .CheckPathExists = True
             .Title = "Save project as"
             .Filter = "WebDoctor projects (*.wdp)|*.wdp"
         End With
 
-        res = SaveFileDialog1.ShowDialog()
-
-        If res = Windows.Forms.DialogResult.OK Then
+        If SaveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Me.saveSlideshow(SaveFileDialog1.FileName)
         End If
     End Sub
@@ -401,7 +386,6 @@ Partial Public Class frmProject
                 If e.Alt Then
                     mnuEditSlides_Click(Nothing, Nothing)
                 End If
-            Case Else
         End Select
     End Sub
 
@@ -446,9 +430,7 @@ Partial Public Class frmProject
 #End Region
 
     Private Sub frmProject_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
-        If sbcProgressBar Is Nothing Then
-
-        Else
+        If sbcProgressBar IsNot Nothing Then
             sbcProgressBar.Resize()
             stbMain.Refresh()
         End If
@@ -617,12 +599,9 @@ Partial Public Class frmProject
             mScanOptions = New frmScanOptions()
         End If
 
-        Dim res As Boolean
-        res = mScanOptions.showDialog()
-
         ' A False result starts the scan. The state is set to Scanning before the thread starts,
         ' so the browser events already track the target.
-        If Not res Then
+        If Not mScanOptions.showDialog() Then
             Me.state = ProjectState.Scanning
             startScanThread(mScanOptions.txtURL.Text)
         End If
@@ -631,12 +610,10 @@ Partial Public Class frmProject
 
 #Region " threads "
     Private Function startPlayThread(ByVal selectedItems As Boolean) As System.Threading.Thread
-        Dim ps As New PlayThreadStarter(Me, selectedItems)
-        Return ps.start()
+        Return New PlayThreadStarter(Me, selectedItems).start()
     End Function
     Private Function startScanThread(ByVal startUrl As String) As System.Threading.Thread
-        Dim ss As New ScanThreadStarter(Me, startUrl)
-        Return ss.start()
+        Return New ScanThreadStarter(Me, startUrl).start()
     End Function
 #End Region
 
@@ -649,7 +626,6 @@ Partial Public Class frmProject
 
         Dim lvi As System.Windows.Forms.ListViewItem
         Dim slide As Project.Slide
-        Dim res As Boolean
 
         ' Only the first selected slide is used as the start address.
         lvi = lvSlides.SelectedItems.Item(0)
@@ -659,9 +635,7 @@ Partial Public Class frmProject
             mScanOptions = New frmScanOptions()
         End If
         mScanOptions.txtURL.Text = slide.URL
-        res = mScanOptions.showDialog()
-
-        If Not res Then
+        If Not mScanOptions.showDialog() Then
             Me.state = ProjectState.Scanning
             startScanThread(mScanOptions.txtURL.Text)
         End If
@@ -674,18 +648,15 @@ Partial Public Class frmProject
     End Sub
 
     Private Sub lvSlides_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lvSlides.DragDrop
-        Dim filename As String
-        Dim newslide As Slide
+        Dim url As String
         Dim selItems As Windows.Forms.ListView.SelectedListViewItemCollection
         Dim lvi As System.Windows.Forms.ListViewItem
-        Dim slide As Slide
         Try
             ' Dropped text becomes a new slide, taken as its URL.
             If e.Data.GetDataPresent(GetType(String)) Then
-                filename = CType(e.Data.GetData(GetType(String)), String)
+                url = CType(e.Data.GetData(GetType(String)), String)
 
-                newslide = New Slide(filename, 0, Nothing, Nothing, Nothing)
-                addSlide(newslide)
+                addSlide(New Slide(url, 0, Nothing, Nothing, Nothing))
             End If
             If e.Data.GetDataPresent(GetType(System.Windows.Forms.ListView.SelectedListViewItemCollection)) Then
                 selItems = CType(e.Data.GetData(GetType(System.Windows.Forms.ListView.SelectedListViewItemCollection)), System.Windows.Forms.ListView.SelectedListViewItemCollection)
@@ -693,8 +664,7 @@ Partial Public Class frmProject
                 ' Slides dragged from a list are added as new slides that carry only the URL.
                 ' Their other fields are not copied.
                 For Each lvi In selItems
-                    slide = New Slide(lvi.Text, 0, Nothing, Nothing, Nothing)
-                    Me.addSlide(slide)
+                    Me.addSlide(New Slide(lvi.Text, 0, Nothing, Nothing, Nothing))
                 Next
             End If
 

@@ -232,7 +232,7 @@ Partial Public Class frmProject
         End Set
     End Property
 
-    Private Sub frmWebslide_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmProject_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         WindowsManager.mainWindow.addWindow(Me, frmShells.IconIndex.Slide)
         state = ProjectState.Stopped
 
@@ -247,7 +247,7 @@ Partial Public Class frmProject
         Refresh()
     End Sub
 
-    Private Sub frmWebslide_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+    Private Sub frmProject_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         ' A file name assigned before the form loads is opened and played at once, once Mono has
         ' put the window on screen: it maps a form only after its Load.
         If mFilename = Nothing Then
@@ -262,7 +262,7 @@ Partial Public Class frmProject
         mLoading = False
     End Sub
 
-    Private Sub frmWebslide_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Closed
+    Private Sub frmProject_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Closed
         WindowsManager.mainWindow.removeWindow(Me)
     End Sub
 
@@ -290,8 +290,7 @@ Partial Public Class frmProject
         ' Concatenating with "" turns a Nothing Target into "" so Trim cannot fail. Slides aimed
         ' at a named target are indented in the list.
         Dim target As String = "" & slide.Target
-        If target.Trim = "" Then
-        Else
+        If target.Trim <> "" Then
             item.Text = "   " & item.Text
         End If
         lvSlides.Items.Add(item)
@@ -367,7 +366,7 @@ Partial Public Class frmProject
         Dim statusCode As Integer = 0
         Dim statusDescription As String = ""
         Dim contentSize As Long = 0
-        Dim filename, dir, sanitized As String
+        Dim filename, dir, segment As String
         Dim mywebrequest As System.Net.HttpWebRequest
         Dim response As System.Net.HttpWebResponse = Nothing
         Dim byteRead() As Byte
@@ -445,9 +444,9 @@ Partial Public Class frmProject
                 If download = True Then
                     dir = mSlideshow.DownloadDirectory + "\" + mywebrequest.Address.Host
                     For i As Integer = 0 To mywebrequest.Address.Segments.Length - 1
-                        sanitized = mywebrequest.Address.Segments.GetValue(i)
-                        If sanitized.EndsWith("/") Then
-                            dir = dir + sanitized
+                        segment = mywebrequest.Address.Segments.GetValue(i)
+                        If segment.EndsWith("/") Then
+                            dir = dir + segment
                         End If
                     Next
                     Try
@@ -458,10 +457,10 @@ Partial Public Class frmProject
                         MkDir(dir)
                     End Try
                     ' A URL ending in "/" has no file name, so "default" is used.
-                    If sanitized.EndsWith("/") Then
+                    If segment.EndsWith("/") Then
                         filename = dir + "default"
                     Else
-                        filename = dir + sanitized
+                        filename = dir + segment
                     End If
 
                     ' The hhmmssfff suffix gives a name such as file.htm.142503027, so repeated

@@ -1,4 +1,3 @@
-Imports webdoctor.data
 Imports mshtml
 Imports SHDocVw
 Imports System.Runtime.InteropServices
@@ -41,18 +40,16 @@ Partial Public Class frmProject
     End Sub
 
     Private Sub mnuPaste_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuPaste.Click
-        Dim tab As Object
         ' The tab's Tag decides the target, so copy and paste act only on the Slides tab and do
         ' nothing elsewhere.
-        tab = TabControl1.SelectedTab.Tag
-        If tab = "Slides" Then
+        If TabControl1.SelectedTab.Tag = "Slides" Then
             If Clipboard.GetDataObject().GetDataPresent(DataFormats.StringFormat) Then
-                Dim str As String = Clipboard.GetDataObject.GetData(DataFormats.StringFormat)
+                Dim clipboardText As String = Clipboard.GetDataObject.GetData(DataFormats.StringFormat)
 
                 ' Each line becomes a slide, whatever its line end (CR LF, CR or LF); empty lines
                 ' are skipped: "a" CR LF "b" CR LF gives "a" and "b".
-                Dim slides As String() = str.Split(New String() {vbCrLf, vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries)
-                For Each url As String In slides
+                Dim urls As String() = clipboardText.Split(New String() {vbCrLf, vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries)
+                For Each url As String In urls
                     addSlide(New project.Slide(url, 0, "", Nothing, ""))
                 Next url
             End If
@@ -60,9 +57,7 @@ Partial Public Class frmProject
     End Sub
 
     Private Sub mnuCopy_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuCopy.Click
-        Dim tab As Object
-        tab = TabControl1.SelectedTab.Tag
-        If tab = "Slides" Then
+        If TabControl1.SelectedTab.Tag = "Slides" Then
             Tools.ListViewTools.copySelectedItemsToClipboard(lvSlides)
         End If
     End Sub

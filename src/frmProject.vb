@@ -43,9 +43,9 @@ Partial Public Class frmProject
     Friend WithEvents iml16 As System.Windows.Forms.ImageList
     Friend WithEvents MenuExtender1 As MenuExtender.MenuExtender
     Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
-    Friend WithEvents tbbProperties As System.Windows.Forms.TabPage
-    Friend WithEvents tbbSlides As System.Windows.Forms.TabPage
-    Friend WithEvents tbbReport As System.Windows.Forms.TabPage
+    Friend WithEvents tpProperties As System.Windows.Forms.TabPage
+    Friend WithEvents tpSlides As System.Windows.Forms.TabPage
+    Friend WithEvents tpReport As System.Windows.Forms.TabPage
     Friend WithEvents PropertyGrid1 As System.Windows.Forms.PropertyGrid
     Friend WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
     Friend WithEvents ColumnHeader3 As System.Windows.Forms.ColumnHeader

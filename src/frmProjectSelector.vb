@@ -80,11 +80,11 @@ Partial Public Class frmProjectSelector
         WindowsManager.showMainWindow()
     End Sub
 
-    Private Sub frmWebSlideSelector_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
+    Private Sub frmProjectSelector_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
         WindowsManager.mainWindow.removeWindow(Me)
     End Sub
 
-    Private Sub frmWebSlideSelector_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmProjectSelector_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         mMainForm = WindowsManager.mainWindow
         Call refresh()
     End Sub

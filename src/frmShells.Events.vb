@@ -1,6 +1,5 @@
 #Region " Imports "
 
-Imports webdoctor.CustomControls
 Imports webdoctor.Browsers
 Imports mshtml
 Imports SHDocVw

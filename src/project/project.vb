@@ -12,7 +12,7 @@ Namespace project
 Public Class SlidesCollection
     Inherits System.Collections.CollectionBase
 
-    Default Public Property Item(ByVal [Index] As Integer) As Slide
+    Default Public Property Item(ByVal Index As Integer) As Slide
         Get
             ' An index outside 0 to Count-1 throws ArgumentOutOfRangeException from the inner
             ' ArrayList.
@@ -59,7 +59,7 @@ Public Class Slide
     ''' <summary>
     ''' Headers is passed ByRef but only read. Every slide built here starts as Browse.
     ''' </summary>
-    Public Sub New(ByVal URL As String, ByVal Flags As Integer, ByVal TargetFrameName As String, ByVal PostData() As [Byte], ByRef Headers As String)
+    Public Sub New(ByVal URL As String, ByVal Flags As Integer, ByVal TargetFrameName As String, ByVal PostData() As Byte, ByRef Headers As String)
         mURL = URL
         mFlags = Flags
         mTargetFrameName = TargetFrameName
@@ -124,9 +124,7 @@ Public Class Slide
         If mPostData Is Nothing Then
             Return Nothing
         Else
-            Dim x As Byte()
-            x = System.Text.Encoding.GetEncoding(28591).GetBytes(mPostData)
-            Return x
+            Return System.Text.Encoding.GetEncoding(28591).GetBytes(mPostData)
         End If
     End Function
 
@@ -315,13 +313,13 @@ Public Class Project
     ''' </summary>
     Public Shared Function load(ByVal filename As String) As Project
         Dim sr As StreamReader
-        Dim x As XmlSerializer
-        Dim r As XmlTextReader
+        Dim serializer As XmlSerializer
+        Dim reader As XmlTextReader
         Try
             sr = New StreamReader(filename)
-            x = New XmlSerializer(GetType(Project))
-            r = New XmlTextReader(sr)
-            load = DirectCast(x.Deserialize(r), Project)
+            serializer = New XmlSerializer(GetType(Project))
+            reader = New XmlTextReader(sr)
+            load = DirectCast(serializer.Deserialize(reader), Project)
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Unable to load Project")
             load = Nothing
@@ -329,9 +327,9 @@ Public Class Project
             ' sr is Nothing when opening the file failed, and then there is nothing to close.
             If Not sr Is Nothing Then
                 sr.Close()
-                x = Nothing
+                serializer = Nothing
                 sr = Nothing
-                r = Nothing
+                reader = Nothing
             End If
         End Try
     End Function
@@ -341,23 +339,23 @@ Public Class Project
     ''' so a failure during serialization can leave it incomplete.
     ''' </summary>
     Public Function save(ByVal filename As String) As Boolean
-        Dim sr As StreamWriter
-        Dim x As XmlSerializer
+        Dim writer As StreamWriter
+        Dim serializer As XmlSerializer
         Try
-            sr = New StreamWriter(filename)
-            x = New XmlSerializer(GetType(Project))
-            x.Serialize(sr, Me)
+            writer = New StreamWriter(filename)
+            serializer = New XmlSerializer(GetType(Project))
+            serializer.Serialize(writer, Me)
             save = True
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Unable to save Project")
             save = False
         Finally
             ' Closing flushes the buffered XML to disk.
-            If Not sr Is Nothing Then
-                sr.Close()
+            If Not writer Is Nothing Then
+                writer.Close()
             End If
-            sr = Nothing
-            x = Nothing
+            writer = Nothing
+            serializer = Nothing
         End Try
     End Function
 End Class
