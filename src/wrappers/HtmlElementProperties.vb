@@ -182,7 +182,7 @@ Public Class HtmlElementProperties
         End Get
     End Property
 
-    Public Overloads Property dir() As String
+    Public Property dir() As String
         Get
             Return e2.dir
         End Get
@@ -208,28 +208,28 @@ Public Class HtmlElementProperties
     ''' change it.
     ''' </summary>
     <System.ComponentModel.CategoryAttribute("Scroll")> _
-    Public Overloads ReadOnly Property scrollHeight() As Integer
+    Public ReadOnly Property scrollHeight() As Integer
         Get
             Return e2.scrollHeight
         End Get
     End Property
 
     <System.ComponentModel.CategoryAttribute("Scroll")> _
-    Public Overloads ReadOnly Property scrollTop() As Integer
+    Public ReadOnly Property scrollTop() As Integer
         Get
             Return e2.scrollTop
         End Get
     End Property
 
     <System.ComponentModel.CategoryAttribute("Scroll")> _
-    Public Overloads ReadOnly Property scrollWidth() As Integer
+    Public ReadOnly Property scrollWidth() As Integer
         Get
             Return e2.scrollWidth
         End Get
     End Property
 
     <System.ComponentModel.CategoryAttribute("Scroll")> _
-    Public Overloads ReadOnly Property scrollLeft() As Integer
+    Public ReadOnly Property scrollLeft() As Integer
         Get
             Return e2.scrollLeft
         End Get
@@ -284,7 +284,7 @@ Public Class HtmlElementProperties
     ''' Sets the element's own disabled flag. isDisabled below is read-only and reports the state
     ''' MSHTML applies.
     ''' </summary>
-    Public Overloads Property disabled() As Boolean
+    Public Property disabled() As Boolean
         Get
             Return e3.disabled
         End Get

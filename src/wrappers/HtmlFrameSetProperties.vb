@@ -1,7 +1,6 @@
 Namespace wrappers
 ''' <summary>
-''' Wraps a frameset. Each access casts to DispHTMLFrameSetSite, so a cast failure appears on the
-''' first read, not at construction.
+''' Wraps a frameset.
 ''' </summary>
 Public Class HtmlFrameSetProperties
 #Region " Constructor "
@@ -16,19 +15,19 @@ Public Class HtmlFrameSetProperties
 
     Public Property border() As String
         Get
-            Return CType(f, mshtml.DispHTMLFrameSetSite).border
+            Return f.border
         End Get
         Set(ByVal Value As String)
-            CType(f, mshtml.DispHTMLFrameSetSite).border = Value
+            f.border = Value
         End Set
     End Property
 
     Public Property borderColor() As String
         Get
-            Return CType(f, mshtml.DispHTMLFrameSetSite).borderColor
+            Return f.borderColor
         End Get
         Set(ByVal Value As String)
-            CType(f, mshtml.DispHTMLFrameSetSite).borderColor = Value
+            f.borderColor = Value
         End Set
     End Property
 
@@ -38,37 +37,37 @@ Public Class HtmlFrameSetProperties
     ''' </summary>
     Public Property cols() As String
         Get
-            Return CType(f, mshtml.DispHTMLFrameSetSite).cols
+            Return f.cols
         End Get
         Set(ByVal Value As String)
-            CType(f, mshtml.DispHTMLFrameSetSite).cols = Value
+            f.cols = Value
         End Set
     End Property
 
     Public Property frameBorder() As String
         Get
-            Return CType(f, mshtml.DispHTMLFrameSetSite).frameBorder
+            Return f.frameBorder
         End Get
         Set(ByVal Value As String)
-            CType(f, mshtml.DispHTMLFrameSetSite).frameBorder = Value
+            f.frameBorder = Value
         End Set
     End Property
 
     Public Property frameSpacing() As String
         Get
-            Return CType(f, mshtml.DispHTMLFrameSetSite).frameSpacing
+            Return f.frameSpacing
         End Get
         Set(ByVal Value As String)
-            CType(f, mshtml.DispHTMLFrameSetSite).frameSpacing = Value
+            f.frameSpacing = Value
         End Set
     End Property
 
     Public Property name() As String
         Get
-            Return CType(f, mshtml.DispHTMLFrameSetSite).name
+            Return f.name
         End Get
         Set(ByVal Value As String)
-            CType(f, mshtml.DispHTMLFrameSetSite).name = Value
+            f.name = Value
         End Set
     End Property
 
@@ -78,10 +77,10 @@ Public Class HtmlFrameSetProperties
     ''' </summary>
     Public Property rows() As String
         Get
-            Return CType(f, mshtml.DispHTMLFrameSetSite).rows
+            Return f.rows
         End Get
         Set(ByVal Value As String)
-            CType(f, mshtml.DispHTMLFrameSetSite).rows = Value
+            f.rows = Value
         End Set
     End Property
 

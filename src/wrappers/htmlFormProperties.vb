@@ -1,8 +1,6 @@
 Namespace wrappers
 ''' <summary>
-''' Wraps a form element. Every access casts the stored object to DispHTMLFormElement again instead
-''' of keeping a second reference. An object without that interface therefore fails with
-''' InvalidCastException on its first property access, not in the constructor.
+''' Wraps a form element.
 ''' </summary>
 Public Class htmlFormProperties
 #Region " Constructor "
@@ -20,19 +18,19 @@ Public Class htmlFormProperties
     ''' </summary>
     Public Property action() As String
         Get
-            Return CType(e, mshtml.DispHTMLFormElement).action
+            Return e.action
         End Get
         Set(ByVal Value As String)
-            CType(e, mshtml.DispHTMLFormElement).action = Value
+            e.action = Value
         End Set
     End Property
 
-    Public Overloads Property dir() As String
+    Public Property dir() As String
         Get
-            Return CType(e, mshtml.DispHTMLFormElement).dir
+            Return e.dir
         End Get
         Set(ByVal Value As String)
-            CType(e, mshtml.DispHTMLFormElement).dir = Value
+            e.dir = Value
         End Set
     End Property
 
@@ -42,10 +40,10 @@ Public Class htmlFormProperties
     ''' </summary>
     Public Property encoding() As String
         Get
-            Return CType(e, mshtml.DispHTMLFormElement).encoding
+            Return e.encoding
         End Get
         Set(ByVal Value As String)
-            CType(e, mshtml.DispHTMLFormElement).encoding = Value
+            e.encoding = Value
         End Set
     End Property
 
@@ -54,46 +52,46 @@ Public Class htmlFormProperties
     ''' </summary>
     Public Property length() As Integer
         Get
-            Return CType(e, mshtml.DispHTMLFormElement).length
+            Return e.length
         End Get
         Set(ByVal Value As Integer)
-            CType(e, mshtml.DispHTMLFormElement).length = Value
+            e.length = Value
         End Set
     End Property
 
     Public Property method() As String
         Get
-            Return CType(e, mshtml.DispHTMLFormElement).method
+            Return e.method
         End Get
         Set(ByVal Value As String)
-            CType(e, mshtml.DispHTMLFormElement).method = Value
+            e.method = Value
         End Set
     End Property
 
     Public Property name() As String
         Get
-            Return CType(e, mshtml.DispHTMLFormElement).name
+            Return e.name
         End Get
         Set(ByVal Value As String)
-            CType(e, mshtml.DispHTMLFormElement).name = Value
+            e.name = Value
         End Set
     End Property
 
     Public Property target() As String
         Get
-            Return CType(e, mshtml.DispHTMLFormElement).target
+            Return e.target
         End Get
         Set(ByVal Value As String)
-            CType(e, mshtml.DispHTMLFormElement).target = Value
+            e.target = Value
         End Set
     End Property
 
     Public Property acceptCharset() As String
         Get
-            Return CType(e, mshtml.DispHTMLFormElement).acceptCharset
+            Return e.acceptCharset
         End Get
         Set(ByVal Value As String)
-            CType(e, mshtml.DispHTMLFormElement).acceptCharset = Value
+            e.acceptCharset = Value
         End Set
     End Property
 #End Region

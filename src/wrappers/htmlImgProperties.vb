@@ -1,7 +1,6 @@
 Namespace wrappers
 ''' <summary>
-''' Wraps an img element. Each access casts the stored object to DispHTMLImg again, so an object
-''' without that interface fails on its first read, not in the constructor.
+''' Wraps an img element.
 ''' </summary>
 Public Class HtmlImgProperties
 #Region " Constructor "
@@ -16,28 +15,28 @@ Public Class HtmlImgProperties
 
     Public Property align() As String
         Get
-            Return CType(i, mshtml.DispHTMLImg).align
+            Return i.align
         End Get
         Set(ByVal Value As String)
-            CType(i, mshtml.DispHTMLImg).align = Value
+            i.align = Value
         End Set
     End Property
 
     Public Property alt() As String
         Get
-            Return CType(i, mshtml.DispHTMLImg).alt
+            Return i.alt
         End Get
         Set(ByVal Value As String)
-            CType(i, mshtml.DispHTMLImg).alt = Value
+            i.alt = Value
         End Set
     End Property
 
     Public Property border() As String
         Get
-            Return CType(i, mshtml.DispHTMLImg).border
+            Return i.border
         End Get
         Set(ByVal Value As String)
-            CType(i, mshtml.DispHTMLImg).border = Value
+            i.border = Value
         End Set
     End Property
 
@@ -46,16 +45,16 @@ Public Class HtmlImgProperties
     ''' </summary>
     Public ReadOnly Property complete() As Boolean
         Get
-            Return CType(i, mshtml.DispHTMLImg).complete
+            Return i.complete
         End Get
     End Property
 
     Public Property dynsrc() As String
         Get
-            Return CType(i, mshtml.DispHTMLImg).dynsrc
+            Return i.dynsrc
         End Get
         Set(ByVal Value As String)
-            CType(i, mshtml.DispHTMLImg).dynsrc = Value
+            i.dynsrc = Value
         End Set
     End Property
 
@@ -66,28 +65,28 @@ Public Class HtmlImgProperties
     <System.ComponentModel.CategoryAttribute("File")> _
     Public ReadOnly Property fileCreatedDate() As String
         Get
-            Return CType(i, mshtml.DispHTMLImg).fileCreatedDate
+            Return i.fileCreatedDate
         End Get
     End Property
 
     <System.ComponentModel.CategoryAttribute("File")> _
     Public ReadOnly Property fileModifiedDate() As String
         Get
-            Return CType(i, mshtml.DispHTMLImg).fileModifiedDate
+            Return i.fileModifiedDate
         End Get
     End Property
 
     <System.ComponentModel.CategoryAttribute("File")> _
     Public ReadOnly Property fileSize() As String
         Get
-            Return CType(i, mshtml.DispHTMLImg).fileSize
+            Return i.fileSize
         End Get
     End Property
 
     <System.ComponentModel.CategoryAttribute("File")> _
     Public ReadOnly Property fileUpdatedDate() As String
         Get
-            Return CType(i, mshtml.DispHTMLImg).fileUpdatedDate
+            Return i.fileUpdatedDate
         End Get
     End Property
 
@@ -97,7 +96,7 @@ Public Class HtmlImgProperties
     <System.ComponentModel.CategoryAttribute("File")> _
     Public ReadOnly Property href() As String
         Get
-            Return CType(i, mshtml.DispHTMLImg).href
+            Return i.href
         End Get
     End Property
 
@@ -107,40 +106,40 @@ Public Class HtmlImgProperties
     <System.ComponentModel.CategoryAttribute("Size")> _
     Public Property height() As Integer
         Get
-            Return CType(i, mshtml.DispHTMLImg).height
+            Return i.height
         End Get
         Set(ByVal Value As Integer)
-            CType(i, mshtml.DispHTMLImg).height = Value
+            i.height = Value
         End Set
     End Property
 
     <System.ComponentModel.CategoryAttribute("Size")> _
     Public Property width() As Integer
         Get
-            Return CType(i, mshtml.DispHTMLImg).width
+            Return i.width
         End Get
         Set(ByVal Value As Integer)
-            CType(i, mshtml.DispHTMLImg).width = Value
+            i.width = Value
         End Set
     End Property
 
     <System.ComponentModel.CategoryAttribute("Size")> _
     Public Property hspace() As Integer
         Get
-            Return CType(i, mshtml.DispHTMLImg).hspace
+            Return i.hspace
         End Get
         Set(ByVal Value As Integer)
-            CType(i, mshtml.DispHTMLImg).hspace = Value
+            i.hspace = Value
         End Set
     End Property
 
     <System.ComponentModel.CategoryAttribute("Size")> _
     Public Property vspace() As Integer
         Get
-            Return CType(i, mshtml.DispHTMLImg).vspace
+            Return i.vspace
         End Get
         Set(ByVal Value As Integer)
-            CType(i, mshtml.DispHTMLImg).vspace = Value
+            i.vspace = Value
         End Set
     End Property
 
@@ -150,10 +149,10 @@ Public Class HtmlImgProperties
     ''' </summary>
     Public Property isMap() As Boolean
         Get
-            Return CType(i, mshtml.DispHTMLImg).isMap
+            Return i.isMap
         End Get
         Set(ByVal Value As Boolean)
-            CType(i, mshtml.DispHTMLImg).isMap = Value
+            i.isMap = Value
         End Set
     End Property
 
@@ -162,25 +161,25 @@ Public Class HtmlImgProperties
     ''' </summary>
     Public Property lowsrc() As String
         Get
-            Return CType(i, mshtml.DispHTMLImg).lowsrc
+            Return i.lowsrc
         End Get
         Set(ByVal Value As String)
-            CType(i, mshtml.DispHTMLImg).lowsrc = Value
+            i.lowsrc = Value
         End Set
     End Property
 
     Public ReadOnly Property mimeType() As String
         Get
-            Return CType(i, mshtml.DispHTMLImg).mimeType
+            Return i.mimeType
         End Get
     End Property
 
     Public Property name() As String
         Get
-            Return CType(i, mshtml.DispHTMLImg).name
+            Return i.name
         End Get
         Set(ByVal Value As String)
-            CType(i, mshtml.DispHTMLImg).name = Value
+            i.name = Value
         End Set
     End Property
 
@@ -190,28 +189,28 @@ Public Class HtmlImgProperties
     ''' </summary>
     Public ReadOnly Property nameProp() As String
         Get
-            Return CType(i, mshtml.DispHTMLImg).nameProp
+            Return i.nameProp
         End Get
     End Property
 
     Public ReadOnly Property protocol() As String
         Get
-            Return CType(i, mshtml.DispHTMLImg).protocol
+            Return i.protocol
         End Get
     End Property
 
     Public ReadOnly Property readyState() As String
         Get
-            Return CType(i, mshtml.DispHTMLImg).readyState
+            Return i.readyState
         End Get
     End Property
 
     Public Property src() As String
         Get
-            Return CType(i, mshtml.DispHTMLImg).src
+            Return i.src
         End Get
         Set(ByVal Value As String)
-            CType(i, mshtml.DispHTMLImg).src = Value
+            i.src = Value
         End Set
     End Property
 
@@ -221,10 +220,10 @@ Public Class HtmlImgProperties
     ''' </summary>
     Public Property start() As String
         Get
-            Return CType(i, mshtml.DispHTMLImg).Start
+            Return i.Start
         End Get
         Set(ByVal Value As String)
-            CType(i, mshtml.DispHTMLImg).Start = Value
+            i.Start = Value
         End Set
     End Property
 
@@ -233,28 +232,28 @@ Public Class HtmlImgProperties
     ''' </summary>
     Public Property useMap() As String
         Get
-            Return CType(i, mshtml.DispHTMLImg).useMap
+            Return i.useMap
         End Get
         Set(ByVal Value As String)
-            CType(i, mshtml.DispHTMLImg).useMap = Value
+            i.useMap = Value
         End Set
     End Property
 
     Public Property vrml() As String
         Get
-            Return CType(i, mshtml.DispHTMLImg).vrml
+            Return i.vrml
         End Get
         Set(ByVal Value As String)
-            CType(i, mshtml.DispHTMLImg).vrml = Value
+            i.vrml = Value
         End Set
     End Property
 
     Public Property longDesc() As String
         Get
-            Return CType(i, mshtml.DispHTMLImg).longDesc
+            Return i.longDesc
         End Get
         Set(ByVal Value As String)
-            CType(i, mshtml.DispHTMLImg).longDesc = Value
+            i.longDesc = Value
         End Set
     End Property
 

@@ -1,8 +1,7 @@
 Namespace wrappers
 ''' <summary>
 ''' Wraps an input element of any type, so the grid lists every property whatever the type.
-''' Properties that do not apply, such as checked on a text box, have no visible effect. Each access
-''' casts to DispHTMLInputElement again, so a cast failure appears on the first read.
+''' Properties that do not apply, such as checked on a text box, have no visible effect.
 ''' </summary>
 Public Class HtmlInputProperties
 #Region " Constructor "
@@ -16,28 +15,28 @@ Public Class HtmlInputProperties
 #Region " Properties "
     Public Property disabled() As Boolean
         Get
-            Return CType(i, mshtml.DispHTMLInputElement).disabled
+            Return i.disabled
         End Get
         Set(ByVal Value As Boolean)
-            CType(i, mshtml.DispHTMLInputElement).disabled = Value
+            i.disabled = Value
         End Set
     End Property
 
     Public Property name() As String
         Get
-            Return CType(i, mshtml.DispHTMLInputElement).name
+            Return i.name
         End Get
         Set(ByVal Value As String)
-            CType(i, mshtml.DispHTMLInputElement).name = Value
+            i.name = Value
         End Set
     End Property
 
     Public Property status() As String
         Get
-            Return CType(i, mshtml.DispHTMLInputElement).status
+            Return i.status
         End Get
         Set(ByVal Value As String)
-            CType(i, mshtml.DispHTMLInputElement).status = Value
+            i.status = Value
         End Set
     End Property
 
@@ -46,7 +45,7 @@ Public Class HtmlInputProperties
     ''' </summary>
     Public ReadOnly Property type() As String
         Get
-            Return CType(i, mshtml.DispHTMLInputElement).type
+            Return i.type
         End Get
     End Property
 
@@ -56,10 +55,10 @@ Public Class HtmlInputProperties
     ''' </summary>
     Public Property value() As String
         Get
-            Return CType(i, mshtml.DispHTMLInputElement).value
+            Return i.value
         End Get
         Set(ByVal Value As String)
-            CType(i, mshtml.DispHTMLInputElement).value = Value
+            i.value = Value
         End Set
     End Property
 
@@ -69,37 +68,37 @@ Public Class HtmlInputProperties
     ''' </summary>
     Public Property isReadOnly() As Boolean
         Get
-            Return CType(i, mshtml.DispHTMLInputElement).readOnly
+            Return i.readOnly
         End Get
         Set(ByVal Value As Boolean)
-            CType(i, mshtml.DispHTMLInputElement).readOnly = Value
+            i.readOnly = Value
         End Set
     End Property
 
     Public Property align() As String
         Get
-            Return CType(i, mshtml.DispHTMLInputElement).align
+            Return i.align
         End Get
         Set(ByVal Value As String)
-            CType(i, mshtml.DispHTMLInputElement).align = Value
+            i.align = Value
         End Set
     End Property
 
     Public Property alt() As String
         Get
-            Return CType(i, mshtml.DispHTMLInputElement).alt
+            Return i.alt
         End Get
         Set(ByVal Value As String)
-            CType(i, mshtml.DispHTMLInputElement).alt = Value
+            i.alt = Value
         End Set
     End Property
 
     Public Property border() As String
         Get
-            Return CType(i, mshtml.DispHTMLInputElement).border
+            Return i.border
         End Get
         Set(ByVal Value As String)
-            CType(i, mshtml.DispHTMLInputElement).border = Value
+            i.border = Value
         End Set
     End Property
 
@@ -108,10 +107,10 @@ Public Class HtmlInputProperties
     ''' </summary>
     Public Property checked() As Boolean
         Get
-            Return CType(i, mshtml.DispHTMLInputElement).checked
+            Return i.checked
         End Get
         Set(ByVal Value As Boolean)
-            CType(i, mshtml.DispHTMLInputElement).checked = Value
+            i.checked = Value
         End Set
     End Property
 
@@ -120,25 +119,25 @@ Public Class HtmlInputProperties
     ''' </summary>
     Public ReadOnly Property complete() As Boolean
         Get
-            Return CType(i, mshtml.DispHTMLInputElement).complete
+            Return i.complete
         End Get
     End Property
 
     Public Property defaultChecked() As Boolean
         Get
-            Return CType(i, mshtml.DispHTMLInputElement).defaultChecked
+            Return i.defaultChecked
         End Get
         Set(ByVal Value As Boolean)
-            CType(i, mshtml.DispHTMLInputElement).defaultChecked = Value
+            i.defaultChecked = Value
         End Set
     End Property
 
     Public Property dynsrc() As String
         Get
-            Return CType(i, mshtml.DispHTMLInputElement).dynsrc
+            Return i.dynsrc
         End Get
         Set(ByVal Value As String)
-            CType(i, mshtml.DispHTMLInputElement).dynsrc = Value
+            i.dynsrc = Value
         End Set
     End Property
 
@@ -148,19 +147,19 @@ Public Class HtmlInputProperties
     ''' </summary>
     Public Property height() As Integer
         Get
-            Return CType(i, mshtml.DispHTMLInputElement).height
+            Return i.height
         End Get
         Set(ByVal Value As Integer)
-            CType(i, mshtml.DispHTMLInputElement).height = Value
+            i.height = Value
         End Set
     End Property
 
     Public Property hspace() As Integer
         Get
-            Return CType(i, mshtml.DispHTMLInputElement).hspace
+            Return i.hspace
         End Get
         Set(ByVal Value As Integer)
-            CType(i, mshtml.DispHTMLInputElement).hspace = Value
+            i.hspace = Value
         End Set
     End Property
 
@@ -169,19 +168,19 @@ Public Class HtmlInputProperties
     ''' </summary>
     Public Property indeterminate() As Boolean
         Get
-            Return CType(i, mshtml.DispHTMLInputElement).indeterminate
+            Return i.indeterminate
         End Get
         Set(ByVal Value As Boolean)
-            CType(i, mshtml.DispHTMLInputElement).indeterminate = Value
+            i.indeterminate = Value
         End Set
     End Property
 
     Public Property lowsrc() As String
         Get
-            Return CType(i, mshtml.DispHTMLInputElement).lowsrc
+            Return i.lowsrc
         End Get
         Set(ByVal Value As String)
-            CType(i, mshtml.DispHTMLInputElement).lowsrc = Value
+            i.lowsrc = Value
         End Set
     End Property
 
@@ -190,16 +189,16 @@ Public Class HtmlInputProperties
     ''' </summary>
     Public Property maxLength() As Integer
         Get
-            Return CType(i, mshtml.DispHTMLInputElement).maxLength
+            Return i.maxLength
         End Get
         Set(ByVal Value As Integer)
-            CType(i, mshtml.DispHTMLInputElement).maxLength = Value
+            i.maxLength = Value
         End Set
     End Property
 
     Public ReadOnly Property readyState() As String
         Get
-            Return CType(i, mshtml.DispHTMLInputElement).readyState
+            Return i.readyState
         End Get
     End Property
 
@@ -209,55 +208,55 @@ Public Class HtmlInputProperties
     ''' </summary>
     Public Property size() As Integer
         Get
-            Return CType(i, mshtml.DispHTMLInputElement).size
+            Return i.size
         End Get
         Set(ByVal Value As Integer)
-            CType(i, mshtml.DispHTMLInputElement).size = Value
+            i.size = Value
         End Set
     End Property
 
     Public Property src() As String
         Get
-            Return CType(i, mshtml.DispHTMLInputElement).src
+            Return i.src
         End Get
         Set(ByVal Value As String)
-            CType(i, mshtml.DispHTMLInputElement).src = Value
+            i.src = Value
         End Set
     End Property
 
     Public Property start() As String
         Get
-            Return CType(i, mshtml.DispHTMLInputElement).Start
+            Return i.Start
         End Get
         Set(ByVal Value As String)
-            CType(i, mshtml.DispHTMLInputElement).Start = Value
+            i.Start = Value
         End Set
     End Property
 
     Public Property vrml() As String
         Get
-            Return CType(i, mshtml.DispHTMLInputElement).vrml
+            Return i.vrml
         End Get
         Set(ByVal Value As String)
-            CType(i, mshtml.DispHTMLInputElement).vrml = Value
+            i.vrml = Value
         End Set
     End Property
 
     Public Property vspace() As Integer
         Get
-            Return CType(i, mshtml.DispHTMLInputElement).vspace
+            Return i.vspace
         End Get
         Set(ByVal Value As Integer)
-            CType(i, mshtml.DispHTMLInputElement).vspace = Value
+            i.vspace = Value
         End Set
     End Property
 
     Public Property width() As Integer
         Get
-            Return CType(i, mshtml.DispHTMLInputElement).width
+            Return i.width
         End Get
         Set(ByVal Value As Integer)
-            CType(i, mshtml.DispHTMLInputElement).width = Value
+            i.width = Value
         End Set
     End Property
 
@@ -266,19 +265,19 @@ Public Class HtmlInputProperties
     ''' </summary>
     Public Property accept() As String
         Get
-            Return CType(i, mshtml.DispHTMLInputElement).accept
+            Return i.accept
         End Get
         Set(ByVal Value As String)
-            CType(i, mshtml.DispHTMLInputElement).accept = Value
+            i.accept = Value
         End Set
     End Property
 
     Public Property useMap() As String
         Get
-            Return CType(i, mshtml.DispHTMLInputElement).useMap
+            Return i.useMap
         End Get
         Set(ByVal Value As String)
-            CType(i, mshtml.DispHTMLInputElement).useMap = Value
+            i.useMap = Value
         End Set
     End Property
 

@@ -1,7 +1,6 @@
 Namespace wrappers
 ''' <summary>
-''' Wraps one option of a select list. Each access casts to DispHTMLOptionElement again, so a cast
-''' failure appears on the first read.
+''' Wraps one option of a select list.
 ''' </summary>
 Public Class HtmlOptionProperties
 #Region " Constructor "
@@ -19,19 +18,19 @@ Public Class HtmlOptionProperties
     ''' </summary>
     Public Property defaultSelected() As Boolean
         Get
-            Return CType(e, mshtml.DispHTMLOptionElement).defaultSelected
+            Return e.defaultSelected
         End Get
         Set(ByVal Value As Boolean)
-            CType(e, mshtml.DispHTMLOptionElement).defaultSelected = Value
+            e.defaultSelected = Value
         End Set
     End Property
 
     Public Property selected() As Boolean
         Get
-            Return CType(e, mshtml.DispHTMLOptionElement).selected
+            Return e.selected
         End Get
         Set(ByVal Value As Boolean)
-            CType(e, mshtml.DispHTMLOptionElement).selected = Value
+            e.selected = Value
         End Set
     End Property
 
@@ -40,10 +39,10 @@ Public Class HtmlOptionProperties
     ''' </summary>
     Public Property index() As Integer
         Get
-            Return CType(e, mshtml.DispHTMLOptionElement).index
+            Return e.index
         End Get
         Set(ByVal Value As Integer)
-            CType(e, mshtml.DispHTMLOptionElement).index = Value
+            e.index = Value
         End Set
     End Property
 
@@ -53,28 +52,28 @@ Public Class HtmlOptionProperties
     ''' </summary>
     Public Property text() As String
         Get
-            Return CType(e, mshtml.DispHTMLOptionElement).text
+            Return e.text
         End Get
         Set(ByVal Value As String)
-            CType(e, mshtml.DispHTMLOptionElement).text = Value
+            e.text = Value
         End Set
     End Property
 
     Public Property value() As String
         Get
-            Return CType(e, mshtml.DispHTMLOptionElement).value
+            Return e.value
         End Get
         Set(ByVal Value As String)
-            CType(e, mshtml.DispHTMLOptionElement).value = Value
+            e.value = Value
         End Set
     End Property
 
     Public Property label() As String
         Get
-            Return CType(e, mshtml.DispHTMLOptionElement).label
+            Return e.label
         End Get
         Set(ByVal Value As String)
-            CType(e, mshtml.DispHTMLOptionElement).label = Value
+            e.label = Value
         End Set
     End Property
 #End Region 

@@ -1,7 +1,6 @@
 Namespace wrappers
 ''' <summary>
-''' Wraps a select list. Each access casts to DispHTMLSelectElement again, so a cast failure appears
-''' on the first read.
+''' Wraps a select list.
 ''' </summary>
 Public Class HtmlSelectProperties
 #Region " Constructor "
@@ -15,10 +14,10 @@ Public Class HtmlSelectProperties
 #Region " Properties "
     Public Property disabled() As Boolean
         Get
-            Return CType(e, mshtml.DispHTMLSelectElement).disabled
+            Return e.disabled
         End Get
         Set(ByVal Value As Boolean)
-            CType(e, mshtml.DispHTMLSelectElement).disabled = Value
+            e.disabled = Value
         End Set
     End Property
 
@@ -28,28 +27,28 @@ Public Class HtmlSelectProperties
     ''' </summary>
     Public Property length() As Integer
         Get
-            Return CType(e, mshtml.DispHTMLSelectElement).length
+            Return e.length
         End Get
         Set(ByVal Value As Integer)
-            CType(e, mshtml.DispHTMLSelectElement).length = Value
+            e.length = Value
         End Set
     End Property
 
     Public Property multiple() As Boolean
         Get
-            Return CType(e, mshtml.DispHTMLSelectElement).multiple
+            Return e.multiple
         End Get
         Set(ByVal Value As Boolean)
-            CType(e, mshtml.DispHTMLSelectElement).multiple = Value
+            e.multiple = Value
         End Set
     End Property
 
     Public Property name() As String
         Get
-            Return CType(e, mshtml.DispHTMLSelectElement).name
+            Return e.name
         End Get
         Set(ByVal Value As String)
-            CType(e, mshtml.DispHTMLSelectElement).name = Value
+            e.name = Value
         End Set
     End Property
 
@@ -59,10 +58,10 @@ Public Class HtmlSelectProperties
     ''' </summary>
     Public Property selectedIndex() As Integer
         Get
-            Return CType(e, mshtml.DispHTMLSelectElement).selectedIndex
+            Return e.selectedIndex
         End Get
         Set(ByVal Value As Integer)
-            CType(e, mshtml.DispHTMLSelectElement).selectedIndex = Value
+            e.selectedIndex = Value
         End Set
     End Property
 
@@ -71,10 +70,10 @@ Public Class HtmlSelectProperties
     ''' </summary>
     Public Property size() As Integer
         Get
-            Return CType(e, mshtml.DispHTMLSelectElement).size
+            Return e.size
         End Get
         Set(ByVal Value As Integer)
-            CType(e, mshtml.DispHTMLSelectElement).size = Value
+            e.size = Value
         End Set
     End Property
 
@@ -83,7 +82,7 @@ Public Class HtmlSelectProperties
     ''' </summary>
     Public ReadOnly Property type() As String
         Get
-            Return CType(e, mshtml.DispHTMLSelectElement).type
+            Return e.type
         End Get
     End Property
 
@@ -92,10 +91,10 @@ Public Class HtmlSelectProperties
     ''' </summary>
     Public Property value() As String
         Get
-            Return CType(e, mshtml.DispHTMLSelectElement).value
+            Return e.value
         End Get
         Set(ByVal Value As String)
-            CType(e, mshtml.DispHTMLSelectElement).value = Value
+            e.value = Value
         End Set
     End Property
 
