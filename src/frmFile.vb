@@ -3,32 +3,28 @@ Imports MenuExtender
 Public Class frmFile
     Inherits System.Windows.Forms.Form
 
-#Region " Code "
-    Private mObject As FileVersionInfo
+    Private mVersionInfo As FileVersionInfo
 
     Public Sub New()
         MyBase.New()
         InitializeComponent()
     End Sub
-#End Region
-
-#Region " Windows Form Designer generated code "
 
     Private Sub setCaption()
-        Me.Text = mObject.FileName & " " & Now.ToLongTimeString
+        Me.Text = mVersionInfo.FileName & " " & Now.ToLongTimeString
     End Sub
 
     ''' <summary>
-    ''' Sets mObject before setCaption, which dereferences it. Each Refresh repaints at once so the
-    ''' status text shows while binding runs.
+    ''' Sets mVersionInfo before setCaption, which dereferences it. Each Refresh repaints at once so
+    ''' the status text shows while binding runs.
     ''' </summary>
-    Public Sub show(ByVal o As System.Diagnostics.FileVersionInfo)
-        mObject = o
+    Public Sub show(ByVal versionInfo As System.Diagnostics.FileVersionInfo)
+        mVersionInfo = versionInfo
         setCaption()
         MyBase.Show()
         Me.StatusBar1.Text = "Binding properties..."
         Me.Refresh()
-        Me.PropertyGrid1.SelectedObject = mObject
+        Me.PropertyGrid1.SelectedObject = mVersionInfo
         Me.StatusBar1.Text = "Ready."
         Me.Refresh()
     End Sub
@@ -74,8 +70,6 @@ Public Class frmFile
     Private Sub mnuWebDoctor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuWebDoctor.Click
         WindowsManager.showMainWindow()
     End Sub
-
-#End Region
 
     ''' <summary>
     ''' Registers with the main window, undone in frmFile_Closed.

@@ -31,7 +31,7 @@ Partial Class frmHtmlAnchor
     Friend WithEvents MenuExtender1 As MenuExtender.MenuExtender
     Friend WithEvents lnkUrl As System.Windows.Forms.LinkLabel
     Friend WithEvents mnuBlur As System.Windows.Forms.MenuItem
-    Friend WithEvents muFocus As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuFocus As System.Windows.Forms.MenuItem
     Friend WithEvents mnuSelectElement As System.Windows.Forms.MenuItem
     Friend WithEvents mnuClickElement As System.Windows.Forms.MenuItem
     Friend WithEvents mnuNewHTTPRequest As System.Windows.Forms.MenuItem
@@ -79,7 +79,7 @@ Partial Class frmHtmlAnchor
         Me.MenuItem2 = New System.Windows.Forms.MenuItem
         Me.mnuClickElement = New System.Windows.Forms.MenuItem
         Me.mnuSelectElement = New System.Windows.Forms.MenuItem
-        Me.muFocus = New System.Windows.Forms.MenuItem
+        Me.mnuFocus = New System.Windows.Forms.MenuItem
         Me.mnuBlur = New System.Windows.Forms.MenuItem
         Me.MainMenu1 = New System.Windows.Forms.MainMenu
         Me.MenuExtender1 = New MenuExtender.MenuExtender(Me.components)
@@ -266,7 +266,7 @@ Partial Class frmHtmlAnchor
         'MenuItem2
         '
         Me.MenuItem2.Index = 1
-        Me.MenuItem2.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.mnuClickElement, Me.mnuSelectElement, Me.muFocus, Me.mnuBlur, Me.mnuEditHtml})
+        Me.MenuItem2.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.mnuClickElement, Me.mnuSelectElement, Me.mnuFocus, Me.mnuBlur, Me.mnuEditHtml})
         Me.MenuItem2.Text = "&Edit"
         '
         'mnuClickElement
@@ -285,13 +285,13 @@ Partial Class frmHtmlAnchor
         Me.mnuSelectElement.OwnerDraw = True
         Me.mnuSelectElement.Text = "Select element"
         '
-        'muFocus
+        'mnuFocus
         '
-        Me.MenuExtender1.SetExtEnable(Me.muFocus, True)
-        Me.MenuExtender1.SetImageIndex(Me.muFocus, -1)
-        Me.muFocus.Index = 2
-        Me.muFocus.OwnerDraw = True
-        Me.muFocus.Text = "Give focus to element"
+        Me.MenuExtender1.SetExtEnable(Me.mnuFocus, True)
+        Me.MenuExtender1.SetImageIndex(Me.mnuFocus, -1)
+        Me.mnuFocus.Index = 2
+        Me.mnuFocus.OwnerDraw = True
+        Me.mnuFocus.Text = "Give focus to element"
         '
         'mnuBlur
         '

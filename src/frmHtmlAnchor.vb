@@ -112,7 +112,7 @@ Public Class frmHtmlAnchor
         System.Diagnostics.Process.Start("iexplore.exe", lnkUrl.Text)
     End Sub
 
-    Private Sub muFocus_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles muFocus.Click
+    Private Sub muFocus_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuFocus.Click
         Me.mAnchor.focus()
     End Sub
 

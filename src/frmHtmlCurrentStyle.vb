@@ -13,10 +13,10 @@ Partial Public Class frmHtmlCurrentStyle
 		Me.Text = "HTML current style " & Now.ToLongTimeString
 	End Sub
 
-	Public Overloads Sub show(ByVal ie As InternetExplorer, ByVal e As mshtml.IHTMLCurrentStyle)
+	Public Overloads Sub show(ByVal ie As InternetExplorer, ByVal style As mshtml.IHTMLCurrentStyle)
 		mIe = ie
-		mCurrentStyle = e
-		mProps = New HtmlCurrentStyleProperties(e)
+		mCurrentStyle = style
+		mProps = New HtmlCurrentStyleProperties(style)
 		Me.setCaption()
 
 		MyBase.Show()
@@ -57,10 +57,9 @@ Partial Public Class frmHtmlCurrentStyle
 	End Sub
 
 	Private Sub ToolBar1_ButtonClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles ToolBar1.ButtonClick
-		Dim cmd As Object = e.Button.Tag
 		' Tags are compared as strings, so a button whose Tag matches no case, such as the
 		' separator, does nothing.
-		Select Case cmd
+		Select Case e.Button.Tag
 			' The menu handlers are called with Nothing arguments, so they must not use sender or
 			' e.
 			Case "Refresh" : mnuRefresh_Click(Nothing, Nothing)

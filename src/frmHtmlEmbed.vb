@@ -96,12 +96,12 @@ Public Class frmHtmlEmbed
         WindowsManager.showMainWindow()
     End Sub
 
-    Private Sub frmHtmlObject_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+    Private Sub frmHtmlEmbed_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         ' Paired with the Closed handler so the main window's list loses this form when it closes.
         WindowsManager.mainWindow.addWindow(Me, frmShells.IconIndex.Applet)
     End Sub
 
-    Private Sub frmHtmlObject_Closed(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Closed
+    Private Sub frmHtmlEmbed_Closed(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Closed
         WindowsManager.mainWindow.removeWindow(Me)
     End Sub
 

@@ -8,7 +8,7 @@ Public Class frmHtmlFrame
     Dim mIe As SHDocVw.InternetExplorer
     Dim mFrame As mshtml.HTMLFrameElement
     Dim mProps As wrappers.HtmlFrameProperties
-    Dim mProps2 As wrappers.HtmlIFrameProperties
+    Dim mIFrameProps As wrappers.HtmlIFrameProperties
 
     Private Sub setCaption()
         Try
@@ -48,9 +48,9 @@ Public Class frmHtmlFrame
             PropertyGrid1.SelectedObject = mProps
         ElseIf frameTypeName = "IFRAME" Then
             ' The iframe wrapper takes the HTMLIFrame interface, so the frame is cast to it first.
-            mProps2 = New wrappers.HtmlIFrameProperties( _
+            mIFrameProps = New wrappers.HtmlIFrameProperties( _
             CType(frame, mshtml.HTMLIFrame))
-            PropertyGrid1.SelectedObject = mProps2
+            PropertyGrid1.SelectedObject = mIFrameProps
         End If
 
         StatusBar1.Text = "Ready."

@@ -193,7 +193,7 @@ Namespace MenuExtender
 
             If IsBarItem(item) Then
                 sf.Alignment = StringAlignment.Center
-                DrawText(g, item.Text, textBrush, RectangleF.op_Implicit(r), sf)
+                DrawText(g, item.Text, textBrush, r, sf)
                 sf.Dispose()
                 Return
             End If

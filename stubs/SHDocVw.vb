@@ -89,7 +89,7 @@ Namespace SHDocVw
 
         ' The browsers with a window that have not quit, as ShellWindows lists them.
         Private Shared mOpen As New List(Of InternetExplorerClass)
-        Private Shared mWindows As Integer
+        Private Shared mWindowsCreated As Integer
 
         Private mSinks As New EventSinks
         ' The browser that raises the events: Me, or for a frame the browser holding the page.
@@ -137,7 +137,7 @@ Namespace SHDocVw
         Public Sub New()
             mEvents = Me
             ' New windows open cascaded, as IE's do.
-            Dim cascade As Integer = 24 * (Interlocked.Increment(mWindows) Mod 10)
+            Dim cascade As Integer = 24 * (Interlocked.Increment(mWindowsCreated) Mod 10)
             mLeft += cascade
             mTop += cascade
             mWindow = New BrowserWindow(Me)
@@ -394,7 +394,7 @@ Namespace SHDocVw
             Next
             browser.mDocument = doc
             If browser.mFrameElement IsNot Nothing Then browser.mFrameElement.ContentDocument = doc
-            browser.mTitle = "" & CType(doc, mshtml.IHTMLDocument2).title
+            browser.mTitle = "" & doc.title
             browser.mFrames = New List(Of InternetExplorerClass)
             browser.mReadyState = tagREADYSTATE.READYSTATE_INTERACTIVE
             ' As IE's, Document is already the new page when NavigateComplete2 comes (what waits on it
