@@ -184,7 +184,6 @@ Partial Class frmShells
         MyBase.Dispose(disposing)
     End Sub
 
-    Private Const WM_ENDSESSION As Integer = &H16
     Private Const WM_QUERYENDSESSION As Integer = &H11
     Private isSessionEnding As Boolean = False
 
