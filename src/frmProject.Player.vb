@@ -249,12 +249,15 @@ Partial Public Class frmProject
 
     Private Sub frmProject_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         ' A file name assigned before the form loads is opened and played at once, once Mono has
-        ' put the window on screen: it maps a form only after its Load.
+        ' put the window on screen: it maps a form only after its Load. One that fails to load
+        ' leaves a new project, as File > New gives it.
         If mFilename = Nothing Then
             Me.newSlideshow()
         Else
             openSlideshow(mFilename)
-            If Not mSlideshow Is Nothing Then
+            If mSlideshow Is Nothing Then
+                Me.newSlideshow()
+            Else
                 createBrowser()
                 play(False)
             End If
